@@ -245,8 +245,6 @@ Public Class frm02PSWDIN
                 Exit Function
             End If
             SYS_TANTOU_NEW = M_TANT
-            If SYS_TANTOU_NEW Is Nothing Then
-            End If
             SYS_TRAINING = False
             TANTOU_FLG = True
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class frm20月間実績帳票
     Inherits System.Windows.Forms.Form
 

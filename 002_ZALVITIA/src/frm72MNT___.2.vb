@@ -796,6 +796,45 @@ Public Class frm72MNT_部門
         Me.Close()
     End Sub
 
+    '一覧表印刷
+    Private Sub btnPRINT_Click(sender As Object, e As EventArgs)
+        Try
+            SYS_PRINT_TITLE = "部門マスタ一覧"
+            SYS_PRINT_PAPER_SIZE = "A4"
+            SYS_PRINT_PAPER_MUKI = "縦"
+            SYS_PRINT_HEADER = 1
+            SYS_PRINT_KOUSU = 2
+            SYS_PRINT_GYOHABA = 5
+            SYS_PRINT_GYOMAX = 40
+
+            SYS_PRINT_KOUTB = New SYS_PRINT_REC(SYS_PRINT_KOUSU) {}
+            SYS_PRINT_SEIGYO = New String(lvwICHIRAN.Items.Count) {}
+            SYS_PRINT_GYOTB = New String(lvwICHIRAN.Items.Count, SYS_PRINT_KOUSU) {}
+
+            SYS_PRINT_KOUTB(0).KNAME = "ｺｰﾄﾞ"
+            SYS_PRINT_KOUTB(0).KSIZE = 20
+            SYS_PRINT_KOUTB(0).KTYPE = 1
+
+            SYS_PRINT_KOUTB(1).KNAME = "部門名"
+            SYS_PRINT_KOUTB(1).KSIZE = 150
+            SYS_PRINT_KOUTB(1).KTYPE = 0
+
+            For intI As Integer = 0 To lvwICHIRAN.Items.Count - 1
+                SYS_PRINT_SEIGYO(intI) = "L"
+                SYS_PRINT_GYOTB(intI, 0) = lvwICHIRAN.Items(intI).SubItems(1).Text
+                SYS_PRINT_GYOTB(intI, 1) = lvwICHIRAN.Items(intI).SubItems(2).Text
+            Next
+            SYS_PRINT_GYOSU = lvwICHIRAN.Items.Count
+
+            SYS_BLACKBACK_FORM = "frm59帳票印刷"
+            Dim frm As New frm01BACKFORM
+            Call frm.ShowDialog()
+
+        Catch ex As Exception
+            Call ERROR_MESSAGE(Me.Name, "btnPRINT_Click", ex.Message)
+        End Try
+    End Sub
+
     'ヘルプ
     Private Sub picHELP_Click(sender As Object, e As EventArgs) Handles picHELP.Click
         Call HELP_GAMEN(lblTITLE.Text, "H10_03")

@@ -37,9 +37,9 @@ Partial Public Class frm74MNT_商品
                 ' left-padded with zeros, e.g. "4901" becomes "0000000004901". Codes over 16 are
                 ' cut to the first 16, and 13 to 16 digits stay as typed.
                 If txtCODE.Text.Length < 13 Then
-                    txtCODE.Text = Right("0000000000000" & txtCODE.Text, 13)
+                    txtCODE.Text = Strings.Right("0000000000000" & txtCODE.Text, 13)
                 ElseIf txtCODE.Text.Length > 16 Then
-                    txtCODE.Text = Left(txtCODE.Text, 16)
+                    txtCODE.Text = Strings.Left(txtCODE.Text, 16)
                 End If
             End If
             '商品コード⇒チェックデジット算出
@@ -47,7 +47,7 @@ Partial Public Class frm74MNT_商品
             ' A matching last digit means the code carries a valid check digit, and lblCD is
             ' blanked. A mismatch is accepted only for a code already in the item master;
             ' otherwise the screen stops here.
-            If lblCD.Text = Right(txtCODE.Text, 1) Then
+            If lblCD.Text = Strings.Right(txtCODE.Text, 1) Then
                 lblCD.Text = ""
             Else
                 '既存チェック
@@ -266,7 +266,7 @@ Partial Public Class frm74MNT_商品
             ' Pads to 10 digits and adds the "20" prefix, e.g. "123" becomes "200000000123". The
             ' appended "0" fills the check digit place so CALC_CHECK_DIGIT gets 13 digits, as in
             ' MEISAI_HYOJI_SYORI, and its result takes that place.
-            strCODE = "20" & Right("0000000000" & txtCODE.Text, 10)
+            strCODE = "20" & Strings.Right("0000000000" & txtCODE.Text, 10)
             Dim strCD As String
             strCD = CALC_CHECK_DIGIT(strCODE & "0")
             txtCODE.Text = strCODE & strCD

@@ -70,7 +70,7 @@ Module mod92MYSQL
             ' From frm08MySQLServer, MySQL_CNT = 2 means the header plus one row. The header check
             ' tells an empty answer apart from a failed one.
             If MySQL_CNT <> 2 Then
-                BUFF = Split(MySQL_REC.Item(0), "<>")
+                BUFF = Split(MySQL_REC(0), "<>")
                 If BUFF(0) = "userid" Then
                     ONPHRDB_RET = 0
                 Else
@@ -82,7 +82,7 @@ Module mod92MYSQL
             ONPHRDB_RET = 0
             ' Columns are split on "<>" and taken by position, so they follow the table's column
             ' order. A stored value containing "<>" would shift every later field.
-            BUFF = Split(MySQL_REC.Item(1), "<>")
+            BUFF = Split(MySQL_REC(1), "<>")
             M_ONPHRUSR.USERID = BUFF(0)
             M_ONPHRUSR.MACADDR = BUFF(1)
             M_ONPHRUSR.CHAIN = BUFF(2)
@@ -127,7 +127,7 @@ Module mod92MYSQL
 
             frm08MySQLServer.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
                 M_ONPHRUSR_INS = True
             End If
 
@@ -153,7 +153,7 @@ Module mod92MYSQL
 
             frm08MySQLServer.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
                 M_ONPHRUSR_UPD = True
             End If
 
@@ -180,7 +180,7 @@ Module mod92MYSQL
 
             frm08MySQLServer.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
                 M_ONPHRUSR_KIDOU = True
             End If
 
@@ -226,7 +226,7 @@ Module mod92MYSQL
             frm08MySQLServer.ShowDialog()
 
             If MySQL_CNT = 2 Then
-                BUFF = Split(MySQL_REC.Item(1), "<>")
+                BUFF = Split(MySQL_REC(1), "<>")
                 M_CHAIN.CHACODE = BUFF(0)
                 M_CHAIN.CHANAME = BUFF(1)
                 M_CHAIN.CHATROK = BUFF(2)
@@ -269,7 +269,7 @@ Module mod92MYSQL
             ' From frm08MySQLServer, every entry after the header is a data row. Only the code and
             ' name of each chain are filled.
             For I = 1 To MySQL_CNT - 1
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 ReDim Preserve M_CHAIN_TB(I - 1)
                 M_CHAIN_TB(I - 1).CHACODE = BUFF(0)
                 M_CHAIN_TB(I - 1).CHANAME = BUFF(1)
@@ -368,7 +368,7 @@ Module mod92MYSQL
             frm08MySQLServer.ShowDialog()
 
             If MySQL_CNT <> 2 Then
-                BUFF = Split(MySQL_REC.Item(0), "<>")
+                BUFF = Split(MySQL_REC(0), "<>")
                 If BUFF(0) = "userid" Then
                     ONPHRDB_RET = 0
                 End If
@@ -377,7 +377,7 @@ Module mod92MYSQL
 
             ' Only columns 0 to 25 are read; KIGEN2 and the later fields keep whatever M_ONPOSUSR
             ' held before.
-            BUFF = Split(MySQL_REC.Item(1), "<>")
+            BUFF = Split(MySQL_REC(1), "<>")
             M_ONPOSUSR.USERID = BUFF(0)
             M_ONPOSUSR.MACADDR = BUFF(1)
             M_ONPOSUSR.CHAIN = BUFF(2)
@@ -432,7 +432,7 @@ Module mod92MYSQL
 
             frm08MySQLServer.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
                 M_ONREGIUSR_UPD = True
             End If
 
@@ -503,7 +503,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
 
             If MySQL_CNT = 2 Then
-                BUFF = Split(MySQL_REC.Item(1), "<>")
+                BUFF = Split(MySQL_REC(1), "<>")
                 M_BGRP.D0010 = BUFF(0)
                 M_BGRP.D0020 = BUFF(1)
                 M_BMNGR_GET = True
@@ -528,7 +528,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
 
             For I = 1 To MySQL_CNT - 2
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 ReDim Preserve M_BGRP_TB(I - 1)
                 M_BGRP_TB(I - 1).D0010 = BUFF(1)
                 M_BGRP_TB(I - 1).D0020 = BUFF(2)
@@ -589,7 +589,7 @@ Module mod92MYSQL
             MySQL_SQL_CNT = CNT
             frm09OnRegiDB.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
                 M_BMNGR_UPLORD = True
             End If
 
@@ -613,7 +613,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
 
             If MySQL_CNT = 2 Then
-                BUFF = Split(MySQL_REC.Item(1), "<>")
+                BUFF = Split(MySQL_REC(1), "<>")
                 M_BUMN.D0010 = BUFF(1)
                 M_BUMN.D0020 = BUFF(2)
                 M_BUMN.D0030 = BUFF(3)
@@ -656,7 +656,7 @@ Module mod92MYSQL
             ' For frm09OnRegiDB, entry 0 is the column header and the last entry is the status, so
             ' data rows run from 1 to MySQL_CNT - 2.
             For I = 1 To MySQL_CNT - 2
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 ReDim Preserve M_BUMN_TB(CNT)
                 M_BUMN_TB(CNT).D0010 = BUFF(1)
                 M_BUMN_TB(CNT).D0020 = BUFF(2)
@@ -725,7 +725,7 @@ Module mod92MYSQL
 
             frm09OnRegiDB.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
 
                 M_BUMON_INS = True
 
@@ -780,7 +780,7 @@ Module mod92MYSQL
 
             frm09OnRegiDB.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
 
                 M_BUMON_UPD = True
                 For I = 0 To M_BUMN_CNT - 1
@@ -809,7 +809,7 @@ Module mod92MYSQL
             MySQL_SQL = MySQL_SQL & "   %a% bmncode =  " & M_BUMN.D0010
             frm09OnRegiDB.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
 
                 M_BUMON_DEL = True
                 ' The entries after the match move down one place. The array keeps its length, so
@@ -883,7 +883,7 @@ Module mod92MYSQL
                 frm09OnRegiDB.ShowDialog()
                 ' A failed batch returns False, but the delete and any earlier batches have
                 ' already been sent. Nothing here puts the removed rows back.
-                If MySQL_REC.Item(0) <> MySQL_OK Then
+                If MySQL_REC(0) <> MySQL_OK Then
                     Exit Function
                 End If
                 ' The next batch is written from MySQL_SQL_TB(0) again; only MySQL_SQL_CNT marks
@@ -913,7 +913,7 @@ Module mod92MYSQL
 
             ' Three entries are expected: the header, the one row and the status entry.
             If MySQL_CNT = 3 Then
-                BUFF = Split(MySQL_REC.Item(1), "<>")
+                BUFF = Split(MySQL_REC(1), "<>")
                 M_BRUI.D0010 = BUFF(1)
                 M_BRUI.D0020 = BUFF(2)
                 M_BUNRUI_GET = True
@@ -942,7 +942,7 @@ Module mod92MYSQL
             ' set to 0, and M_BRUI_TB keeps its old contents.
             If MySQL_CNT > 2 Then
                 For I = 1 To MySQL_CNT - 2
-                    BUFF = Split(MySQL_REC.Item(I), "<>")
+                    BUFF = Split(MySQL_REC(I), "<>")
                     ReDim Preserve M_BRUI_TB(I - 1)
                     M_BRUI_TB(I - 1).D0010 = BUFF(1)
                     M_BRUI_TB(I - 1).D0020 = BUFF(2)
@@ -975,7 +975,7 @@ Module mod92MYSQL
 
             frm09OnRegiDB.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
 
                 M_BUNRUI_INS = True
 
@@ -1020,7 +1020,7 @@ Module mod92MYSQL
 
             frm09OnRegiDB.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
 
                 M_BUNRUI_UPD = True
                 For I = 0 To M_BRUI_CNT - 1
@@ -1049,7 +1049,7 @@ Module mod92MYSQL
             MySQL_SQL = MySQL_SQL & "   %a% buncode =  " & M_BRUI.D0010
             frm09OnRegiDB.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
 
                 M_BUNRUI_DEL = True
                 ' With a single entry there is nothing to shift, and the count simply drops to 0.
@@ -1090,7 +1090,7 @@ Module mod92MYSQL
             MySQL_SQL = MySQL_SQL & "   %a% userid = 1"
             frm09OnRegiDB.ShowDialog()
 
-            If MySQL_REC.Item(0) = MySQL_OK Then
+            If MySQL_REC(0) = MySQL_OK Then
                 JISSEKI_10001_DEL = True
             End If
 
@@ -1120,7 +1120,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
 
             For I = 1 To MySQL_CNT - 2
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 SYS_REPORT_MINDATE = BUFF(0)
                 SYS_REPORT_MAXDATE = BUFF(1)
                 D_TENPO_MINDATE = True
@@ -1161,7 +1161,7 @@ Module mod92MYSQL
 
             ' Example: MySQL_CNT = 5 gives data rows 1 to 3 and D_TENPO_CNT = 3.
             For I = 1 To MySQL_CNT - 2
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 ReDim Preserve D_TENPO_TB(I - 1)
                 D_TENPO_TB(I - 1).D0040 = BUFF(0)
                 D_TENPO_TB(I - 1).TENKBAN = BUFF(1)
@@ -1200,7 +1200,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
 
             For I = 1 To MySQL_CNT - 2
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 ReDim Preserve D_BUMON_TB(I - 1)
                 D_BUMON_TB(I - 1).TENPO = BUFF(0)
                 D_BUMON_TB(I - 1).BUMON = BUFF(1)
@@ -1251,7 +1251,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
 
             For I = 1 To MySQL_CNT - 2
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 ReDim Preserve M_ITEM_TB(I - 1)
                 M_ITEM_TB(I - 1).D0010 = BUFF(0)
                 M_ITEM_TB(I - 1).D0020 = BUFF(1)
@@ -1300,7 +1300,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
 
             For I = 1 To MySQL_CNT - 2
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 ReDim Preserve D_TANPIN_TB(I - 1)
                 D_TANPIN_TB(I - 1).USERID = BUFF(0)
                 D_TANPIN_TB(I - 1).PLUCD = BUFF(1)
@@ -1347,7 +1347,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
 
             For I = 1 To MySQL_CNT - 2
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 ReDim Preserve M_JIKANTAI(I - 1)
                 M_JIKANTAI(I - 1) = BUFF(0)
             Next
@@ -1386,7 +1386,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
 
             For I = 1 To MySQL_CNT - 2
-                BUFF = Split(MySQL_REC.Item(I), "<>")
+                BUFF = Split(MySQL_REC(I), "<>")
                 ReDim Preserve D_JIKANTAI_TB(I - 1)
                 D_JIKANTAI_TB(I - 1).USERID = BUFF(0)
                 D_JIKANTAI_TB(I - 1).JIKAN = BUFF(1)
@@ -1443,7 +1443,7 @@ Module mod92MYSQL
             frm09OnRegiDB.ShowDialog()
             ' Success is judged only by the last entry of MySQL_REC, which holds the status for
             ' frm09OnRegiDB.
-            If MySQL_REC.Item(MySQL_CNT - 1) = MySQL_OK Then
+            If MySQL_REC(MySQL_CNT - 1) = MySQL_OK Then
                 TraceOut(strTABLE & "のアップロードに成功しました。", 0)
                 MySQL_SQL_CNT = 0
                 MySQL_SQL_SET = True

@@ -1,0 +1,3 @@
+Public Class frm83バーコードシール
+    Inherits System.Windows.Forms.Form
+End Class
