@@ -1,0 +1,64 @@
+Imports MySqlConnector
+
+''' <summary>
+''' Test data goes straight into the stand-in MariaDB that start.sh runs; the program itself always
+''' goes through its relay forms. Each test class works in a chain (and register user ids) of its
+''' own, so classes do not see each other's rows.
+''' </summary>
+Public Module TestDb
+
+    Public Const RelayUrl As String = "http://www.dbrelay-host.example"
+
+    ''' <summary>Runs one statement on database db ("zalvitia_vendor" or "zalvitia_regi"); values are @p0, @p1, ...</summary>
+    Public Function Exec(db As String, sql As String, ParamArray values() As Object) As Integer
+        Using cmd = Command(db, sql, values)
+            Return cmd.ExecuteNonQuery()
+        End Using
+    End Function
+
+    Public Function Scalar(db As String, sql As String, ParamArray values() As Object) As Object
+        Using cmd = Command(db, sql, values)
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Function Command(db As String, sql As String, values() As Object) As MySqlCommand
+        Dim con As New MySqlConnection("Server=/run/mysqld/mysqld.sock;Protocol=Unix;User ID=root;Database=" & db & ";CharSet=utf8mb4")
+        con.Open()
+        Dim cmd As New MySqlCommand(sql, con)
+        For i As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        AddHandler cmd.Disposed, Sub() con.Dispose()
+        Return cmd
+    End Function
+
+    ''' <summary>
+    ''' Provisions chain code as the vendor does (its m_chain row, pointing at the relay, and its
+    ''' M_SYSF function rows 1-300), empties the chain's register rows, and sets the program's
+    ''' state as frm00MAIN does after the password: M_ONPHRUSR.CHAIN, M_CHAIN, SYS_CHAIN_CODE,
+    ''' M_SYSF_TB and M_TENP_TB.
+    ''' </summary>
+    Public Sub UseChain(code As Integer, Optional password As String = "pass")
+        Exec("zalvitia_vendor", "DELETE FROM m_chain WHERE chacode = @p0", code)
+        Exec("zalvitia_vendor", "INSERT INTO m_chain (chacode, chaname, chapswd, chasver, chabkbn) VALUES (@p0, @p1, @p2, @p3, '1')",
+             code, "テストチェーン" & code, password, RelayUrl)
+        For Each table As String In {"m_sysf", "m_tenp", "m_tant", "m_bumn", "m_bskb", "m_brui", "m_bru2", "m_bru3", "m_item",
+                                     "m_riyu", "m_nebi", "m_tori", "m_sire", "m_pset", "m_bump"}
+            Exec("zalvitia_regi", "DELETE FROM " & table & " WHERE chain = @p0", code)
+        Next
+        Exec("zalvitia_regi", "DELETE FROM m_mstupd WHERE updchcd = @p0", code)
+        Exec("zalvitia_regi", "INSERT INTO m_mstupd (updchcd) VALUES (@p0)", code)
+        Exec("zalvitia_regi", "INSERT INTO m_sysf (chain, D0010) WITH RECURSIVE n AS (SELECT 1 AS i UNION ALL SELECT i + 1 FROM n WHERE i < 300) SELECT @p0, i FROM n", code)
+
+        ZALVITIA.mod00MAIN.SYS_SYS_PATH = IO.Path.GetFullPath("ZALVITIA")
+        ZALVITIA.mod00MAIN.SYS_LOG_PATH = ZALVITIA.mod00MAIN.SYS_SYS_PATH & "\LOG"
+        ZALVITIA.mod00MAIN.SYS_UPD_PATH = ZALVITIA.mod00MAIN.SYS_SYS_PATH & "\UPD"
+        ZALVITIA.mod92MYSQL.M_ONPHRUSR.CHAIN = code
+        Assert.True(ZALVITIA.mod92MYSQL.M_CHAIN_GET(code))
+        ZALVITIA.mod00MAIN.SYS_CHAIN_CODE = ZALVITIA.mod92MYSQL.M_CHAIN.CHACODE
+        ZALVITIA.mod70MPOSMST.M_SYSF_GETALL()
+        ZALVITIA.mod70MPOSMST.M_TENP_GETALL()
+    End Sub
+
+End Module
