@@ -17,6 +17,7 @@ layout() {
   mkdir -p "$bin" "$d/ZALVITIA/DBM"
   cp -r "$ROOT"/002_ZALVITIA/src/bin/Debug/* "$ROOT"/003_ONPUPD/src/bin/Debug/ONPUPD.exe \
     "$ROOT"/stubs/webkit/bin/Debug/net48/mono-webkit.dll "$ROOT"/stubs/onpuni/bin/Debug/ONPUNI.exe "$bin"/ 2>/dev/null || true
+  ln -sfn Bin "$d/ZALVITIA/BIN"   # SYS_BIN_PATH is SYS_SYS_PATH & "\BIN"
   ln -sfn . "$d/C:"
   touch "$bin/ZALVITIA.ini"   # Mono's File.Exists takes a dangling link for a file
   ln -sfn ZALVITIA/Bin/ZALVITIA.ini "$d/C:\\ZALVITIA\\Bin\\ZALVITIA.ini"

@@ -35,7 +35,7 @@ Public Module TestDb
 
     ''' <summary>
     ''' Provisions chain code as the vendor does (its m_chain row, pointing at the relay, and its
-    ''' M_SYSF function rows 1-300), empties the chain's register rows, and sets the program's
+    ''' M_SYSF function rows 1-300, row 7 holding the screen layout), empties the chain's register rows, and sets the program's
     ''' state as frm00MAIN does after the password: M_ONPHRUSR.CHAIN, M_CHAIN, SYS_CHAIN_CODE,
     ''' M_SYSF_TB and M_TENP_TB.
     ''' </summary>
@@ -50,6 +50,7 @@ Public Module TestDb
         Exec("zalvitia_regi", "DELETE FROM m_mstupd WHERE updchcd = @p0", code)
         Exec("zalvitia_regi", "INSERT INTO m_mstupd (updchcd) VALUES (@p0)", code)
         Exec("zalvitia_regi", "INSERT INTO m_sysf (chain, D0010) WITH RECURSIVE n AS (SELECT 1 AS i UNION ALL SELECT i + 1 FROM n WHERE i < 300) SELECT @p0, i FROM n", code)
+        Exec("zalvitia_regi", "UPDATE m_sysf SET D0040 = 'CENTER', D0050 = 'NONE', D0060 = '1366', D0070 = '768' WHERE chain = @p0 AND D0010 = 7", code)
 
         ZALVITIA.mod00MAIN.SYS_SYS_PATH = IO.Path.GetFullPath("ZALVITIA")
         ZALVITIA.mod00MAIN.SYS_LOG_PATH = ZALVITIA.mod00MAIN.SYS_SYS_PATH & "\LOG"
