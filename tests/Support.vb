@@ -62,4 +62,25 @@ Public Module TestDb
         ZALVITIA.mod70MPOSMST.M_TENP_GETALL()
     End Sub
 
+    ''' <summary>Once a form of type T is shown (a dialog the code opens), runs act on it.</summary>
+    Public Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tm As New Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If f Is Nothing Then Exit Sub
+                                tm.Dispose()
+                                act(f)
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ''' <summary>Calls a form's own (private) handler or routine.</summary>
+    Public Function Invoke(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, args)
+    End Function
+
+    Public Sub Click(target As Object, handler As String)
+        Invoke(target, handler, target, EventArgs.Empty)
+    End Sub
+
 End Module
