@@ -32,7 +32,7 @@ case "${1:-zalvitia}" in
     cd "$ROOT/run" && gui mono ZALVITIA/Bin/ZALVITIA.exe ;;
   install)
     layout "$ROOT/run/package"
-    mkdir -p "$ROOT/run/setup"
+    mkdir -p "$ROOT/run/setup" "$HOME/Desktop"   # the desktop folder Windows always has (shortcut)
     ver="$(monodis --assembly "$ROOT/run/package/ZALVITIA/Bin/ZALVITIA.exe" | awk '/Version:/ {print $2}')"
     rm -f "$ROOT"/run/setup/ZALVITIA*.zip
     (cd "$ROOT/run/package/ZALVITIA" && zip -qr "$ROOT/run/setup/ZALVITIA_$ver.zip" Bin)

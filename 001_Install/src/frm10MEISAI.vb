@@ -95,7 +95,7 @@ Public Class frm10MEISAI
                     For Each strFILE_NAME In System.IO.Directory.GetFiles(System.IO.Directory.GetCurrentDirectory(), "*", System.IO.SearchOption.AllDirectories)
 
                         ' ファイル名が"ZALVITIA"で始まるファイルだけを解凍する
-                        If Strings.Left(System.IO.Path.GetFileName(strFILE_NAME), 5) = "ZALVITIA" Then
+                        If Strings.Left(System.IO.Path.GetFileName(strFILE_NAME), 8) = "ZALVITIA" Then
                             ' Option Compare Text makes the "ZALVITIA" prefix check case-insensitive.
                             ' Entry names are decoded as Shift_JIS.
                             System.IO.Compression.ZipFile.ExtractToDirectory(strFILE_NAME, SYS_PATH_FORM + "\ZALVITIA", System.Text.Encoding.GetEncoding("shift_jis"))
