@@ -30,7 +30,7 @@ Module mod00MAIN
             Catch ex As Exception
                 Call ERROR_MESSAGE("ONPUPD", ex.Message)
             End Try
-            Process.Start(SYS_SYS_PATH & "\Bin\ZALVITIA.exe")
+            Process.Start(System.IO.Path.Combine(SYS_SYS_PATH, "Bin", "ZALVITIA.exe"))
         End If
     End Sub
 
