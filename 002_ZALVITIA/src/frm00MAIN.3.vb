@@ -116,6 +116,7 @@ Partial Public Class frm00MAIN
         '旧データ削除
         Dim str_files() As String =
             Directory.GetFiles(SYS_UPD_PATH & "\Back")
+        Array.Sort(str_files)   '名前順（古い順）に（Mono は順不同で返す）
 
         If (str_files.Length()) > 10 Then
 
