@@ -24,7 +24,6 @@ SCHEMA="${ZALVITIA_SCHEMA:-$REPO/002_ZALVITIA/db/schema.sql}"
 CERT_DIR="$HERE/mail/cert"
 CERT="$CERT_DIR/smtp.lolipop.jp.crt"
 KEY="$CERT_DIR/smtp.lolipop.jp.key"
-TRUSTED="/usr/local/share/ca-certificates/zalvitia-smtp-stand-in.crt"
 RELAY_LOG="${ZALVITIA_RELAY_LOG:-/tmp/zalvitia-relay.log}"
 MAIL_LOG="${ZALVITIA_MAIL_LOG:-/tmp/zalvitia-mail.log}"
 RELAY_PID=/tmp/zalvitia-relay.pid
@@ -177,6 +176,9 @@ if [ ! -s "$CERT" ] || [ ! -s "$KEY" ]; then
   chmod 600 "$KEY"
   say "made $CERT"
 fi
+# One trusted file per certificate: several checkouts on one machine each make their own, and the
+# mail server already listening on 465 (started from any of them) must stay trusted.
+TRUSTED="/usr/local/share/ca-certificates/zalvitia-smtp-stand-in-$(openssl x509 -in "$CERT" -noout -fingerprint -sha1 | sed 's/.*=//; s/://g').crt"
 if ! cmp -s "$CERT" "$TRUSTED"; then
   mkdir -p "$(dirname "$TRUSTED")"
   cp "$CERT" "$TRUSTED"
