@@ -168,7 +168,7 @@ done
 mkdir -p "$CERT_DIR"
 if [ ! -s "$CERT" ] || [ ! -s "$KEY" ]; then
   openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -sha256 \
-    -keyout "$KEY" -out "$CERT" -subj "/CN=smtp.lolipop.jp" \
+    -keyout "$KEY" -out "$CERT" -subj "/CN=smtp.lolipop.jp/OU=stand-in $(date +%s%N)" \
     -addext "subjectAltName=DNS:smtp.lolipop.jp" \
     -addext "basicConstraints=critical,CA:TRUE" \
     -addext "keyUsage=critical,digitalSignature,keyEncipherment,keyCertSign" \
@@ -176,7 +176,8 @@ if [ ! -s "$CERT" ] || [ ! -s "$KEY" ]; then
   chmod 600 "$KEY"
   say "made $CERT"
 fi
-# One trusted file per certificate: several checkouts on one machine each make their own, and the
+# One trusted file per certificate, each with a subject of its own (Mono's TLS takes only the first
+# trusted certificate of a subject): several checkouts on one machine each make their own, and the
 # mail server already listening on 465 (started from any of them) must stay trusted.
 TRUSTED="/usr/local/share/ca-certificates/zalvitia-smtp-stand-in-$(openssl x509 -in "$CERT" -noout -fingerprint -sha1 | sed 's/.*=//; s/://g').crt"
 if ! cmp -s "$CERT" "$TRUSTED"; then

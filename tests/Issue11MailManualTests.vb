@@ -1,14 +1,14 @@
 ''' <summary>
 ''' Password mail (frm02PSWDIN → SEND_MAIL → the stand-in mail server) and the operation manual
 ''' (HELP_GAMEN → frm07OperationManual → the HTTP stand-in). The stand-ins' folders are the ones
-''' their own settings name (ZALVITIA_MAIL_INBOX, ZALVITIA_WWW), else this repository's stubs/.
+''' their own settings name (ZALVITIA_MAIL_INBOX, ZALVITIA_WWW, ZALVITIA_RELAY_LOG), else their defaults.
 ''' </summary>
 Public Class Issue11MailManualTests
 
     Private Shared ReadOnly Repo As String = Path.GetFullPath(Path.Combine("..", "..", ".."))
     Private Shared ReadOnly Inbox As String = If(Environment.GetEnvironmentVariable("ZALVITIA_MAIL_INBOX"), Path.Combine(Repo, "stubs", "mail", "inbox"))
     Private Shared ReadOnly Www As String = If(Environment.GetEnvironmentVariable("ZALVITIA_WWW"), Path.Combine(Repo, "stubs", "www"))
-    Private Const RelayLog As String = "/tmp/zalvitia-relay.log"
+    Private Shared ReadOnly RelayLog As String = If(Environment.GetEnvironmentVariable("ZALVITIA_RELAY_LOG"), "/tmp/zalvitia-relay.log")
 
     <Fact>
     Public Sub PasswordMailReachesTheRegisteredAddress()
@@ -98,15 +98,17 @@ Public Class Issue11MailManualTests
         Return notice
     End Function
 
-    ''' <summary>Runs open (which shows frm07OperationManual modally), closes the manual once its page has loaded, and returns the page.</summary>
+    ''' <summary>Runs open (which shows frm07OperationManual modally), closes the manual once its page has loaded (or after 10 s), and returns the page.</summary>
     Private Shared Function ShowManual(open As Action) As String
         Dim loaded As String = Nothing
+        Dim ticks = 0
         Using t As New System.Windows.Forms.Timer With {.Interval = 100}
             AddHandler t.Tick,
                 Sub()
+                    ticks += 1
                     For Each manual In System.Windows.Forms.Application.OpenForms.OfType(Of ZALVITIA.frm07OperationManual).ToArray()
                         Dim browser = CType(manual.Controls.Find("WebBrowser1", True)(0), System.Windows.Forms.WebBrowser)
-                        If browser.ReadyState = System.Windows.Forms.WebBrowserReadyState.Complete AndAlso browser.Url IsNot Nothing Then
+                        If (browser.ReadyState = System.Windows.Forms.WebBrowserReadyState.Complete AndAlso browser.Url IsNot Nothing) OrElse ticks > 100 Then
                             loaded = browser.DocumentText
                             Handler(manual, "btnCANCEL_Click")
                         End If
