@@ -72,16 +72,15 @@ Module mod10レジ集計表
         ' no rows here, so their result depends on SYS_REPORT_GYOSU staying at the 0 set above.
         Select Case SYS_REPORT_TITLE
             Case "店舗会計レポート"
-                ' The first three reports receive the user id as their store argument. 店舗会計レポート
-                ' tests it for 0 to choose between summing all stores and copying a single store.
+                ' The reports receive the user id as their store argument. 店舗会計レポート tests it for 0
+                ' to choose between summing all stores and copying a single store.
                 Call 店舗会計レポート(SYS_REPORT_SDATE, SYS_REPORT_EDATE, SYS_REPORT_JOKEN_USERID)
             Case "部門売上レポート"
                 Call 部門売上レポート(SYS_REPORT_SDATE, SYS_REPORT_EDATE, SYS_REPORT_JOKEN_USERID)
             Case "ＯＴＣ商品売上レポート"
                 Call ＯＴＣ商品売上レポート(SYS_REPORT_SDATE, SYS_REPORT_EDATE, SYS_REPORT_JOKEN_USERID)
             Case "時間帯売上レポート"
-                ' The hourly report alone receives the store number.
-                Call 時間帯売上レポート(SYS_REPORT_SDATE, SYS_REPORT_EDATE, SYS_REPORT_JOKEN_TENBAN)
+                Call 時間帯売上レポート(SYS_REPORT_SDATE, SYS_REPORT_EDATE, SYS_REPORT_JOKEN_USERID)
             Case "月間実績集計"
                 Call 月次実績_集計(SYS_REPORT_SDATE, SYS_REPORT_EDATE)
             Case "売上仕入月報"
@@ -151,6 +150,7 @@ Module mod10レジ集計表
             ' The item dimension is fixed at 101 slots because 店舗会計項目設定 has not yet run and the
             ' item count is still unknown. The item list it builds must stay within 101 entries.
             ReDim D_TENPO_DATA_TB(M_TENP_CNT, 100)
+            ReDim D_TENPO_DATA(100)
 
             '店舗会計項目設定
             Call 店舗会計項目設定()
@@ -265,8 +265,6 @@ Module mod10レジ集計表
                 ' amount stays hidden. The leading flag character is dropped from the printed
                 ' label.
                 If Mid(D_TENPO_KAIKEI(K).KOUNAME, 1, 1) = "1" Or D_TENPO_KAIKEI_TB(0, K).TENKING <> 0 Then
-                    ' D_TENPO_DATA is not resized in this routine. It must already hold at least
-                    ' as many entries as there are shown items.
                     D_TENPO_DATA(W_CNT).DATCODE = ""
                     D_TENPO_DATA(W_CNT).DATNAME = Mid(D_TENPO_KAIKEI(K).KOUNAME, 2)
                     ' TENKBAN is numeric and is turned into text for Mid under Option Strict Off.
@@ -552,13 +550,16 @@ Module mod10レジ集計表
                                 '列項目と明細区分レコードの店No一致ならD_BUMON_KAIKEI_TBへ取込
                                 If M_BUMN_TB(K_CNT).D0010 = D_BUMON_TB(D_CNT).BUMON And M_BUMN_TB(K_CNT).HOKEN = D_BUMON_TB(D_CNT).D0010 Then
                                     ' Per-store cells are overwritten, while row 0 and
-                                    ' D_BUMON_URIAGE accumulate. D_BUMON_URIAGE holds all stores
-                                    ' per department and drives the zero-amount filter below.
-                                    D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0010 = D_BUMON_TB(D_CNT).D0010 '0 0端数金額
-                                    D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0020 = D_BUMON_TB(D_CNT).D0020 '1 1数量
-                                    D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0030 = D_BUMON_TB(D_CNT).D0030 '2 2売上@
-                                    D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0040 = D_BUMON_TB(D_CNT).D0040 '3 2売上
-                                    D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0050 = D_BUMON_TB(D_CNT).D0050 '4 粗利額
+                                    ' D_BUMON_URIAGE accumulate; for a single store, row 0 is that
+                                    ' store's own column. D_BUMON_URIAGE holds all stores per
+                                    ' department and drives the zero-amount filter below.
+                                    If T_CNT <> 0 Then
+                                        D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0010 = D_BUMON_TB(D_CNT).D0010 '0 0端数金額
+                                        D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0020 = D_BUMON_TB(D_CNT).D0020 '1 1数量
+                                        D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0030 = D_BUMON_TB(D_CNT).D0030 '2 2売上@
+                                        D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0040 = D_BUMON_TB(D_CNT).D0040 '3 2売上
+                                        D_BUMON_URIAGE_TB(T_CNT, K_CNT).D0050 = D_BUMON_TB(D_CNT).D0050 '4 粗利額
+                                    End If
                                     '全店
                                     D_BUMON_URIAGE_TB(0, K_CNT).D0010 += D_BUMON_TB(D_CNT).D0010
                                     D_BUMON_URIAGE_TB(0, K_CNT).D0020 += D_BUMON_TB(D_CNT).D0020
@@ -1008,6 +1009,7 @@ Module mod10レジ集計表
             '--------------------------------------------------------
             'd_jikantaiテーブルRead
             Call D_JIKANTAI_GOUKEI(strDATE1, strDATE2, intTENPO)
+            ReDim D_JIKANTAI_URIAGE_TOTAL(100)
             '作成ループ
             'm_jikantai店ループ
             ReDim D_JIKANTAI_URIAGE_TB(M_JIKANTAI_CNT, 100)
@@ -1020,19 +1022,21 @@ Module mod10レジ集計表
             Next
 
             If D_JIKANTAI_GETALL(strDATE1, strDATE2, intTENPO) = True Then
-                ' Store matching starts at index 1, so row 0 receives only the sums. Records with
-                ' user id 0 are never placed.
+                ' Row 0 receives only the sums; for a single store it is that store's own column.
+                ' Records with user id 0 are never placed.
                 For D_CNT As Integer = 0 To D_JIKANTAI_CNT - 1
                     'レコードの店NoがM_TENPOに存在すればD_JIKANTAIへ取込
-                    For T_CNT As Integer = 1 To M_TENP_CNT - 1
+                    For T_CNT As Integer = 0 To M_TENP_CNT - 1
                         If D_JIKANTAI_TB(D_CNT).USERID <> 0 Then
                             If M_TENP_TB(T_CNT).D0040 = D_JIKANTAI_TB(D_CNT).USERID Then
                                 For K_CNT As Integer = 0 To M_JIKANTAI_CNT - 1
                                     If M_JIKANTAI(K_CNT) = D_JIKANTAI_TB(D_CNT).JIKAN Then
-                                        D_JIKANTAI_URIAGE_TB(T_CNT, K_CNT).D0010 = D_JIKANTAI_TB(D_CNT).D0010
-                                        D_JIKANTAI_URIAGE_TB(T_CNT, K_CNT).D0020 = D_JIKANTAI_TB(D_CNT).D0020
-                                        D_JIKANTAI_URIAGE_TB(T_CNT, K_CNT).D0030 = D_JIKANTAI_TB(D_CNT).D0030
-                                        D_JIKANTAI_URIAGE_TB(T_CNT, K_CNT).D0040 = D_JIKANTAI_TB(D_CNT).D0040
+                                        If T_CNT <> 0 Then
+                                            D_JIKANTAI_URIAGE_TB(T_CNT, K_CNT).D0010 = D_JIKANTAI_TB(D_CNT).D0010
+                                            D_JIKANTAI_URIAGE_TB(T_CNT, K_CNT).D0020 = D_JIKANTAI_TB(D_CNT).D0020
+                                            D_JIKANTAI_URIAGE_TB(T_CNT, K_CNT).D0030 = D_JIKANTAI_TB(D_CNT).D0030
+                                            D_JIKANTAI_URIAGE_TB(T_CNT, K_CNT).D0040 = D_JIKANTAI_TB(D_CNT).D0040
+                                        End If
                                         D_JIKANTAI_URIAGE_TB(0, K_CNT).D0010 += D_JIKANTAI_TB(D_CNT).D0010
                                         D_JIKANTAI_URIAGE_TB(0, K_CNT).D0020 += D_JIKANTAI_TB(D_CNT).D0020
                                         D_JIKANTAI_URIAGE_TB(0, K_CNT).D0030 += D_JIKANTAI_TB(D_CNT).D0030
@@ -1129,8 +1133,7 @@ Module mod10レジ集計表
                         S = S + 1
                         SYS_REPORT_GYOTB(M, R, S) = D_JIKANTAI_URIAGE_TB(W_CNT, C_CNT).D0030.ToString("#,#")
                         S = S + 1
-                        ' D_JIKANTAI_URIAGE_TOTAL is not cleared in this routine and must start at
-                        ' zero. The 88 and 99 rows are included in the totals.
+                        ' The 88 and 99 rows are included in the totals.
                         D_JIKANTAI_URIAGE_TOTAL(W_CNT).D0010 += D_JIKANTAI_URIAGE_TB(W_CNT, C_CNT).D0010
                         D_JIKANTAI_URIAGE_TOTAL(W_CNT).D0020 += D_JIKANTAI_URIAGE_TB(W_CNT, C_CNT).D0020
                         D_JIKANTAI_URIAGE_TOTAL(W_CNT).D0030 += D_JIKANTAI_URIAGE_TB(W_CNT, C_CNT).D0030

@@ -198,6 +198,7 @@ Partial Module mod70MPOSMST
             MySQL_SQL += "SELECT * FROM M_TENP"
             MySQL_SQL += " WHERE chain =  " & SYS_CHAIN_CODE
             MySQL_SQL += "   %a% chain =  " & SYS_CHAIN_CODE
+            If intTENBAN <> 0 Then MySQL_SQL += "   %a% D0010 =  " & intTENBAN
             MySQL_SQL += " ORDER BY D0010"
 
 
