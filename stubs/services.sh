@@ -219,3 +219,6 @@ if ! lpstat -p PDF >/dev/null 2>&1; then
   lpadmin -d PDF
   say "added the CUPS printer PDF (files land in /var/spool/cups-pdf/ANONYMOUS or ~/PDF)"
 fi
+# Mono's PrinterSettings takes a paper for A4 only at 827x1169 hundredths of an inch; the PPD's 595 pt
+# width truncates to 826 (PaperKind.Custom), so the reports that ask for A4 could not print.
+sed -i 's|^\*PaperDimension A4/A4: "595 842"|*PaperDimension A4/A4: "595.5 842"|' /etc/cups/ppd/PDF.ppd 2>/dev/null || true

@@ -35,10 +35,10 @@ Public Class frm10レジ集計表印刷
             Dim s_YYMM As String
             Dim s_BeforeYM As Date
             ' This relies on CStr of a Date starting with yyyy/MM, so that it matches the text
-            ' built at the end of the loop. The list runs newest month first and stops before the
-            ' minimum date's month.
+            ' built at the end of the loop. The list runs newest month first down to the minimum
+            ' date's month.
             s_YYMM = Mid(CStr(dtpDATE1.MaxDate), 1, 7)
-            Do While s_YYMM <> Mid(CStr(dtpDATE1.MinDate), 1, 7)
+            Do While s_YYMM >= Mid(CStr(dtpDATE1.MinDate), 1, 7)
                 cmbYYMM1.Items.Add(Mid(s_YYMM, 1, 4) & "年" & Mid(s_YYMM, 6, 2) & "月")
                 cmbYYMM2.Items.Add(Mid(s_YYMM, 1, 4) & "年" & Mid(s_YYMM, 6, 2) & "月")
                 s_BeforeYM = DateAdd(DateInterval.Month, -1, CDate(s_YYMM & "/01"))
