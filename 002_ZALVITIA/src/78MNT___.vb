@@ -404,9 +404,8 @@ Public Class frm78MNT_取引
             lblERRMSG.Text = "取引名称が全角１０文字を超えています。"
             Exit Sub
         End If
-        ' Single quotes are doubled the way SQL string literals escape them.
-        M_TORI.D0020 = txtNAME.Text.Replace("'", "''")
-        M_TORI.D0030 = txtRYAKU.Text.Replace("'", "''")
+        M_TORI.D0020 = txtNAME.Text
+        M_TORI.D0030 = txtRYAKU.Text
 
         M_TORI.D0035 = 0
 

@@ -428,8 +428,7 @@ Public Class frm77MNT_値引
             Exit Sub
         End If
 
-        '値引割引名文字列置換 ' を ''
-        M_NEBI.D0030 = txtNAME.Text.Replace("'", "''")  '値引割引名
+        M_NEBI.D0030 = txtNAME.Text  '値引割引名
 
         '値引割引方法チェック
         Select Case cmbHOUHOU.SelectedIndex

@@ -18,10 +18,10 @@ Partial Module mod70MPOSMST
             ' Every query is limited to SYS_CHAIN_CODE, so records of other chains are never read
             ' or changed.
             MySQL_SQL = MySQL_SQL & " WHERE chain =  " & SYS_CHAIN_CODE
-            MySQL_SQL = MySQL_SQL & "   %a% D0010 =  " & intCODE
+            MySQL_SQL = MySQL_SQL & "   %a% D0020 =  " & intCODE
             ' The text key is escaped and quoted, while the numeric code is written without
             ' quotes.
-            MySQL_SQL = MySQL_SQL & "   %a% D0020 = '" & SQL_ESC(strKUBUN) & "'"
+            MySQL_SQL = MySQL_SQL & "   %a% D0010 = '" & SQL_ESC(strKUBUN) & "'"
             ' The query is handed over through the shared MySQL_MODE and MySQL_SQL, and the
             ' results are read from MySQL_REC. ShowDialog is modal, so these lines run only after
             ' the dialog closes.
@@ -37,12 +37,12 @@ Partial Module mod70MPOSMST
                 ' returns False with M_NEBI partly filled.
                 M_NEBI.D0010 = CInt(strWROT(1))
                 M_NEBI.D0020 = CInt(strWROT(2))
-                M_NEBI.D0020 = CInt(strWROT(3))
-                M_NEBI.D0040 = strWROT(5)
-                M_NEBI.D0050 = strWROT(6)
-                M_NEBI.D0060 = CInt(strWROT(7))
-                M_NEBI.D0070 = CInt(strWROT(8))
-                M_NEBI.D0080 = CInt(strWROT(9))
+                M_NEBI.D0030 = strWROT(3)
+                M_NEBI.D0040 = strWROT(4)
+                M_NEBI.D0050 = strWROT(5)
+                M_NEBI.D0060 = CInt(strWROT(6))
+                M_NEBI.D0070 = 0
+                M_NEBI.D0080 = 0
                 M_NEBI_GET = True
             Else
                 M_NEBI_GET = False
@@ -95,6 +95,7 @@ Partial Module mod70MPOSMST
 
         M_NEBI_UPD = False
         Try
+            MySQL_MODE = "update"
             MySQL_SQL = ""
             MySQL_SQL = MySQL_SQL & "UPDATE M_NEBI"
             ' Only D0030 to D0060 change. Chain, D0010 and D0020 identify the row and stay as they
@@ -121,6 +122,7 @@ Partial Module mod70MPOSMST
 
         M_NEBI_DEL = False
         Try
+            MySQL_MODE = "delete"
             MySQL_SQL = ""
             MySQL_SQL = MySQL_SQL & "DELETE FROM M_NEBI"
             ' This deletes the rows that match the chain, D0010 and D0020 taken from the current

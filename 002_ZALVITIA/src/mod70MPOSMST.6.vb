@@ -14,6 +14,9 @@ Partial Module mod70MPOSMST
             MySQL_SQL += ",D0040"
             MySQL_SQL += ",D0050"
             MySQL_SQL += ",D0060"                   '作業者
+            MySQL_SQL += ",D0110"
+            MySQL_SQL += ",D0120"
+            MySQL_SQL += ",D0130"
             MySQL_SQL += ")"
             MySQL_SQL += " VALUES "
             MySQL_SQL += "( " & SYS_CHAIN_CODE
@@ -23,6 +26,9 @@ Partial Module mod70MPOSMST
             MySQL_SQL += ",'" & M_RIYU.D0040 & "'"
             MySQL_SQL += ",'" & M_RIYU.D0050 & "'"
             MySQL_SQL += ",'" & M_RIYU.D0060 & "'"  '作業者
+            MySQL_SQL += ",'" & M_RIYU.D0110 & "'"
+            MySQL_SQL += ", " & M_RIYU.D0120
+            MySQL_SQL += ",'" & M_RIYU.D0130 & "'"
             MySQL_SQL += ")"
             frm09OnRegiDB.ShowDialog() 'データベース登録画面
             If MySQL_REC(0) = MySQL_OK Then
@@ -63,6 +69,7 @@ Partial Module mod70MPOSMST
     Public Function M_RIYU_UP2() As Boolean
         M_RIYU_UP2 = False
         Try
+            MySQL_MODE = "update"
             MySQL_SQL = ""
             MySQL_SQL += "UPDATE M_RIYU"
             MySQL_SQL += "   SET D0070 = '" & M_RIYU.D0070 & "'"

@@ -142,6 +142,7 @@ Partial Module mod70MPOSMST
         Public Function M_SIRE_DEL() As Boolean
             M_SIRE_DEL = False
             Try
+                MySQL_MODE = "delete"
                 MySQL_SQL = ""
                 MySQL_SQL += "DELETE FROM M_SIRE"
                 MySQL_SQL += " WHERE chain = " & SYS_CHAIN_CODE
@@ -265,7 +266,7 @@ Partial Module mod70MPOSMST
     Public Function M_TENP_UPD() As Boolean
         Dim blnFLG As Boolean = False
         Try
-            MySQL_MODE = "select"
+            MySQL_MODE = "update"
             MySQL_SQL = ""
             MySQL_SQL += "UPDATE M_TENP"
             MySQL_SQL += "   SET D0020 = '" & Replace(M_TENP.D0020, "'", "''") & "'"
@@ -290,7 +291,8 @@ Partial Module mod70MPOSMST
     Public Function M_TENP_DEL() As Boolean
         Dim blnFLG As Boolean = False
         Try
-            Dim strSQL As String = "DELETE FROM M_TENP WHERE D0010 = " & M_TENP.D0010
+            Dim strSQL As String = "DELETE FROM M_TENP WHERE chain = " & SYS_CHAIN_CODE & " %a% D0010 = " & M_TENP.D0010
+            MySQL_MODE = "delete"
             MySQL_SQL = strSQL
 
             frm09OnRegiDB.ShowDialog()

@@ -383,6 +383,7 @@ Partial Module mod70MPOSMST
         M_TORI_UP2 = False
         Try
 
+            MySQL_MODE = "update"
             MySQL_SQL = ""
             MySQL_SQL = MySQL_SQL & "UPDATE M_TORI"
             MySQL_SQL = MySQL_SQL & "   SET D0110 = '" & M_SQLTEXT(M_TORI.D0110) & "'"
