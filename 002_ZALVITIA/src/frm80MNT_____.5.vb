@@ -291,9 +291,8 @@ Partial Public Class frm80MNT_仕訳基本
                 ' later fails.
                 M_SYSF_TB(SYS_IMP_SYSFKEY).PARA1 = OPD.FileName
 
-                ' The file is read with the system ANSI code page, while the export writes
-                ' shift_jis. Japanese text round-trips only where the two are the same.
-                Dim sr As New StreamReader(OPD.FileName, System.Text.Encoding.Default)
+                ' The file is read as shift_jis, the encoding the export writes.
+                Dim sr As New StreamReader(OPD.FileName, System.Text.Encoding.GetEncoding("shift_jis"))
 
                 ' Skips the header row written by the export.
                 sr.ReadLine()
