@@ -6,7 +6,7 @@
 # Without a DISPLAY the programs run under xvfb-run. Run as root (services.sh edits /etc/hosts).
 set -euo pipefail
 ROOT="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
-export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit LANG=ja_JP.UTF-8   # the code formats and parses dates as on Japanese Windows
+export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit LANG=ja_JP.UTF-8 DOTNET_CLI_UI_LANGUAGE=en   # the code formats and parses dates as on Japanese Windows
 bash "$ROOT/stubs/services.sh"
 dotnet build "$ROOT/ZALVITIA.sln" -nologo -v q -clp:NoSummary
 
