@@ -25,7 +25,7 @@ layout() {
   ln -sfn ZALVITIA/DBM "$d/C:\\ZALVITIA\\DBM"
 }
 
-gui() { if [ -n "${DISPLAY:-}" ]; then "$@"; else xvfb-run -a -s "-screen 0 1366x768x24" "$@"; fi; }
+gui() { if [ -n "${DISPLAY:-}" ]; then "$@"; else xvfb-run -a -s "-screen 0 1920x1080x24" "$@"; fi; }
 
 case "${1:-zalvitia}" in
   zalvitia)
