@@ -138,6 +138,8 @@ Public Class frm45日報
         If W_USER > 10000 And W_USER < 20000 Then
             W_USER = W_USER - 10000
         End If
+        ' frm48日報_カレンダ marks the days of this user id.
+        SYS_USERID = W_USER
         ' Asks for the latest D0010 of this chain and user; that date becomes the starting
         ' business day.
         W_MySQL = "SELECT MAX(D0010) FROM D_NIPO" &
@@ -156,7 +158,7 @@ Public Class frm45日報
         ' The status is in the last record, MySQL_REC(MySQL_CNT - 1); data records are 1 to
         ' MySQL_CNT - 2, each with fields split by "<>".
         If MySQL_REC(MySQL_CNT - 1) = MySQL_OK Then
-            SYS_CALEN_DATE = Split(MySQL_REC(1), "<>")(0)
+            If MySQL_CNT > 2 Then SYS_CALEN_DATE = Split(MySQL_REC(1), "<>")(0)
             ' A blank first field leaves lblDATE empty, which btnHENKOU_Click then reports as no
             ' data.
             If SYS_CALEN_DATE = "" Then

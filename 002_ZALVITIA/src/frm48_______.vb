@@ -62,7 +62,7 @@ Partial Public Class frm48日報_カレンダ
         Dim intDay As Integer
         Dim datFROM As DateTime
         Dim datTO As DateTime
-        Dim int_USRE_ID As Integer = 58
+        Dim int_USRE_ID As Integer = SYS_USERID
 
         lblERRMSG.Text = ""
         lblNENGETSU.Text = datDATE.ToString("yyyy年MM月")

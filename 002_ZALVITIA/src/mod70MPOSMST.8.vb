@@ -144,7 +144,7 @@ Partial Module mod70MPOSMST
                     D_NIPO_TB(intD_NIPO_CNT).D0015 = CInt(strARY(1))
                     D_NIPO_TB(intD_NIPO_CNT).D0020 = CInt(strARY(2))
                     D_NIPO_TB(intD_NIPO_CNT).D0090 = CInt(strARY(3))
-                    If strARY(5) = "" Then
+                    If strARY(4) = "" Then
                         D_NIPO_TB(intD_NIPO_CNT).D0095 = 0
                     Else
                         D_NIPO_TB(intD_NIPO_CNT).D0095 = CInt(strARY(4))
@@ -159,13 +159,13 @@ Partial Module mod70MPOSMST
                     D_NIPO_TB(intD_NIPO_CNT).D0135 = strARY(12)
                     D_NIPO_TB(intD_NIPO_CNT).D0150 = strARY(13)
                     D_NIPO_TB(intD_NIPO_CNT).D0180 = strARY(14)
-                    If strARY(16) = "" Then
+                    If strARY(15) = "" Then
                         D_NIPO_TB(intD_NIPO_CNT).D0185 = 0
                     Else
                         D_NIPO_TB(intD_NIPO_CNT).D0185 = CInt(strARY(15))
                     End If
                     D_NIPO_TB(intD_NIPO_CNT).D0190 = strARY(16)
-                    If strARY(18) = "" Then
+                    If strARY(17) = "" Then
                         D_NIPO_TB(intD_NIPO_CNT).D0195 = 0
                     Else
                         D_NIPO_TB(intD_NIPO_CNT).D0195 = CInt(strARY(17))
@@ -211,7 +211,7 @@ Partial Module mod70MPOSMST
                     D_NIPO_TB(intD_NIPO_CNT).D0015 = CInt(strARY(1))
                     D_NIPO_TB(intD_NIPO_CNT).D0020 = CInt(strARY(2))
                     D_NIPO_TB(intD_NIPO_CNT).D0090 = CInt(strARY(3))
-                    If strARY(5) = "" Then
+                    If strARY(4) = "" Then
                         D_NIPO_TB(intD_NIPO_CNT).D0095 = 0
                     Else
                         D_NIPO_TB(intD_NIPO_CNT).D0095 = CInt(strARY(4))
@@ -226,13 +226,13 @@ Partial Module mod70MPOSMST
                     D_NIPO_TB(intD_NIPO_CNT).D0135 = strARY(12)
                     D_NIPO_TB(intD_NIPO_CNT).D0150 = strARY(13)
                     D_NIPO_TB(intD_NIPO_CNT).D0180 = strARY(14)
-                    If strARY(16) = "" Then
+                    If strARY(15) = "" Then
                         D_NIPO_TB(intD_NIPO_CNT).D0185 = 0
                     Else
                         D_NIPO_TB(intD_NIPO_CNT).D0185 = CInt(strARY(15))
                     End If
                     D_NIPO_TB(intD_NIPO_CNT).D0190 = strARY(16)
-                    If strARY(18) = "" Then
+                    If strARY(17) = "" Then
                         D_NIPO_TB(intD_NIPO_CNT).D0195 = 0
                     Else
                         D_NIPO_TB(intD_NIPO_CNT).D0195 = CInt(strARY(17))
@@ -278,7 +278,7 @@ Partial Module mod70MPOSMST
                     D_NIPO_TB(intD_NIPO_CNT).D0015 = CInt(strARY(1))
                     D_NIPO_TB(intD_NIPO_CNT).D0020 = CInt(strARY(2))
                     D_NIPO_TB(intD_NIPO_CNT).D0090 = CInt(strARY(3))
-                    If strARY(5) = "" Then
+                    If strARY(4) = "" Then
                         D_NIPO_TB(intD_NIPO_CNT).D0095 = 0
                     Else
                         D_NIPO_TB(intD_NIPO_CNT).D0095 = CInt(strARY(4))
@@ -293,13 +293,13 @@ Partial Module mod70MPOSMST
                     D_NIPO_TB(intD_NIPO_CNT).D0135 = strARY(12)
                     D_NIPO_TB(intD_NIPO_CNT).D0150 = strARY(13)
                     D_NIPO_TB(intD_NIPO_CNT).D0180 = strARY(14)
-                    If strARY(16) = "" Then
+                    If strARY(15) = "" Then
                         D_NIPO_TB(intD_NIPO_CNT).D0185 = 0
                     Else
                         D_NIPO_TB(intD_NIPO_CNT).D0185 = CInt(strARY(15))
                     End If
                     D_NIPO_TB(intD_NIPO_CNT).D0190 = strARY(16)
-                    If strARY(18) = "" Then
+                    If strARY(17) = "" Then
                         D_NIPO_TB(intD_NIPO_CNT).D0195 = 0
                     Else
                         D_NIPO_TB(intD_NIPO_CNT).D0195 = CInt(strARY(17))
