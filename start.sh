@@ -22,6 +22,7 @@ layout() {
   ln -sfn ZALVITIA/Bin/ZALVITIA.ini "$d/C:\\ZALVITIA\\Bin\\ZALVITIA.ini"
   ln -sfn ZALVITIA/Bin "$d/C:\\ZALVITIA\\Bin"
   ln -sfn ZALVITIA/DBM "$d/C:\\ZALVITIA\\DBM"
+  ln -sfn . "$d/C:\\"   # a drive root such as C:\ (Directory.Exists of frm47)
 }
 
 gui() { if [ -n "${DISPLAY:-}" ]; then "$@"; else xvfb-run -a -s "-screen 0 1366x768x24" "$@"; fi; }

@@ -146,4 +146,76 @@ Public Class Issue6NippoShiwakeTests
         frm.Dispose()
     End Sub
 
+    ''' <summary>frm47 with its Load run, store 2 and December 2025 chosen, writing to C:\wt6_shiwake.csv; runs 作成 and returns the file's lines.</summary>
+    Private Shared Function Shiwake(format As String) As String()
+        ZALVITIA.mod74DBマスタ定義.M_SYSF_TB(113).PARA1 = format
+        ZALVITIA.mod74DBマスタ定義.M_SYSF_TB(116).PARA2 = "1234"
+        Dim frm As New ZALVITIA.frm47日報_仕訳
+        Invoke(frm, "frm47日報_仕訳_Load", frm, EventArgs.Empty)
+        frm.cmbTENPO.SelectedIndex = 2
+        frm.txtDATE1.Value = New Date(2025, 12, 1)
+        frm.txtDATE2.Value = New Date(2025, 12, 31)
+        frm.txtSAVE_PATH.Text = "C:\wt6_shiwake.csv"
+        WhenShown(Of ZALVITIA.frm91確認)(Sub(f) f.Close())
+        Invoke(frm, "btnSAKUSEI_Click", frm, EventArgs.Empty)
+        Assert.Equal("", frm.lblERRMSG.Text)
+        frm.Dispose()
+        Return File.ReadAllLines("C:\wt6_shiwake.csv", Text.Encoding.GetEncoding("shift_jis"))
+    End Function
+
+    ''' <summary>The journal of store 2 in December 2025 (one sale, one return), one file per accounting format, line by line (MF's time stamps as "T", TKC's tabs as "|").</summary>
+    <Theory>
+    <InlineData("弥生会計")>
+    <InlineData("マネーフォワード")>
+    <InlineData("ＪＤＬ出納帳")>
+    <InlineData("ＴＫＣ　ＦＸ４")>
+    <InlineData("会計フリー")>
+    Public Sub JournalFileOfEachFormat(format As String)
+        Dim expected As New Dictionary(Of String, String()) From {
+            {"弥生会計", {"""2000"",0,"""",""2025/12/14"",""現金"","""","""",""課税売上込10%"",700,70,""売上高"",""OTC"","""",""課税売上込10%"",700,70,""OTC売上"","""","""",0,"""","""",""0"",""0"",""no""",
+                """2000"",0,"""",""2025/12/14"",""売上高"",""雑貨"","""",""課税売上込10%"",100,10,""現金"","""","""",""課税売上込10%"",100,10,""返品"","""","""",0,"""","""",""0"",""0"",""no"""}},
+            {"マネーフォワード", {"取引No,取引日,借方勘定科目,借方補助科目,借方税区分,借方部門,借方金額(円),借方税額,貸方勘定科目,貸方補助科目,貸方税区分,貸方部門,貸方金額(円),貸方税額,摘要,仕訳メモ,タグ,MF仕訳タイプ,決算整理仕訳,作成日時,作成者,最終更新日時,最終更新者",
+                "1,2025/12/14,現金,,課税売上 10%,,770,0,売上高,OTC,課税売上 10%,,770,0,OTC売上,,,,,T,,T,",
+                "2,2025/12/14,売上高,雑貨,課税売上 10%,,100,10,現金,,課税売上 10%,,100,10,返品,,,,,T,,T,"}},
+            {"ＪＤＬ出納帳", {"//識別フラグ,伝番,日付,借方科目,借方科目名称,借方科目正式名称,借方補助,借方補助名称,借方課区,借方税区,借方税入力方法,借方金額,借方消費税,貸方科目,貸方科目名称,貸方科目正式名称,貸方補助,貸方補助名称,貸方課区,貸方税区,貸方税入力方法,貸方金額,貸方消費税,摘要,借方取引科目,貸方取引科目,借方部門コード,借方部門名称,貸方部門コード,貸方部門名称",
+                "1100,,2025/12/14,,現金,,,,,,,700,70,500,売上高,,,OTC,,,,700,70,OTC売上,,,,,,",
+                "1100,,2025/12/14,500,売上高,,,雑貨,,,,100,10,,現金,,,,,,,100,10,返品,,,,,,"}},
+            {"ＴＫＣ　ＦＸ４", {"関与先コード|データ作成システム区分|レコード番号|取引年月日|伝票番号|証憑書番号|課税区分|事業区分|借方科目コード|借方補助コード|貸方科目コード|貸方補助コード|小切手番号|FILLER|取引金額|内消費税等|税額入力区分|消費税率|取引先コード|取引先名|仕入入力パターン|仕入開始日|仕入終了日|元帳摘要|FILLER|資金大分類|資金小分類|部門コード|部門数|部門金額入力区分|FILLER|自動仕訳番号|支払予定日|回収予定日|FILLER|FILLER|FILLER|FILLER|FILLER|FILLER|FILLER|FILLER|FILLER|FILLER|FILLER|軽減対象取引区分",
+                "1234|999|1|20251214|0||1|0|||500||||770|70|0|1000|||0|0|0|OTC売上||0|0||0|0|0|0|0|0||||||||||||0",
+                "1234|999|1|20251214|0||1|0|500||||||-110|-10|0|1000|||0|0|0|返品||0|0||0|0|0|0|0|0||||||||||||0"}},
+            {"会計フリー", {"日付, 伝票番号, 決算整理仕訳, 借方勘定科目, 借方科目コード, 借方補助科目, 借方取引先, 借方取引先コード, 借方部門, 借方品目, 借方メモタグ, 借方セグメント1, 借方セグメント2, 借方セグメント3, 借方金額, 借方税区分, 借方税額, 貸方勘定科目, 貸方科目コード, 貸方補助科目, 貸方取引先, 貸方取引先コード, 貸方部門, 貸方品目, 貸方メモタグ, 貸方セグメント1, 貸方セグメント2, 貸方セグメント3, 貸方金額, 貸方税区分, 貸方税額, 摘要",
+                "2025/12/14,20251214,,現金,,,,,,,,,,,700,課対売辺10%,70,売上高,500,OTC,,,,,,,,,700,課対売辺10%,70,OTC売上",
+                "2025/12/14,20251214,,現金,,,,,,,,,,,-100,課対売辺10%,-10,売上高,500,雑貨,,,,,,,,,-100,課対売辺10%,-10,返品"}}
+        }
+        Dim actual = Shiwake(format).Select(Function(l) Text.RegularExpressions.Regex.Replace(l, "\d{4}/\d{2}/\d{2} \d{2}:\d{2}:\d{2}", "T").Replace(vbTab, "|")).ToArray()
+        Assert.Equal(expected(format), actual)
+
+        ' The format and the file are remembered in the INI file and the end date in M_SYSF 115.
+        Dim ini = File.ReadAllLines("C:\ZALVITIA\Bin\ZALVITIA.ini", Text.Encoding.GetEncoding("shift_jis"))
+        Assert.Equal({"021:" & format, "022:C:\wt6_shiwake.csv"}, {ini(20), ini(21)})
+        Assert.Equal("20251231", Scalar("zalvitia_regi", "SELECT D0070 FROM m_sysf WHERE chain = @p0 AND D0010 = 115", Chain))
+    End Sub
+
+    <Fact>
+    Public Sub JournalChecksAnswerWithTheirMessages()
+        Dim frm As New ZALVITIA.frm47日報_仕訳
+        Invoke(frm, "frm47日報_仕訳_Load", frm, EventArgs.Empty)
+        ZALVITIA.mod74DBマスタ定義.M_SYSF_TB(113).PARA1 = "ＴＫＣ　ＦＸ４"
+        ZALVITIA.mod74DBマスタ定義.M_SYSF_TB(116).PARA2 = ""
+        Invoke(frm, "btnSAKUSEI_Click", frm, EventArgs.Empty)
+        Assert.Equal("関与先コードが未設定です。", frm.lblERRMSG.Text)
+
+        ZALVITIA.mod74DBマスタ定義.M_SYSF_TB(113).PARA1 = "弥生会計"
+        frm.txtDATE1.Value = New Date(2025, 10, 1)
+        frm.txtDATE2.Value = New Date(2025, 10, 31)
+        Invoke(frm, "btnSAKUSEI_Click", frm, EventArgs.Empty)
+        Assert.Equal("該当する仕訳データがありません。", frm.lblERRMSG.Text)
+
+        frm.txtDATE2.Value = New Date(2025, 12, 31)
+        frm.txtSAVE_PATH.Text = "/tmp/仕訳データ.csv"
+        Invoke(frm, "btnSAKUSEI_Click", frm, EventArgs.Empty)
+        Assert.Equal("出力ファイルを指定が不正です。", frm.lblERRMSG.Text)
+        frm.Dispose()
+    End Sub
+
 End Class
