@@ -45,10 +45,10 @@ Public Class Issue6NippoShiwakeTests
     End Function
 
     ''' <summary>Runs act on the first shown form of type T, from a timer that ticks inside the modal loop that shows it.</summary>
-    Private Shared Sub WhenShown(Of T As Windows.Forms.Form)(act As Action(Of T))
+    Private Shared Sub WhenShown(Of T As Windows.Forms.Form)(act As Action(Of T), Optional pick As Func(Of T, Boolean) = Nothing)
         Dim tm As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler tm.Tick, Sub()
-                                Dim found As T = Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                Dim found As T = Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso (pick Is Nothing OrElse pick(f)))
                                 If found Is Nothing Then Return
                                 tm.Stop()
                                 tm.Dispose()
@@ -134,6 +134,36 @@ Public Class Issue6NippoShiwakeTests
             End Sub)
         Invoke(frm, "btnHENKOU_Click", frm, EventArgs.Empty)
         Assert.Equal({"20251214"}, marked.ToArray())
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub MonthlyReportPrintsOnThePdfPrinter()
+        Dim frm = OpenNippo(0)
+        frm.radTSUKIKEI.Checked = True
+        Dim title As String = ""
+        Dim started = Now.AddSeconds(-1)
+        WhenShown(Of ZALVITIA.frm59帳票印刷)(
+            Sub(prn)
+                title = prn.lblTITLE.Text
+                ' The print dialog of btnPRINT_Click is answered with its OK button.
+                WhenShown(Of Windows.Forms.Form)(Sub(dlg) dlg.AcceptButton.PerformClick(), Function(f) f.GetType().Namespace <> "ZALVITIA")
+                Invoke(prn, "btnPRINT_Click", prn, EventArgs.Empty)
+            End Sub)
+        Invoke(frm, "btnPRINT_Click", frm, EventArgs.Empty)
+        Assert.Equal("月次報告書", title)
+        ' cups-pdf writes root's jobs to /root/PDF (others to its ANONYMOUS spool).
+        Dim pdf As String = Nothing
+        For waited As Integer = 1 To 30
+            pdf = {"/root/PDF", "/var/spool/cups-pdf/ANONYMOUS"}.Where(Function(d) Directory.Exists(d)).SelectMany(Function(d) Directory.GetFiles(d, "*.pdf")).FirstOrDefault(Function(f) File.GetLastWriteTime(f) >= started)
+            If pdf IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(1000)
+        Next
+        Threading.Thread.Sleep(1000)
+        Dim text = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()
+        Assert.Contains("月次報告書", text)
+        Assert.Contains("集計年月：2025年12月", text)
+        Assert.Contains("OTC医薬品", text)
         frm.Dispose()
     End Sub
 
