@@ -110,4 +110,20 @@ Public Class StartTests
         Assert.Equal("OK", SYS_TANTOU_KEKKA)
     End Sub
 
+    <Fact>
+    Public Sub RelayAnswersAreReadAsHeaderRowsAndStatus()
+        UseChain(3)
+        ' Header and status line only: no store, and an unknown chain is not found.
+        Assert.Equal(0, M_TENP_CNT)
+        Assert.False(M_CHAIN_GET(99999))
+        ' A write answers ＳＱＬ実行完了; the same key again fails and is not taken for done.
+        M_TENP.D0010 = 1 : M_TENP.D0020 = "本店" : M_TENP.D0030 = "" : M_TENP.D0040 = 3001 : M_TENP.D0050 = ""
+        Assert.True(M_TENP_INS())
+        Assert.False(M_TENP_INS())
+        Assert.StartsWith("ERROR", MySQL_REC(0))
+        M_TENP_GETALL()
+        Assert.Equal(1, M_TENP_CNT)
+        Assert.Equal("本店", M_TENP_TB(0).D0020)
+    End Sub
+
 End Class
