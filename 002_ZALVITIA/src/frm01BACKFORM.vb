@@ -88,6 +88,9 @@ Public Class frm01BACKFORM
             Case "frm82MNT_色割付"
                 Dim frm As New frm82MNT_色割付
                 frm.ShowDialog()                      'SWG
+            Case "frm86IMPORT"
+                Dim frm As New frm86IMPORT
+                frm.ShowDialog()
             Case "frm84MNT_店舗"
                 Dim frm As New frm84MNT_店舗
                 frm.ShowDialog()

@@ -149,6 +149,7 @@ Public Class frm71MNT_担当
         txtCODE.ReadOnly = False
         btnHYOJI.Visible = True
         btnPRINT.Visible = True
+        btnBCLIST.Visible = True
         txtCODE.Text = ""
         txtCODE.Focus()
 

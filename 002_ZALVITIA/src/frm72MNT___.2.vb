@@ -169,6 +169,7 @@ Public Class frm72MNT_部門
         btnHYOJI.Visible = True
         btnCLOSE.Visible = True
         btnPRINT.Visible = True
+        btnSYUKEI.Visible = True
 
         txtCODE.Text = ""
         txtCODE.Focus()

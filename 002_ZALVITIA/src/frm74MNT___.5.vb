@@ -51,35 +51,35 @@ Partial Public Class frm74MNT_商品
                 ret = M_ITEM_GETALL(" ORDER BY D0010")
 
                 If ret = True Then
-                    For I = 0 To M_ITEM_CNT - 1
+                    For I = 0 To W_ITEM_CNT - 1
                         BUF = ""
                         ' Values are written without quoting, so a comma inside a name shifts
                         ' later columns on import.
-                        BUF = BUF & M_ITEM_TB(I).D0010 & ","          '1
-                        BUF = BUF & M_ITEM_TB(I).D0020 & ","       '2
-                        BUF = BUF & M_ITEM_TB(I).D0030 & ","       '3
-                        BUF = BUF & M_ITEM_TB(I).D0040 & ","       '4
-                        BUF = BUF & M_ITEM_TB(I).D0050 & ","       '5
-                        BUF = BUF & M_ITEM_TB(I).D0060 & ","       '6
-                        BUF = BUF & M_ITEM_TB(I).D0070 & ","      '7
-                        BUF = BUF & M_ITEM_TB(I).D0075 & ","       '8
-                        BUF = BUF & M_ITEM_TB(I).D0076 & ","        '9
-                        BUF = BUF & M_ITEM_TB(I).D0078 & ","       '10
+                        BUF = BUF & W_ITEM_TB(I).D0010 & ","          '1
+                        BUF = BUF & W_ITEM_TB(I).D0020 & ","       '2
+                        BUF = BUF & W_ITEM_TB(I).D0030 & ","       '3
+                        BUF = BUF & W_ITEM_TB(I).D0040 & ","       '4
+                        BUF = BUF & W_ITEM_TB(I).D0050 & ","       '5
+                        BUF = BUF & W_ITEM_TB(I).D0060 & ","       '6
+                        BUF = BUF & W_ITEM_TB(I).D0070 & ","      '7
+                        BUF = BUF & W_ITEM_TB(I).D0075 & ","       '8
+                        BUF = BUF & W_ITEM_TB(I).D0076 & ","        '9
+                        BUF = BUF & W_ITEM_TB(I).D0078 & ","       '10
                         ' Only the first four characters of D0090 are exported. The import fills
                         ' the rest with zeros.
-                        BUF = BUF & Mid(M_ITEM_TB(I).D0090, 1, 1) & ","       '11
-                        BUF = BUF & Mid(M_ITEM_TB(I).D0090, 2, 1) & ","       '12
-                        BUF = BUF & Mid(M_ITEM_TB(I).D0090, 3, 1) & ","       '21
-                        BUF = BUF & Mid(M_ITEM_TB(I).D0090, 4, 1) & ","       '19
-                        BUF = BUF & M_ITEM_TB(I).D0150 & ","    '37
-                        BUF = BUF & M_ITEM_TB(I).D0160 & ","    '31
-                        BUF = BUF & M_ITEM_TB(I).D0170 & ","
-                        BUF = BUF & M_ITEM_TB(I).D0180 & ","    '35
-                        BUF = BUF & M_ITEM_TB(I).D0190 & ","    '32
-                        BUF = BUF & M_ITEM_TB(I).D0210 & ","    '33
-                        BUF = BUF & M_ITEM_TB(I).D0220 & ","    '34
-                        BUF = BUF & M_ITEM_TB(I).D0230 & ","    '36
-                        BUF = BUF & M_ITEM_TB(I).D0240 & ","
+                        BUF = BUF & Mid(W_ITEM_TB(I).D0090, 1, 1) & ","       '11
+                        BUF = BUF & Mid(W_ITEM_TB(I).D0090, 2, 1) & ","       '12
+                        BUF = BUF & Mid(W_ITEM_TB(I).D0090, 3, 1) & ","       '21
+                        BUF = BUF & Mid(W_ITEM_TB(I).D0090, 4, 1) & ","       '19
+                        BUF = BUF & W_ITEM_TB(I).D0150 & ","    '37
+                        BUF = BUF & W_ITEM_TB(I).D0160 & ","    '31
+                        BUF = BUF & W_ITEM_TB(I).D0170 & ","
+                        BUF = BUF & W_ITEM_TB(I).D0180 & ","    '35
+                        BUF = BUF & W_ITEM_TB(I).D0190 & ","    '32
+                        BUF = BUF & W_ITEM_TB(I).D0210 & ","    '33
+                        BUF = BUF & W_ITEM_TB(I).D0220 & ","    '34
+                        BUF = BUF & W_ITEM_TB(I).D0230 & ","    '36
+                        BUF = BUF & W_ITEM_TB(I).D0240 & ","
                         sw.WriteLine(BUF)
                     Next
                 End If
@@ -115,7 +115,12 @@ Partial Public Class frm74MNT_商品
                     Dim frmBACK2 As New frm01BACKFORM
                     frmBACK2.ShowDialog()
                     If frm92KAKUNIN_STS = "YES" Then
-
+                        If M_ITEM_GETALL("") = True Then
+                            For I As Integer = 0 To W_ITEM_CNT - 1
+                                M_ITEM.D0010 = W_ITEM_TB(I).D0010
+                                M_ITEM_DEL()
+                            Next
+                        End If
                     End If
                 End If
                 pnlJIKKOU.Width = 270
@@ -215,6 +220,7 @@ Partial Public Class frm74MNT_商品
                     End If
                 End While
                 sr.Close()
+                M_MSTUPD_UPD("upditem")
                 pnlJIKKOU.Visible = False
                 frm91KAKUNIN_MSG1 = "M_ITEM.csv をインポートしました。"
                 frm91KAKUNIN_MSG2 = ""

@@ -222,6 +222,7 @@ Partial Module mod70MPOSMST
 
         Try
 
+            MySQL_MODE = "delete"
             MySQL_SQL = ""
             MySQL_SQL = MySQL_SQL & "DELETE FROM M_ITEM"
             MySQL_SQL = MySQL_SQL & " WHERE chain =  " & SYS_CHAIN_CODE

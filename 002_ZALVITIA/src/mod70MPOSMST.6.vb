@@ -165,6 +165,7 @@ Partial Module mod70MPOSMST
                 M_TANT.D0050 = RECDATA(6)
                 M_TANT.D0060 = RECDATA(7)
                 M_TANT.D0070 = RECDATA(8)
+                M_TANT.D0080 = RECDATA(9)
                 M_TANT_GET = True
             End If
         Catch ex As Exception
