@@ -585,6 +585,7 @@ Public Class frm72MNT_分類
             Me.lvwCHUBUN.Items(SEL_CHUBUN).SubItems(2).Text = txtCHUNAME.Text
             Me.lvwCHUBUN.Items(SEL_CHUBUN).BackColor = Color.White
         End If
+        Call M_MSTUPD_UPD("updbrui")
 
         btnCHUADD.Visible = True
         pnlCHUUPD.Visible = False
@@ -607,6 +608,7 @@ Public Class frm72MNT_分類
             ' No key is set here; the row removed is the one M_BRU2 holds from the last click or
             ' save.
             If M_BRU2_DEL() Then
+                Call M_MSTUPD_UPD("updbrui")
                 lvwCHUBUN.Items.RemoveAt(SEL_CHUBUN)
 
                 btnCHUADD.Visible = True
@@ -748,6 +750,7 @@ Public Class frm72MNT_分類
             Me.lvwSAIBUN.Items(SEL_SAIBUN).SubItems(2).Text = txtSAINAME.Text
             Me.lvwSAIBUN.Items(SEL_SAIBUN).BackColor = Color.White
         End If
+        Call M_MSTUPD_UPD("updbrui")
 
         btnSAIADD.Visible = True
         pnlSAIUPD.Visible = False
@@ -769,6 +772,7 @@ Public Class frm72MNT_分類
             ' As with the middle delete, the record removed is whatever M_BRU3 holds from the last
             ' click or save.
             If M_BRU3_DEL() Then
+                Call M_MSTUPD_UPD("updbrui")
                 lvwSAIBUN.Items.RemoveAt(SEL_SAIBUN)
 
                 btnSAIADD.Visible = True

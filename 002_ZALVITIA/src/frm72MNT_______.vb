@@ -285,6 +285,8 @@ Public Class frm72MNT_部門集計区分
 
         End If
 
+        Call M_MSTUPD_UPD("updbumn")
+
         'データ取得
         If M_BSKB_GETALL() Then
             '一覧データ表示
@@ -317,6 +319,7 @@ Public Class frm72MNT_部門集計区分
 
             '部門集計区分マスタ削除
             If M_BSKB_DEL() Then
+                Call M_MSTUPD_UPD("updbumn")
                 'データ取得
                 If M_BSKB_GETALL() Then
                     '一覧データ表示
