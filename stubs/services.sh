@@ -30,7 +30,7 @@ RELAY_PID=/tmp/zalvitia-relay.pid
 MAIL_PID=/tmp/zalvitia-mail.pid
 HOSTS="www.dbrelay-host.example www.update.example www.update-vendor.example pos-docs.example smtp.lolipop.jp"
 DATABASES="zalvitia_vendor zalvitia_regi"
-PACKAGES="mono-complete xvfb xauth zip php-cli php-mysql mariadb-server fonts-ipafont cups printer-driver-cups-pdf ca-certificates ca-certificates-mono openssl python3 curl"
+PACKAGES="mono-complete xvfb xauth zip php-cli php-mysql mariadb-server fonts-ipafont cups printer-driver-cups-pdf ca-certificates ca-certificates-mono openssl python3 curl locales poppler-utils"
 
 RESET=0
 STOP=0
@@ -91,6 +91,14 @@ if [ -n "$missing" ]; then
   export DEBIAN_FRONTEND=noninteractive
   apt-get -o DPkg::Lock::Timeout=600 update
   apt-get -o DPkg::Lock::Timeout=600 install -y --no-install-recommends $missing
+fi
+
+# ---------------------------------------------------------------- the Japanese locale (start.sh runs with LANG=ja_JP.UTF-8)
+if ! locale -a 2>/dev/null | grep -qi '^ja_JP.utf8$'; then
+  sed -i 's/^# *ja_JP.UTF-8 UTF-8/ja_JP.UTF-8 UTF-8/' /etc/locale.gen
+  grep -q '^ja_JP.UTF-8 UTF-8' /etc/locale.gen || echo 'ja_JP.UTF-8 UTF-8' >> /etc/locale.gen
+  locale-gen >/dev/null
+  say "generated the locale ja_JP.UTF-8"
 fi
 
 # ---------------------------------------------------------------- /etc/hosts

@@ -509,7 +509,7 @@ Public Class Issue7MasterSettingsTests
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "issue7_import.csv")
         IO.File.WriteAllLines(file, {"ＪＡＮコード,商品名",
                                      "4901234567894,新名,,ｼﾝ,150,90,10,1,0,0,0,0,0,0,,,,,,,,,0,",
-                                     "4987654321094,ハブラシ,,ﾊﾌﾞﾗｼ,200,100,11,0,0,0,0,0,0,0,,,,,,,,,0,"}, Text.Encoding.Default)
+                                     "4987654321094,ハブラシ,,ﾊﾌﾞﾗｼ,200,100,11,0,0,0,0,0,0,0,,,,,,,,,0,"}, Text.Encoding.GetEncoding("shift_jis"))
         Dim f = OpenItems()
         Dim item = Function(code As String) Regi("SELECT D0020 FROM m_item WHERE chain = @p0 AND D0010 = @p1", Chain, code)
 

@@ -130,9 +130,8 @@ Partial Public Class frm74MNT_商品
                 pnlJIKKOU.Visible = True
                 ' Lets the panel paint before the blocking read loop starts.
                 Application.DoEvents()
-                ' Reads with the system ANSI code page, while the export writes shift_jis
-                ' explicitly. The two match only where the system code page is Shift-JIS.
-                Dim sr As New System.IO.StreamReader(SYS_IMP_FILE, Encoding.Default)
+                ' Read as shift_jis, the encoding the export writes.
+                Dim sr As New System.IO.StreamReader(SYS_IMP_FILE, Encoding.GetEncoding("shift_jis"))
                 ' The first line is the header. An empty file leaves the loop unrun.
                 RTN = sr.ReadLine()     'フィールド名をスキップ
                 While sr.Peek() >= 0
