@@ -188,6 +188,9 @@ Partial Public Class frm20月間実績帳票
 
         Try
             Me.Cursor = Cursors.WaitCursor
+            SYS_REPORT_JOKEN_USERID = M_TENP_TB(cmbTENPO.SelectedIndex).D0040
+            SYS_REPORT_JOKEN_TENBAN = M_TENP_TB(cmbTENPO.SelectedIndex).D0010
+            SYS_REPORT_JOKEN_TENMEI = M_TENP_TB(cmbTENPO.SelectedIndex).D0020
             ' Data must be aggregated before the dialog opens. The cursor is restored on both the
             ' failure and success paths.
             If PrintDataSyukei(e) = False Then
@@ -339,7 +342,7 @@ Partial Public Class frm20月間実績帳票
                         strWok = strWok & "調剤報酬額,"
                         sw.WriteLine(strWok)
 
-                    Case "年齢別・性別受付状況"
+                    Case "年齢・性別実績"
 
                         strWok = ""
                         strWok = strWok & "店コード"

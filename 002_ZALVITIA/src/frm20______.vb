@@ -182,7 +182,7 @@ Partial Public Class frm20月間実績帳票
     '----------------------------------------------------------------------
     ' 比較先の集計単位決め
     '----------------------------------------------------------------------
-    Private Sub cmbYYMM1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbYYMM1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbYYMM1.SelectedIndexChanged
         If intSTART <> 1 Then
             ' The end-month list is rebuilt from SYS_EIGYO_YM, which runs newest to oldest, so the
             ' loop stops once it reaches the start month. Only months before start + 11 are added.
@@ -263,6 +263,10 @@ Partial Public Class frm20月間実績帳票
                 Exit Sub
             End If
             Call TraceOut("印刷クリック", 0)
+
+            SYS_REPORT_JOKEN_USERID = M_TENP_TB(cmbTENPO.SelectedIndex).D0040
+            SYS_REPORT_JOKEN_TENBAN = M_TENP_TB(cmbTENPO.SelectedIndex).D0010
+            SYS_REPORT_JOKEN_TENMEI = M_TENP_TB(cmbTENPO.SelectedIndex).D0020
 
             'データ移送処理
             If PrintDataSyukei(e) = False Then
