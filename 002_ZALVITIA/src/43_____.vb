@@ -356,8 +356,6 @@ Partial Public Class frm20月間実績帳票
                 HOUSYU_SYUKEI(I - 1).M0150 = HOUSYU_SYUKEI(I - 1).M0150 + HOUSYU_SYUKEI(J).M0150 '手数料
             Next
 
-            HOUSYU_SYUKEI_CNT = HOUSYU_SYUKEI_CNT + 1 'ヘッダー行を追加
-
             SYS_REPORT_GYOSU = HOUSYU_SYUKEI_CNT
 
             調剤実績一覧_集計 = 0

@@ -1275,9 +1275,6 @@ Module mod10レジ集計表
                 HOUSYU_SYUKEI(I - 1).M0140 += HOUSYU_SYUKEI(K).M0140
                 HOUSYU_SYUKEI(I - 1).M0150 += HOUSYU_SYUKEI(K).M0150
             Next
-            ' After this increment, the total entry sits at HOUSYU_SYUKEI_CNT − 2. The share loops
-            ' in the reports below rely on that index.
-            HOUSYU_SYUKEI_CNT = HOUSYU_SYUKEI_CNT + 1
             SYS_REPORT_GYOSU = HOUSYU_SYUKEI_CNT
 
             日別調剤報酬実績_集計 = 0
@@ -1389,11 +1386,10 @@ Module mod10レジ集計表
                 HOUSYU_SYUKEI(I - 1).M0140 += HOUSYU_SYUKEI(K).M0140
                 HOUSYU_SYUKEI(I - 1).M0150 += HOUSYU_SYUKEI(K).M0150
             Next
-            HOUSYU_SYUKEI_CNT = HOUSYU_SYUKEI_CNT + 1
-            For K = 0 To HOUSYU_SYUKEI_CNT - 2
+            For K = 0 To HOUSYU_SYUKEI_CNT - 1
                 ' Share of claims as a percentage of the total entry. For example, 30 of 120 gives
                 ' 25; the total entry itself gets 100.
-                HOUSYU_SYUKEI(K).M0040 = HOUSYU_SYUKEI(K).M0060 / HOUSYU_SYUKEI(HOUSYU_SYUKEI_CNT - 2).M0060 * 100
+                HOUSYU_SYUKEI(K).M0040 = HOUSYU_SYUKEI(K).M0060 / HOUSYU_SYUKEI(HOUSYU_SYUKEI_CNT - 1).M0060 * 100
             Next
             保険種別別実績_集計 = 0
 
