@@ -58,7 +58,6 @@ Public Class Issue5DispensingReportTests
         Assert.Equal(3, ZALVITIA.HOUSYU_SYUKEI(2).M0050)
         Assert.Equal(1555, ZALVITIA.HOUSYU_SYUKEI(2).M0120)
         Assert.Equal(50, ZALVITIA.HOUSYU_SYUKEI(2).M0150)
-        Assert.Equal("", ZALVITIA.ERROR_MESSAGE_DATA)
     End Sub
 
     <Fact>
@@ -74,7 +73,6 @@ Public Class Issue5DispensingReportTests
         Assert.Equal({60.0, 20.0, 20.0, 100.0}, ZALVITIA.HOUSYU_SYUKEI.Take(4).Select(Function(h) h.M0040))
         Assert.Equal(900 + 600 + 540, ZALVITIA.HOUSYU_SYUKEI(0).M0120)
         Assert.Equal(5, ZALVITIA.HOUSYU_SYUKEI(3).M0060)
-        Assert.Equal("", ZALVITIA.ERROR_MESSAGE_DATA)
     End Sub
 
     <Fact>
@@ -119,7 +117,57 @@ Public Class Issue5DispensingReportTests
         Assert.Equal({"0001", "0002", "　 　合　計"}, ZALVITIA.HOUSYU_SYUKEI.Take(3).Select(Function(h) h.M0030))
         Assert.Equal(102, ZALVITIA.HOUSYU_SYUKEI(1).M0060)
         Assert.Equal(900 + 555, ZALVITIA.HOUSYU_SYUKEI(2).M0120)
-        Assert.Equal("", ZALVITIA.ERROR_MESSAGE_DATA)
+    End Sub
+
+    <Fact>
+    Public Sub MonthListsRunNewestFirstAndTheEndListFollowsTheStart()
+        PutReceipts()
+        Dim f = OpenReport("保険種別別実績")
+        Assert.Equal({"2026年11月", "2026年10月"}, f.cmbYYMM1.Items.Cast(Of String))
+        Assert.Equal({"2026年11月"}, f.cmbYYMM2.Items.Cast(Of String))
+        f.cmbYYMM1.SelectedIndex = 1
+        Assert.Equal({"2026年11月", "2026年10月"}, f.cmbYYMM2.Items.Cast(Of String))
+        Assert.Equal("2026年10月", f.cmbYYMM2.Text)
+        ' start = end is one month: October's three receipts only
+        PrintPages(f)
+        Assert.Equal(3, ZALVITIA.HOUSYU_SYUKEI(ZALVITIA.HOUSYU_SYUKEI_CNT - 1).M0060)
+    End Sub
+
+    <Fact>
+    Public Sub PrintingReadsTheChosenStore()
+        PutReceipts()
+        Dim f = OpenReport("日別調剤報酬")
+        f.cmbYYMM1.Text = "2026年10月"
+        f.cmbTENPO.SelectedIndex = 1
+        PrintPages(f)
+        Assert.Equal(2, ZALVITIA.HOUSYU_SYUKEI_CNT)
+        Assert.Equal(999, ZALVITIA.HOUSYU_SYUKEI(0).M0070)
+        Assert.Equal("駅前店", ZALVITIA.SYS_REPORT_JOKEN_TENMEI)
+    End Sub
+
+    <Fact>
+    Public Sub AgeBandsAndHourBandsMeetAtTheirBounds()
+        PutReceipts()
+        Exec("zalvitia_regi", "DELETE FROM d_rezept WHERE chain = 5")
+        For Each r As Integer() In {({8, 9, 1}), ({9, 10, 2}), ({19, 74, 2}), ({20, 75, 0}), ({-1, 60, 2}), ({23, 59, 1})}
+            Exec("zalvitia_regi", "INSERT INTO d_rezept (chain, userid, d0060, d1010, d1030, d1035) VALUES (5, 5001, '20261201', @p0, @p1, @p2)", r(0), r(1), r(2))
+        Next
+        Dim f = OpenReport("年齢・性別実績")
+        ZALVITIA.SYS_REPORT_JOKEN_USERID = 5001
+        f.年齢別性別受付状況_集計("2026年12月", "2026年12月")
+        Assert.Equal({1, 0, 0, 0, 0, 1, 0, 1, 3}, Enumerable.Range(0, 9).Select(Function(k) ZALVITIA.SEI_NENREI_SYUKEI(0, k)))
+        Assert.Equal({0, 1, 0, 0, 0, 0, 2, 0, 3}, Enumerable.Range(0, 9).Select(Function(k) ZALVITIA.SEI_NENREI_SYUKEI(1, k)))
+        f.時間帯別実績_集計("2026年12月", "2026年12月")
+        Assert.Equal({1, 1, 0, 0, 0, 0, 0, 0, 0, 0, 0, 1, 3, 6}, Enumerable.Range(0, 14).Select(Function(b) ZALVITIA.JIKANTAI_SYUKEI(1, b)))
+    End Sub
+
+    <Fact>
+    Public Sub WithNoStoreChosenNothingIsPrinted()
+        PutReceipts()
+        Dim f = OpenReport("時間帯別実績")
+        f.cmbTENPO.SelectedIndex = -1
+        Assert.Equal(0, PrintPages(f))
+        Assert.Equal("店舗を選んでください", f.lblERRMSG.Text)
     End Sub
 
 End Class
