@@ -45,7 +45,7 @@ Public Class Issue6NippoShiwakeTests
     End Function
 
     ''' <summary>Runs act on the first shown form of type T, from a timer that ticks inside the modal loop that shows it.</summary>
-    Private Shared Sub WhenShown(Of T As Windows.Forms.Form)(act As Action(Of T), Optional pick As Func(Of T, Boolean) = Nothing)
+    Private Shared Function WhenShown(Of T As Windows.Forms.Form)(act As Action(Of T), Optional pick As Func(Of T, Boolean) = Nothing) As Windows.Forms.Timer
         Dim tm As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler tm.Tick, Sub()
                                 Dim found As T = Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso (pick Is Nothing OrElse pick(f)))
@@ -55,7 +55,8 @@ Public Class Issue6NippoShiwakeTests
                                 act(found)
                             End Sub
         tm.Start()
-    End Sub
+        Return tm
+    End Function
 
     ''' <summary>frm45 with its Load run and the store of combo index store chosen.</summary>
     Private Shared Function OpenNippo(store As Integer) As ZALVITIA.frm45日報
@@ -143,14 +144,16 @@ Public Class Issue6NippoShiwakeTests
         frm.radTSUKIKEI.Checked = True
         Dim title As String = ""
         Dim started = Now.AddSeconds(-1)
+        Dim printDialog As Windows.Forms.Timer = Nothing
         WhenShown(Of ZALVITIA.frm59帳票印刷)(
             Sub(prn)
                 title = prn.lblTITLE.Text
-                ' The print dialog of btnPRINT_Click is answered with its OK button.
-                WhenShown(Of Windows.Forms.Form)(Sub(dlg) dlg.AcceptButton.PerformClick(), Function(f) f.GetType().Namespace <> "ZALVITIA")
+                ' The print dialog of btnPRINT_Click, where one shows, is answered with its OK button.
+                printDialog = WhenShown(Of Windows.Forms.Form)(Sub(dlg) dlg.AcceptButton.PerformClick(), Function(f) f.GetType().Namespace <> "ZALVITIA")
                 Invoke(prn, "btnPRINT_Click", prn, EventArgs.Empty)
             End Sub)
         Invoke(frm, "btnPRINT_Click", frm, EventArgs.Empty)
+        printDialog?.Dispose()
         Assert.Equal("月次報告書", title)
         ' cups-pdf writes root's jobs to /root/PDF (others to its ANONYMOUS spool).
         Dim pdf As String = Nothing
@@ -186,8 +189,9 @@ Public Class Issue6NippoShiwakeTests
         frm.txtDATE1.Value = New Date(2025, 12, 1)
         frm.txtDATE2.Value = New Date(2025, 12, 31)
         frm.txtSAVE_PATH.Text = "C:\wt6_shiwake.csv"
-        WhenShown(Of ZALVITIA.frm91確認)(Sub(f) f.Close())
+        Dim done = WhenShown(Of ZALVITIA.frm91確認)(Sub(f) f.Close())
         Invoke(frm, "btnSAKUSEI_Click", frm, EventArgs.Empty)
+        done.Dispose()
         Assert.Equal("", frm.lblERRMSG.Text)
         frm.Dispose()
         Return File.ReadAllLines("C:\wt6_shiwake.csv", Text.Encoding.GetEncoding("shift_jis"))

@@ -63,7 +63,7 @@ Public Module TestDb
     End Sub
 
     ''' <summary>Once a form of type T is shown (a dialog the code opens), runs act on it.</summary>
-    Public Sub WhenShown(Of T As Form)(act As Action(Of T))
+    Public Function WhenShown(Of T As Form)(act As Action(Of T)) As Timer
         Dim tm As New Timer With {.Interval = 50}
         AddHandler tm.Tick, Sub()
                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
@@ -72,7 +72,8 @@ Public Module TestDb
                                 act(f)
                             End Sub
         tm.Start()
-    End Sub
+        Return tm
+    End Function
 
     ''' <summary>Calls a form's own (private) handler or routine.</summary>
     Public Function Invoke(target As Object, name As String, ParamArray args() As Object) As Object
