@@ -40,6 +40,9 @@ Public Module TestDb
     ''' M_SYSF_TB and M_TENP_TB.
     ''' </summary>
     Public Sub UseChain(code As Integer, Optional password As String = "pass")
+        ' As in the program, what the browser engine posts comes back on this (the forms') thread,
+        ' not through the test runner's own context.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Exec("zalvitia_vendor", "DELETE FROM m_chain WHERE chacode = @p0", code)
         Exec("zalvitia_vendor", "INSERT INTO m_chain (chacode, chaname, chapswd, chasver, chabkbn) VALUES (@p0, @p1, @p2, @p3, '1')",
              code, "テストチェーン" & code, password, RelayUrl)
