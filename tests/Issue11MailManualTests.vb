@@ -84,15 +84,15 @@ Public Class Issue11MailManualTests
                 Sub()
                     For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToArray()
                         If TypeOf open Is ZALVITIA.frm92選択 Then
-                            Handler(open, answer)
+                            Click(open, answer)
                         ElseIf TypeOf open Is ZALVITIA.frm91確認 Then
                             notice = {"lblMSG1", "lblMSG2", "lblMSG3"}.Select(Function(n) open.Controls.Find(n, True)(0).Text).ToArray()
-                            Handler(open, "btnYES_Click")
+                            Click(open, "btnYES_Click")
                         End If
                     Next
                 End Sub
             t.Start()
-            Handler(f, "btnSENDPSWD_Click")
+            Click(f, "btnSENDPSWD_Click")
         End Using
         f.Dispose()
         Return notice
@@ -110,7 +110,7 @@ Public Class Issue11MailManualTests
                         Dim browser = CType(manual.Controls.Find("WebBrowser1", True)(0), System.Windows.Forms.WebBrowser)
                         If (browser.ReadyState = System.Windows.Forms.WebBrowserReadyState.Complete AndAlso browser.Url IsNot Nothing) OrElse ticks > 100 Then
                             loaded = browser.DocumentText
-                            Handler(manual, "btnCANCEL_Click")
+                            Click(manual, "btnCANCEL_Click")
                         End If
                     Next
                 End Sub
@@ -119,10 +119,6 @@ Public Class Issue11MailManualTests
         End Using
         Return loaded
     End Function
-
-    Private Shared Sub Handler(target As Object, name As String)
-        target.GetType().GetMethod(name, System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).Invoke(target, {target, EventArgs.Empty})
-    End Sub
 
     ''' <summary>The message the stand-in stored for addr (its envelope header), or Nothing.</summary>
     Private Shared Function MailTo(addr As String) As String

@@ -80,10 +80,6 @@ Public Class Issue4RegiReportTests
         Return frm
     End Function
 
-    Private Shared Sub Click(frm As System.Windows.Forms.Form, handler As String)
-        GetType(frm10レジ集計表印刷).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub StoreReportTotalsPerStoreAndForAllStores()
         Seed()

@@ -26,19 +26,15 @@ Public Class Issue5DispensingReportTests
         ZALVITIA.SYS_REPORT_TITLE = title
         ZALVITIA.ERROR_MESSAGE_DATA = ""
         Dim f As New ZALVITIA.frm20月間実績帳票
-        Run(f, "frm20月間実績帳票_Load", f, EventArgs.Empty)
+        Invoke(f, "frm20月間実績帳票_Load", f, EventArgs.Empty)
         Return f
-    End Function
-
-    Private Shared Function Run(f As ZALVITIA.frm20月間実績帳票, name As String, ParamArray args() As Object) As Object
-        Return GetType(ZALVITIA.frm20月間実績帳票).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public).Invoke(f, args)
     End Function
 
     ''' <summary>印刷 as the button does, with the pages drawn to a preview controller (no dialog).</summary>
     Private Shared Function PrintPages(f As ZALVITIA.frm20月間実績帳票) As Integer
         f.cmbPRINTER.Text = "PDF"
         f.PrintDocument1.PrintController = New Drawing.Printing.PreviewPrintController()
-        Run(f, "btnPRINT_Click", f, EventArgs.Empty)
+        Invoke(f, "btnPRINT_Click", f, EventArgs.Empty)
         Return CType(f.PrintDocument1.PrintController, Drawing.Printing.PreviewPrintController).GetPreviewPageInfo().Length
     End Function
 

@@ -36,28 +36,6 @@ Public Class Issue6NippoShiwakeTests
              Chain, userid, day, kubun, d0030, d0070, d0080, amount, tax, d0105, d0120, d0125, d0135, d0150, kind, rate)
     End Sub
 
-    Private Shared Function Invoke(target As Object, name As String, ParamArray args() As Object) As Object
-        Return target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, args)
-    End Function
-
-    Private Shared Function Field(target As Object, name As String) As Object
-        Return target.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(target)
-    End Function
-
-    ''' <summary>Runs act on the first shown form of type T, from a timer that ticks inside the modal loop that shows it.</summary>
-    Private Shared Function WhenShown(Of T As Windows.Forms.Form)(act As Action(Of T), Optional pick As Func(Of T, Boolean) = Nothing) As Windows.Forms.Timer
-        Dim tm As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler tm.Tick, Sub()
-                                Dim found As T = Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso (pick Is Nothing OrElse pick(f)))
-                                If found Is Nothing Then Return
-                                tm.Stop()
-                                tm.Dispose()
-                                act(found)
-                            End Sub
-        tm.Start()
-        Return tm
-    End Function
-
     ''' <summary>frm45 with its Load run and the store of combo index store chosen.</summary>
     Private Shared Function OpenNippo(store As Integer) As ZALVITIA.frm45日報
         Dim frm As New ZALVITIA.frm45日報

@@ -24,11 +24,6 @@ Public Class Issue7MasterSettingsTests
         Return f
     End Function
 
-    ''' <summary>Runs a private handler of a form as a click.</summary>
-    Private Shared Sub Click(f As Object, handler As String)
-        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
-    End Sub
-
     ''' <summary>
     ''' Runs action while a timer answers the modal dialogs it opens: onDialog gets each open form
     ''' other than the relay forms and returns True when it has dealt with it; the confirmations

@@ -28,10 +28,6 @@ Public Class Issue8MastersTests
         Run(frm, handler, frm, New KeyPressEventArgs(ChrW(13)))
     End Sub
 
-    Private Shared Function Field(frm As Object, name As String) As Object
-        Return frm.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
-    End Function
-
     ''' <summary>
     ''' Answers the modal dialogs the code opens: each step waits until a form of its type is
     ''' shown, then runs (posted, so a dialog it opens gets the timer again).

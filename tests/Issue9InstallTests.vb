@@ -14,10 +14,6 @@ Public Class Issue9InstallTests
         t.Start()
     End Sub
 
-    Private Shared Sub Invoke(target As Object, handler As String, e As EventArgs)
-        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {Nothing, e})
-    End Sub
-
     <Fact>
     Public Sub TermsMustBeReadBeforeNextIsEnabled()
         Dim page As New Install.frm02PAGE2
@@ -28,12 +24,12 @@ Public Class Issue9InstallTests
         Assert.False(page.btnNEXT.Enabled)
 
         CloseWhenOpen(GetType(Install.frm30KIYAKU))
-        Invoke(page, "picKIYAKU_Click", EventArgs.Empty)
+        Invoke(page, "picKIYAKU_Click", Nothing, EventArgs.Empty)
         page.chkKIYAKU.Checked = True
         Assert.False(page.lblERRMSG.Visible)
         Assert.True(page.btnNEXT.Enabled)
 
-        Invoke(page, "btnBACK_Click", EventArgs.Empty)
+        Invoke(page, "btnBACK_Click", Nothing, EventArgs.Empty)
         Assert.True(page.IsDisposed)
     End Sub
 
@@ -55,7 +51,7 @@ Public Class Issue9InstallTests
         Try
             Install.mod00MAIN.SYS_PATH_FORM = target
             CloseWhenOpen(GetType(Install.frm20END))
-            Invoke(New Install.frm10MEISAI, "Timer1_Tick", EventArgs.Empty)
+            Invoke(New Install.frm10MEISAI, "Timer1_Tick", Nothing, EventArgs.Empty)
         Finally
             Directory.SetCurrentDirectory(here)
         End Try

@@ -6,7 +6,12 @@ Public Class StartTests
     Private Const Vendor As String = "zalvitia_vendor"
 
     ''' <summary>Moves this PC's own m_onphrusr rows aside for the test and back afterwards.</summary>
+    ' Outside a Bin folder the program looks for C:\ZALVITIA\BIN\belsanix.txt, a name that Mono's
+    ' File.Exists takes literally.
+    Private Const DevelopmentFlag As String = "C:\ZALVITIA\BIN\belsanix.txt"
+
     Private Sub AsUnregisteredPc(body As Action)
+        Process.Start("rm", "-f '" & DevelopmentFlag & "'").WaitForExit()
         GET_MACADDR()
         Dim macs = String.Join(",", MAC_ADDR.Take(MAC_ADDR_CNT).Select(Function(m) "'" & m & "'"))
         Exec(Vendor, "UPDATE m_onphrusr SET macaddr = CONCAT('saved:', macaddr) WHERE macaddr IN (" & macs & ")")
@@ -64,10 +69,7 @@ Public Class StartTests
         AsUnregisteredPc(
             Sub()
                 Exec(Vendor, "INSERT INTO m_onphrusr (macaddr, chain) VALUES (@p0, 1)", MAC_ADDR(0))
-                ' Outside a Bin folder the program looks for C:\ZALVITIA\BIN\belsanix.txt, a name that Mono's
-                ' File.Exists takes literally.
-                Dim flag = "C:\ZALVITIA\BIN\belsanix.txt"
-                Process.Start("touch", "'" & flag & "'").WaitForExit()
+                Process.Start("touch", "'" & DevelopmentFlag & "'").WaitForExit()
                 Try
                     WhenShown(Of frm90チェーン切替)(
                         Sub(f)
@@ -80,7 +82,7 @@ Public Class StartTests
                     Assert.Equal("3 テストチェーン3", main.lblCHAIN.Text)
                     main.Dispose()
                 Finally
-                    Process.Start("rm", "'" & flag & "'").WaitForExit()
+                    Process.Start("rm", "'" & DevelopmentFlag & "'").WaitForExit()
                 End Try
             End Sub)
     End Sub

@@ -66,10 +66,10 @@ Public Module TestDb
     End Sub
 
     ''' <summary>Once a form of type T is shown (a dialog the code opens), runs act on it.</summary>
-    Public Function WhenShown(Of T As Form)(act As Action(Of T)) As Timer
-        Dim tm As New Timer With {.Interval = 50}
+    Public Function WhenShown(Of T As Form)(act As Action(Of T), Optional pick As Func(Of T, Boolean) = Nothing) As Timer
+        Dim tm As New Timer With {.Interval = 200}
         AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (pick Is Nothing OrElse pick(x)))
                                 If f Is Nothing Then Exit Sub
                                 tm.Dispose()
                                 act(f)
@@ -81,6 +81,11 @@ Public Module TestDb
     ''' <summary>Calls a form's own (private) handler or routine.</summary>
     Public Function Invoke(target As Object, name As String, ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, args)
+    End Function
+
+    ''' <summary>A form's own (private) field.</summary>
+    Public Function Field(target As Object, name As String) As Object
+        Return target.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(target)
     End Function
 
     Public Sub Click(target As Object, handler As String)
