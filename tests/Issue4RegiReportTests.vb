@@ -133,6 +133,44 @@ Public Class Issue4RegiReportTests
     End Sub
 
     <Fact>
+    Public Sub HourReportWithoutAutomaticSlotsEndsOnAnOpenSlot()
+        Seed()
+        Exec(R, "DELETE FROM d_jikan WHERE chain = 4 AND jikan = 99")
+        Exec(R, "INSERT INTO d_jikan (chain, userid, edate, jikan, d0010, d0030) VALUES (4, 4002, '20240302', 15, 2, 800)")
+        Using frm = OpenForm("時間帯売上レポート")
+            Preview(frm)
+            Assert.Equal("", frm.lblERRMSG.Text)
+            Assert.Equal({"　 9時～10時", "　10時～15時", "　15時～", "　合　計"}, Enumerable.Range(0, 4).Select(Function(g) Col(g, 0)).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DepartmentWithoutSalesInTheRangeIsLeftOutAfterAnEarlierRun()
+        Seed()
+        Using frm = OpenForm("部門売上レポート")
+            Preview(frm)
+            Assert.NotEqual(-1, Row("社保"))
+            frm.dtpDATE1.Value = New Date(2024, 3, 2)
+            Preview(frm)
+            Assert.Equal(-1, Row("社保"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StoreReportPrintedAfterItsPreviewLiesOnThePage()
+        Seed()
+        Using frm = OpenForm("店舗会計レポート")
+            Preview(frm)
+            Dim started = Now.AddSeconds(-1)
+            PrintWithOk(frm)
+            Dim bbox = PrintedPdf(started, "-bbox")
+            ' pdftotext leaves out what lies off the page: the page number is the rightmost text.
+            Assert.Contains(">駅前店</word>", bbox)
+            Assert.Contains(">Page</word>", bbox)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StoreReportAfterOtcReportStillBuilds()
         Seed()
         Assert.True(Build("ＯＴＣ商品売上レポート"))

@@ -30,12 +30,15 @@ Public Class Issue5DispensingReportTests
         Return f
     End Function
 
-    ''' <summary>印刷 as the button does, with the pages drawn to a preview controller (no dialog).</summary>
+    ''' <summary>印刷 as the button does, its print dialog answered with OK; waits for the PDF and returns the pages drawn.</summary>
     Private Shared Function PrintPages(f As ZALVITIA.frm20月間実績帳票) As Integer
         f.cmbPRINTER.Text = "PDF"
-        f.PrintDocument1.PrintController = New Drawing.Printing.PreviewPrintController()
-        Invoke(f, "btnPRINT_Click", f, EventArgs.Empty)
-        Return CType(f.PrintDocument1.PrintController, Drawing.Printing.PreviewPrintController).GetPreviewPageInfo().Length
+        Dim pages As Integer = 0
+        AddHandler f.PrintDocument1.PrintPage, Sub() pages += 1
+        Dim started = Now.AddSeconds(-1)
+        PrintWithOk(f)
+        If pages > 0 Then PrintedPdf(started, "-layout")
+        Return pages
     End Function
 
     <Fact>
@@ -164,6 +167,40 @@ Public Class Issue5DispensingReportTests
         f.cmbTENPO.SelectedIndex = -1
         Assert.Equal(0, PrintPages(f))
         Assert.Equal("店舗を選んでください", f.lblERRMSG.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TotalOfAStoreOrDayWithoutReceiptsIsZeroAfterAnEarlierReport()
+        PutReceipts()
+        For Each title As String In {"日別調剤報酬", "保険種別別実績", "調剤実績一覧"}
+            Dim f = OpenReport(title)
+            f.cmbYYMM1.Text = "2026年11月"
+            f.cmbYYMM2.Text = "2026年11月"
+            f.dtpDATE1.Value = New Date(2026, 11, 2)
+            Preview(f)
+            Assert.NotEqual(0, ZALVITIA.HOUSYU_SYUKEI(ZALVITIA.HOUSYU_SYUKEI_CNT - 1).M0110)
+            ' store 2 has receipts in October only
+            f.cmbTENPO.SelectedIndex = 1
+            Preview(f)
+            Assert.Equal(1, ZALVITIA.HOUSYU_SYUKEI_CNT)
+            Assert.Equal({0, 0, 0}, {ZALVITIA.HOUSYU_SYUKEI(0).M0060, ZALVITIA.HOUSYU_SYUKEI(0).M0110, ZALVITIA.HOUSYU_SYUKEI(0).M0130})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub HourReportPrintedAfterItsPreviewLiesOnThePage()
+        PutReceipts()
+        Dim f = OpenReport("時間帯別実績")
+        f.cmbYYMM1.Text = "2026年10月"
+        f.cmbYYMM2.Text = "2026年11月"
+        f.cmbPRINTER.Text = "PDF"
+        Preview(f)
+        Dim started = Now.AddSeconds(-1)
+        PrintWithOk(f)
+        Dim bbox = PrintedPdf(started, "-bbox")
+        Assert.Contains("時間帯別実績</word>", bbox)
+        ' pdftotext leaves out what lies off the page: 合計 is the rightmost column.
+        Assert.Contains(">合計</word>", bbox)
     End Sub
 
 End Class

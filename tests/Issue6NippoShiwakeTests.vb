@@ -9,9 +9,8 @@ Public Class Issue6NippoShiwakeTests
 
     Public Sub New()
         UseChain(Chain)
-        ' Row 7 sizes frm01BACKFORM; row 71 names the printer of frm59.
+        ' Row 7 sizes frm01BACKFORM.
         Exec("zalvitia_regi", "UPDATE m_sysf SET D0040 = @p0, D0050 = @p1, D0060 = @p2, D0070 = @p3 WHERE chain = @p4 AND D0010 = 7", "CENTER", "NONE", "1366", "768", Chain)
-        Exec("zalvitia_regi", "UPDATE m_sysf SET D0040 = @p0 WHERE chain = @p1 AND D0010 = 71", "PDF", Chain)
         Exec("zalvitia_regi", "INSERT INTO m_tenp (chain, D0010, D0020, D0040) VALUES (@p0, 1, @p1, 6001), (@p0, 2, @p2, 16002), (@p0, 3, @p3, 6003)", Chain, "本店", "駅前店", "新店")
         Exec("zalvitia_regi", "DELETE FROM d_nipo WHERE chain = @p0 AND userid BETWEEN 6000 AND 6999", Chain)
         Nipo(6001, "20251110", 1, 1, "現金売上", "OTC医薬品", 1000, 100, "現金", "", "売上", "OTC", "", 10)
@@ -133,15 +132,7 @@ Public Class Issue6NippoShiwakeTests
         Invoke(frm, "btnPRINT_Click", frm, EventArgs.Empty)
         printDialog?.Dispose()
         Assert.Equal("月次報告書", title)
-        ' cups-pdf writes root's jobs to /root/PDF (others to its ANONYMOUS spool).
-        Dim pdf As String = Nothing
-        For waited As Integer = 1 To 30
-            pdf = {"/root/PDF", "/var/spool/cups-pdf/ANONYMOUS"}.Where(Function(d) Directory.Exists(d)).SelectMany(Function(d) Directory.GetFiles(d, "*.pdf")).FirstOrDefault(Function(f) File.GetLastWriteTime(f) >= started)
-            If pdf IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(1000)
-        Next
-        Threading.Thread.Sleep(1000)
-        Dim text = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()
+        Dim text = PrintedPdf(started, "-layout")
         Assert.Contains("月次報告書", text)
         Assert.Contains("集計年月：2025年12月", text)
         Assert.Contains("OTC医薬品", text)

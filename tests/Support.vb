@@ -35,7 +35,7 @@ Public Module TestDb
 
     ''' <summary>
     ''' Provisions chain code as the vendor does (its m_chain row, pointing at the relay, and its
-    ''' M_SYSF function rows 1-300, row 7 holding the screen layout), empties the chain's register rows, and sets the program's
+    ''' M_SYSF function rows 1-300, row 7 holding the screen layout, row 71 the printer), empties the chain's register rows, and sets the program's
     ''' state as frm00MAIN does after the password: M_ONPHRUSR.CHAIN, M_CHAIN, SYS_CHAIN_CODE,
     ''' M_SYSF_TB and M_TENP_TB.
     ''' </summary>
@@ -54,6 +54,7 @@ Public Module TestDb
         Exec("zalvitia_regi", "INSERT INTO m_mstupd (updchcd) VALUES (@p0)", code)
         Exec("zalvitia_regi", "INSERT INTO m_sysf (chain, D0010) WITH RECURSIVE n AS (SELECT 1 AS i UNION ALL SELECT i + 1 FROM n WHERE i < 300) SELECT @p0, i FROM n", code)
         Exec("zalvitia_regi", "UPDATE m_sysf SET D0040 = 'CENTER', D0050 = 'NONE', D0060 = '1366', D0070 = '768' WHERE chain = @p0 AND D0010 = 7", code)
+        Exec("zalvitia_regi", "UPDATE m_sysf SET D0040 = 'PDF' WHERE chain = @p0 AND D0010 = 71", code)
 
         ZALVITIA.mod00MAIN.SYS_SYS_PATH = IO.Path.GetFullPath("ZALVITIA")
         ZALVITIA.mod00MAIN.SYS_LOG_PATH = ZALVITIA.mod00MAIN.SYS_SYS_PATH & "\LOG"
@@ -91,5 +92,38 @@ Public Module TestDb
     Public Sub Click(target As Object, handler As String)
         Invoke(target, handler, target, EventArgs.Empty)
     End Sub
+
+    ''' <summary>
+    ''' Clicks a report form's プレビュー and closes the preview dialog once it shows.
+    ''' </summary>
+    Public Sub Preview(frm As Form)
+        Using WhenShown(Of PrintPreviewDialog)(Sub(d) d.Close())
+            Click(frm, "btnPREVIEW_Click")
+        End Using
+    End Sub
+
+    ''' <summary>Clicks a report form's 印刷 and answers its print dialog with OK.</summary>
+    Public Sub PrintWithOk(frm As Form)
+        Using WhenShown(Of Form)(Sub(dlg) dlg.AcceptButton.PerformClick(), Function(x) x.GetType().Namespace <> "ZALVITIA")
+            Click(frm, "btnPRINT_Click")
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Waits for the PDF that the PDF printer writes for a job sent after started (cups-pdf puts
+    ''' root's jobs in /root/PDF, others in its ANONYMOUS spool) and returns what pdftotext, run
+    ''' with options, reads from it.
+    ''' </summary>
+    Public Function PrintedPdf(started As Date, options As String) As String
+        Dim pdf As String = Nothing
+        For waited As Integer = 1 To 30
+            pdf = {"/root/PDF", "/var/spool/cups-pdf/ANONYMOUS"}.Where(Function(d) Directory.Exists(d)).SelectMany(Function(d) Directory.GetFiles(d, "*.pdf")).FirstOrDefault(Function(f) File.GetLastWriteTime(f) >= started)
+            If pdf IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(1000)
+        Next
+        Assert.NotNull(pdf)
+        Threading.Thread.Sleep(1000)
+        Return Process.Start(New ProcessStartInfo("pdftotext", options & " """ & pdf & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()
+    End Function
 
 End Module

@@ -339,6 +339,7 @@ Partial Public Class frm20月間実績帳票
             ' Grows the array by one slot, at index I - 1, right after the last data row, to hold
             ' the grand-total row. With no data rows it lands at index 0.
             ReDim Preserve HOUSYU_SYUKEI(I - 1)
+            HOUSYU_SYUKEI(I - 1) = New HOUSYU_SYUKEI_REC
             HOUSYU_SYUKEI(I - 1).M0030 = "　 　合　計"
 
 

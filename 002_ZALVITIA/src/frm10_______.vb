@@ -195,6 +195,7 @@ Public Class frm10レジ集計表印刷
             If ponk = True Then
                 ' Print raises BeginPrint, which shows the printer dialog and cancels the job
                 ' unless it is confirmed.
+                PrintDocument1.PrintController = New Printing.StandardPrintController
                 PrintDocument1.Print()
             Else
                 MessageBox.Show("指定の用紙サイズが設定できませんでした。")
@@ -503,6 +504,10 @@ Public Class frm10レジ集計表印刷
     ''' split. At least one page is always printed, even when m_MaxPage is 0.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        If Not PrintDocument1.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
+        End If
         '印刷データの生成
         '一枚ごとの印刷処理
         m_NowPage = m_NowPage + 1

@@ -289,6 +289,7 @@ Partial Public Class frm20月間実績帳票
                 End If
             Next ps
             If setp = True Then
+                PrintDocument1.PrintController = New Printing.StandardPrintController
                 PrintDocument1.Print()
             Else
                 MessageBox.Show("指定の用紙サイズが設定できませんでした。")
@@ -482,6 +483,10 @@ Partial Public Class frm20月間実績帳票
     ' 印刷実行処理 2016.08.27
     '----------------------------------------------------------------------
     Private Sub PrintDocument1_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        If Not PrintDocument1.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
+        End If
         ' The report titles here must match those in Load and PrintDataSyukei. 日別調剤報酬 and 保険種別別実績
         ' share one page routine.
         Select Case SYS_REPORT_TITLE

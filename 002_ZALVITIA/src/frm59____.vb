@@ -243,6 +243,7 @@ Public Class frm59帳票印刷
             End If
 
             ' Raises BeginPrint, then PrintPage once per page until HasMorePages is False.
+            Me.PrintDocument1.PrintController = New Printing.StandardPrintController
             Me.PrintDocument1.Print()
 
             Me.Cursor = Cursors.Default
@@ -430,6 +431,10 @@ Public Class frm59帳票印刷
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        If Not PrintDocument1.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
+        End If
 
         ' Incremented before drawing, so REPORT_PRINT sees a 1-based page number.
         m_NowPage += 1

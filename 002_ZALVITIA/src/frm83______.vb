@@ -91,6 +91,7 @@ Public Class frm83バーコードシール
                 Exit Sub
             End If
 
+            Me.PrintDocument1.PrintController = New Printing.StandardPrintController
             Me.PrintDocument1.Print()
 
             Me.Cursor = Cursors.Default
@@ -173,6 +174,10 @@ Public Class frm83バーコードシール
     ''' barcode with its digits and the code and name under it.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        If Not PrintDocument1.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.ScaleTransform(0.72F, 0.72F)
+        End If
 
         m_NowPage += 1
 

@@ -538,6 +538,7 @@ Module mod10レジ集計表
             '--------------------------------------------------------
             'd_bumonテーブルRead
             ReDim D_BUMON_URIAGE_TB(M_BUMN_CNT, 100)
+            ReDim D_BUMON_URIAGE(100)
             If D_BUMON_GETALL(strDATE1, strDATE2) = True Then
                 For D_CNT = 0 To D_BUMON_CNT - 1
                     'レコードの店NoがM_TENPOに存在すればD_BUMON_KAIKEI_TBへ取込
@@ -1105,7 +1106,7 @@ Module mod10レジ集計表
                     Dim S As Integer = 0
                     ' Slot values 88 and 99 are the automatic receivable and uncollected rows. Any
                     ' other slot prints "hh時～hh時", ending at the next slot's value; when the next
-                    ' slot is 88 or 99, it prints the open "hh時～". Right("  " & n, 2) pads to two
+                    ' slot is 88 or 99 or there is none, it prints the open "hh時～". Right("  " & n, 2) pads to two
                     ' characters, so 9 prints as " 9" and 13 as "13".
                     Select Case M_JIKANTAI(C_CNT)
                         Case 88
@@ -1113,9 +1114,7 @@ Module mod10レジ集計表
                         Case 99
                             SYS_REPORT_GYOTB(M, R, S) = "　自動未収計上"
                         Case Else
-                            ' Reads M_JIKANTAI(C_CNT + 1), so the slot list needs an entry past
-                            ' the last counted slot.
-                            If M_JIKANTAI(C_CNT + 1) = 88 Or M_JIKANTAI(C_CNT + 1) = 99 Then
+                            If C_CNT = M_JIKANTAI_CNT - 1 OrElse M_JIKANTAI(C_CNT + 1) = 88 OrElse M_JIKANTAI(C_CNT + 1) = 99 Then
                                 SYS_REPORT_GYOTB(M, R, S) = "　" & Right("  " & CStr(M_JIKANTAI(C_CNT)), 2) & "時～"
                             Else
                                 SYS_REPORT_GYOTB(M, R, S) = "　" & Right("  " & CStr(M_JIKANTAI(C_CNT)), 2) & "時～" & Right("  " & CStr(M_JIKANTAI(C_CNT + 1)), 2) & "時"
@@ -1264,6 +1263,7 @@ Module mod10レジ集計表
             '合計
             Dim K As Integer
             ReDim Preserve HOUSYU_SYUKEI(I - 1)
+            HOUSYU_SYUKEI(I - 1) = New HOUSYU_SYUKEI_REC
             HOUSYU_SYUKEI(I - 1).M0030 = "　 店舗合計"
             For K = 0 To HOUSYU_SYUKEI_CNT - 2
                 HOUSYU_SYUKEI(I - 1).M0050 += HOUSYU_SYUKEI(K).M0050
@@ -1375,6 +1375,7 @@ Module mod10レジ集計表
             '合計
             Dim K As Integer
             ReDim Preserve HOUSYU_SYUKEI(I - 1)
+            HOUSYU_SYUKEI(I - 1) = New HOUSYU_SYUKEI_REC
             HOUSYU_SYUKEI(I - 1).M0030 = "　 店舗合計"
             For K = 0 To HOUSYU_SYUKEI_CNT - 2
                 HOUSYU_SYUKEI(I - 1).M0050 += HOUSYU_SYUKEI(K).M0050
