@@ -140,6 +140,24 @@ Public Class Issue6NippoShiwakeTests
     End Sub
 
     <Fact>
+    Public Sub EveryPrintOfTheSameListHandsFrm59TheSameRows()
+        Dim frm = OpenNippo(0)
+        Dim seen As New List(Of String)
+        For i As Integer = 1 To 2
+            WhenShown(Of ZALVITIA.frm59帳票印刷)(
+                Sub(prn)
+                    seen.Add(String.Join("/", PrintRows()))
+                    Click(prn, "btnCANCEL_Click")
+                End Sub)
+            Invoke(frm, "btnPRINT_Click", frm, EventArgs.Empty)
+        Next
+        Assert.Equal(2, seen.Count)
+        Assert.Contains("【現金売上　合計】", seen(1))
+        Assert.Equal(seen(0), seen(1))
+        frm.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub StoreWithoutReportsShowsNoDateAndTheCalendarIsRefused()
         Dim frm = OpenNippo(2)
         Assert.Equal("", frm.lblDATE.Text)

@@ -95,6 +95,7 @@ Public Class Issue7MasterSettingsTests
         f.txtCODE.Text = "12"
         Click(f, "btnHYOJI_Click")
         Assert.Equal("新規登録", f.lblUPDKBN.Text)
+        Assert.True(f.Panel1.Visible)
         f.txtNAME.Text = "薬局太郎"
         f.txtPSWD.Text = "1234"
         f.txtKENGEN.Text = "2"
@@ -105,9 +106,11 @@ Public Class Issue7MasterSettingsTests
         Assert.Equal(1, f.lvwICHIRAN.Items.Count)
         Assert.True(f.btnBCLIST.Visible)
 
-        f.txtCODE.Text = "12"
-        Click(f, "btnHYOJI_Click")
+        ' a click on the listed staff
+        Dim b = f.lvwICHIRAN.Items(0).Bounds
+        Invoke(f, "lvwTANTOU_MouseDown", f.lvwICHIRAN, New MouseEventArgs(MouseButtons.Left, 1, b.X + 5, b.Y + b.Height \ 2, 0))
         Assert.Equal("変更", f.lblUPDKBN.Text)
+        Assert.True(f.Panel1.Visible And f.btnDELETE.Visible)
         Assert.Equal("2", f.txtKENGEN.Text)
         Assert.Equal(New Date(1980, 5, 6), f.dtpBDAY.Value.Date)
         f.txtNAME.Text = "薬局次郎"
@@ -115,8 +118,10 @@ Public Class Issue7MasterSettingsTests
         Assert.Equal("薬局次郎", Regi("SELECT D0020 FROM m_tant WHERE chain = @p0 AND D0010 = 12", Chain))
         Assert.Equal("1980/05/06", Regi("SELECT D0080 FROM m_tant WHERE chain = @p0 AND D0010 = 12", Chain))
 
+        ' the code and Enter
         f.txtCODE.Text = "12"
-        Click(f, "btnHYOJI_Click")
+        Invoke(f, "txtCODE_KeyPress", f.txtCODE, New KeyPressEventArgs(Chr(13)))
+        Assert.True(f.btnDELETE.Visible)
         WithDialogs(Sub() Click(f, "btnDELETE_Click"))
         Assert.Equal(0L, CLng(Regi("SELECT COUNT(*) FROM m_tant WHERE chain = @p0", Chain)))
         f.Close()
@@ -513,6 +518,16 @@ Public Class Issue7MasterSettingsTests
         Assert.Equal("旧名", item("4901234567894"))
         Assert.Equal("ハブラシ", item("4987654321094"))
         Assert.NotEqual("", Stamp("upditem"))
+        ' The new item runs from today to 2099/12/31 as one added on the screen: it is listed and opens.
+        mod00MAIN.SYS_EDATE = Now.ToString("yyyyMMdd")
+        f.txtKENSAKU.Text = "ﾊ"
+        Click(f, "btnKENSAKU_Click")
+        Assert.Equal("ハブラシ", f.lvwICHIRAN.Items(0).SubItems(2).Text)
+        f.txtCODE.Text = "4987654321094"
+        Click(f, "btnHYOJI_Click")
+        Assert.True(f.Panel1.Visible)
+        Assert.Equal(New Date(2099, 12, 31), f.dtpEDATE.Value.Date)
+        Click(f, "btnCANCEL_Click")
 
         ' Change existing: the existing item takes the file's values.
         WithDialogs(Sub() Click(f, "btnIMPORT_Click"), Function(d) AnswerImport(d, file, False, True))

@@ -324,11 +324,14 @@ Public Class Issue8MastersTests
         Assert.Contains("支払方法,2,クレジット,,クレジット,,", lines)
         Assert.Contains("現金在高,8,銀行入金,,当座預金,,", lines)
         IO.File.WriteAllLines(csv, lines.Select(Function(l) If(l.StartsWith("支払方法,1,"), "支払方法,1,現金,1110,現金,,", l)), Text.Encoding.GetEncoding("shift_jis"))
+        ' imported with 支払方法 on screen: the screen shows the file's rows and 閉じる keeps them
+        frm.cmbKUBUN.SelectedIndex = 1
         d = New Driver().ThenFileDialog(Sub(f) Choose(f, csv)).Then(Of ZALVITIA.frm91確認)(Sub(f) f.btnYES.PerformClick())
         Run(frm, "btnIMPORT_Click")
         Assert.True(d.Done)
-        Assert.Equal("1110|現金", Regi("SELECT CONCAT_WS('|', D0110, D0120) FROM m_tori WHERE chain = 8 AND D0010 = 1"))
-        frm.Close()
+        Assert.Equal("1110", frm.txtFLD_C01.Text)
+        Run(frm, "btnCLOSE_Click")
+        Assert.Equal("1110", Regi("SELECT D0110 FROM m_tori WHERE chain = 8 AND D0010 = 1"))
     End Sub
 
     ''' <summary>Types a path into Mono's file dialog and presses its Open/Save button.</summary>

@@ -989,10 +989,12 @@ Public Class frm45日報
             SYS_PRINT_PAPER_SIZE = "A4"
             SYS_PRINT_PAPER_MUKI = "縦"
             SYS_PRINT_TITLE_ICHI = 340
-            ' Row count becomes the last row index, e.g. 40 rows give 39.
+            ' Row count becomes the last row index, e.g. 40 rows give 39, while frm59 is open.
+            Dim W_GYOSU As Integer = SYS_PRINT_GYOSU
             SYS_PRINT_GYOSU = SYS_PRINT_GYOSU - 1
             Dim frm As New frm01BACKFORM
             frm.ShowDialog()
+            SYS_PRINT_GYOSU = W_GYOSU
 
         Catch ex As Exception
             ERROR_MESSAGE("", "btnPRINT_Click", ex.Message)

@@ -237,7 +237,7 @@ Public Class frm71MNT_担当
                 dtpSDATE.Value = Now
                 ' A new staff member is valid from now until 2099/12/31 unless changed.
                 dtpEDATE.Value = CDate("2099/12/31")
-                dtpBDAY.Text = Now.ToString("yyyy/MM/dd")
+                dtpBDAY.Value = CDate(Now.ToString("yyyy/MM/dd"))
 
                 btnUPDATE.Image = btnTSUIKA.Image
 
@@ -273,9 +273,9 @@ Public Class frm71MNT_担当
                 dtpEDATE.Value = CDate(M_TANT.D0060)
                 ' An empty stored birthday shows today's date.
                 If M_TANT.D0080 = "" Then
-                    dtpBDAY.Text = Now.ToString("yyyy/MM/dd")
+                    dtpBDAY.Value = CDate(Now.ToString("yyyy/MM/dd"))
                 Else
-                    dtpBDAY.Text = M_TANT.D0080
+                    dtpBDAY.Value = CDate(M_TANT.D0080)
                 End If
 
 

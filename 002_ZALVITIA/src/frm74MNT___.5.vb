@@ -204,7 +204,7 @@ Partial Public Class frm74MNT_商品
                     M_ITEM.D0250 = 0
                     M_ITEM.D0260 = 0
                     ' Existing products are changed only when SYS_IMP_KBN2 is "1"; otherwise the
-                    ' row is skipped. New products are always inserted.
+                    ' row is skipped. New products are always inserted, valid from today to 2099/12/31.
                     If UPDFLG = True Then
                         If SYS_IMP_KBN2 = "1" Then
                             ' Failures are only traced, and the loop goes on to the next row.
@@ -213,6 +213,9 @@ Partial Public Class frm74MNT_商品
                             End If
                         End If
                     Else
+                        M_ITEM.D0100 = Now.ToString("yyyyMMdd")
+                        M_ITEM.D0110 = "20991231"
+                        M_ITEM.D0120 = Now.ToString("yyyyMMddHHmmss")
                         If M_ITEM_INS() = False Then
                             TraceOut("M_ITEM INS ERR : " & M_ITEM.D0010 & " " & M_ITEM.D0020, 0)
                         End If

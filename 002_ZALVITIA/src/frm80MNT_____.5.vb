@@ -405,6 +405,8 @@ Partial Public Class frm80MNT_仕訳基本
 
                 sr.Close()
 
+                ' The category on screen shows the imported rows, so that a later save keeps them.
+                SET_DATA(cmbKUBUN.Text, "")
 
                 frm91KAKUNIN_MSG1 = Path.GetFileName(OPD.FileName) & " をインポートしました。"
                 frm91KAKUNIN_MSG2 = ""
