@@ -121,16 +121,12 @@ Public Class Issue6NippoShiwakeTests
         frm.radTSUKIKEI.Checked = True
         Dim title As String = ""
         Dim started = Now.AddSeconds(-1)
-        Dim printDialog As Windows.Forms.Timer = Nothing
         WhenShown(Of ZALVITIA.frm59帳票印刷)(
             Sub(prn)
                 title = prn.lblTITLE.Text
-                ' The print dialog of btnPRINT_Click, where one shows, is answered with its OK button.
-                printDialog = WhenShown(Of Windows.Forms.Form)(Sub(dlg) dlg.AcceptButton.PerformClick(), Function(f) f.GetType().Namespace <> "ZALVITIA")
-                Invoke(prn, "btnPRINT_Click", prn, EventArgs.Empty)
+                PrintWithOk(prn)
             End Sub)
         Invoke(frm, "btnPRINT_Click", frm, EventArgs.Empty)
-        printDialog?.Dispose()
         Assert.Equal("月次報告書", title)
         Dim text = PrintedPdf(started, "-layout")
         Assert.Contains("月次報告書", text)

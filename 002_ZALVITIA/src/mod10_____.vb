@@ -1106,8 +1106,8 @@ Module mod10レジ集計表
                     Dim S As Integer = 0
                     ' Slot values 88 and 99 are the automatic receivable and uncollected rows. Any
                     ' other slot prints "hh時～hh時", ending at the next slot's value; when the next
-                    ' slot is 88 or 99 or there is none, it prints the open "hh時～". Right("  " & n, 2) pads to two
-                    ' characters, so 9 prints as " 9" and 13 as "13".
+                    ' slot is 88 or 99, or there is none, it prints the open "hh時～". Right("  " & n,
+                    ' 2) pads to two characters, so 9 prints as " 9" and 13 as "13".
                     Select Case M_JIKANTAI(C_CNT)
                         Case 88
                             SYS_REPORT_GYOTB(M, R, S) = "　自動売掛計上"
