@@ -43,7 +43,7 @@ Public Class Issue10VersionUpTests
         AddHandler timer.Tick,
             Sub()
                 Dim f = System.Windows.Forms.Application.OpenForms.OfType(Of ZALVITIA.frm06VERSIONUP)().FirstOrDefault()
-                If f Is Nothing OrElse Not f.Visible Then Return
+                If f Is Nothing OrElse Not Shown(f) Then Return
                 Dim button = If(f.btnEND.Visible, f.btnEND, If(f.btnNEXT.Enabled, f.btnNEXT, If(f.btnBACK.Visible, f.btnBACK, Nothing)))
                 If button Is Nothing Then Return
                 pages.Add(button.Name & " " & f.lblMSG1.Text)

@@ -83,7 +83,9 @@ Public Class Issue11MailManualTests
             AddHandler t.Tick,
                 Sub()
                     For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToArray()
-                        If TypeOf open Is ZALVITIA.frm92選択 Then
+                        If Not Shown(open) Then
+                            Continue For
+                        ElseIf TypeOf open Is ZALVITIA.frm92選択 Then
                             Click(open, answer)
                         ElseIf TypeOf open Is ZALVITIA.frm91確認 Then
                             notice = {"lblMSG1", "lblMSG2", "lblMSG3"}.Select(Function(n) open.Controls.Find(n, True)(0).Text).ToArray()
@@ -106,7 +108,7 @@ Public Class Issue11MailManualTests
             AddHandler t.Tick,
                 Sub()
                     ticks += 1
-                    For Each manual In System.Windows.Forms.Application.OpenForms.OfType(Of ZALVITIA.frm07OperationManual).ToArray()
+                    For Each manual In System.Windows.Forms.Application.OpenForms.OfType(Of ZALVITIA.frm07OperationManual).Where(AddressOf Shown).ToArray()
                         Dim browser = CType(manual.Controls.Find("WebBrowser1", True)(0), System.Windows.Forms.WebBrowser)
                         If (browser.ReadyState = System.Windows.Forms.WebBrowserReadyState.Complete AndAlso browser.Url IsNot Nothing) OrElse ticks > 100 Then
                             loaded = browser.DocumentText

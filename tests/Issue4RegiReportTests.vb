@@ -200,7 +200,7 @@ Public Class Issue4RegiReportTests
         Using frm = OpenForm("部門売上レポート")
             Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
             AddHandler t.Tick, Sub()
-                                   For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
+                                   For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(AddressOf Shown).ToArray()
                                        Dim owner = f.GetType().GetField("owner", flags)
                                        If TypeOf f Is frm91確認 Then
                                            f.Close()

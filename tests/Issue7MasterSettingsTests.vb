@@ -38,7 +38,7 @@ Public Class Issue7MasterSettingsTests
                 busy = True
                 Try
                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If Not f.Visible OrElse TypeOf f Is frm09OnRegiDB OrElse TypeOf f Is frm01BACKFORM Then Continue For
+                        If Not Shown(f) OrElse TypeOf f Is frm09OnRegiDB OrElse TypeOf f Is frm01BACKFORM Then Continue For
                         If onDialog IsNot Nothing AndAlso onDialog(f) Then Continue For
                         If TypeOf f Is frm92選択 OrElse TypeOf f Is frm91確認 Then Click(f, "btnYES_Click")
                     Next

@@ -52,7 +52,7 @@ Public Class Issue8MastersTests
         End Function
         Private Sub Tick(sender As Object, e As EventArgs)
             If steps.Count = 0 Then timer.Stop() : Return
-            Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso steps(0).Key(x))
+            Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) Shown(x) AndAlso steps(0).Key(x))
             If f Is Nothing Then Return
             Dim act = steps(0).Value
             steps.RemoveAt(0)

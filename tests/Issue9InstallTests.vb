@@ -8,7 +8,7 @@ Public Class Issue9InstallTests
         Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
-                                   If f.GetType() Is formType Then t.Stop() : f.Close() : Exit For
+                                   If f.GetType() Is formType AndAlso Shown(f) Then t.Stop() : f.Close() : Exit For
                                Next
                            End Sub
         t.Start()

@@ -66,11 +66,21 @@ Public Module TestDb
         ZALVITIA.mod70MPOSMST.M_TENP_GETALL()
     End Sub
 
+    ''' <summary>
+    ''' True once form f has been shown and its Load has returned. Mono lists a form and makes it
+    ''' Visible before its Load runs (a Load that waits for the relay pumps messages, so a timer
+    ''' can see it then), and raises Shown right after Load returns, noting it in shown_raised.
+    ''' The helpers that act on the forms the program opens wait for this.
+    ''' </summary>
+    Public Function Shown(f As Form) As Boolean
+        Return f.Visible AndAlso CBool(GetType(Form).GetField("shown_raised", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
+    End Function
+
     ''' <summary>Once a form of type T is shown (a dialog the code opens), runs act on it.</summary>
     Public Function WhenShown(Of T As Form)(act As Action(Of T), Optional pick As Func(Of T, Boolean) = Nothing) As Timer
         Dim tm As New Timer With {.Interval = 200}
         AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (pick Is Nothing OrElse pick(x)))
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) Shown(x) AndAlso (pick Is Nothing OrElse pick(x)))
                                 If f Is Nothing Then Exit Sub
                                 tm.Dispose()
                                 act(f)
