@@ -162,7 +162,7 @@ Public Class Issue4RegiReportTests
         Using frm = OpenForm("店舗会計レポート")
             Preview(frm)
             Dim started = Now.AddSeconds(-1)
-            PrintWithOk(frm)
+            Assert.True(PrintWithOk(frm))
             Dim bbox = PrintedPdf(started, "-bbox")
             ' pdftotext leaves out what lies off the page: the page number is the rightmost text.
             Assert.Contains(">駅前店</word>", bbox)

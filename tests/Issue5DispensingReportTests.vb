@@ -36,7 +36,9 @@ Public Class Issue5DispensingReportTests
         Dim pages As Integer = 0
         AddHandler f.PrintDocument1.PrintPage, Sub() pages += 1
         Dim started = Now.AddSeconds(-1)
-        PrintWithOk(f)
+        Dim dialog = PrintWithOk(f)
+        ' Whatever is printed goes through the printer dialog.
+        Assert.Equal(pages > 0, dialog)
         If pages > 0 Then PrintedPdf(started, "-layout")
         Return pages
     End Function
@@ -196,7 +198,7 @@ Public Class Issue5DispensingReportTests
         f.cmbPRINTER.Text = "PDF"
         Preview(f)
         Dim started = Now.AddSeconds(-1)
-        PrintWithOk(f)
+        Assert.True(PrintWithOk(f))
         Dim bbox = PrintedPdf(started, "-bbox")
         Assert.Contains("時間帯別実績</word>", bbox)
         ' pdftotext leaves out what lies off the page: 合計 is the rightmost column.

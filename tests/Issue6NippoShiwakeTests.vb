@@ -120,15 +120,18 @@ Public Class Issue6NippoShiwakeTests
         Dim frm = OpenNippo(0)
         frm.radTSUKIKEI.Checked = True
         Dim title As String = ""
+        Dim dialog As Boolean = False
         Dim started = Now.AddSeconds(-1)
         WhenShown(Of ZALVITIA.frm59帳票印刷)(
             Sub(prn)
                 title = prn.lblTITLE.Text
-                PrintWithOk(prn)
+                dialog = PrintWithOk(prn)
             End Sub)
         Invoke(frm, "btnPRINT_Click", frm, EventArgs.Empty)
         Assert.Equal("月次報告書", title)
+        Assert.True(dialog)
         Dim text = PrintedPdf(started, "-layout")
+        Assert.Matches("作成日時\s+" & Now.ToString("yyyy/MM/dd"), text)
         Assert.Contains("月次報告書", text)
         Assert.Contains("集計年月：2025年12月", text)
         Assert.Contains("OTC医薬品", text)

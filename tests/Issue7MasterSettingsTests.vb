@@ -173,6 +173,8 @@ Public Class Issue7MasterSettingsTests
         Dim f = Open(Of frm71MNT_担当)()
         Dim pages As Integer = 0
         Dim kensu As String = ""
+        Dim dialog As Boolean = False
+        Dim started = Now.AddSeconds(-1)
         WithDialogs(Sub() Click(f, "btnBCLIST_Click"),
                     Function(d)
                         If TypeOf d IsNot frm83バーコードシール Then Return False
@@ -180,12 +182,17 @@ Public Class Issue7MasterSettingsTests
                         kensu = seal.lblKENSU.Text
                         Assert.Equal("2000000000121", seal.GetType().GetMethod("LOGIN_BARCODE", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(seal, {12}))
                         pages = PageCount(seal.PrintDocument1)
-                        d.Close()
+                        ' 印刷 (it closes the form)
+                        dialog = PrintWithOk(seal)
                         Return True
                     End Function)
         Assert.Equal("ログイン", mod00MAIN.frm83バーコードシール_KUBUN)
         Assert.Equal("25 枚  (2 ページ)", kensu)
         Assert.Equal(2, pages)
+        Assert.True(dialog)
+        Dim text = PrintedPdf(started, "-layout")
+        Assert.Contains("担当1", text)
+        Assert.Contains("担当25", text)
         f.Close()
     End Sub
 

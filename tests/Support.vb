@@ -112,12 +112,17 @@ Public Module TestDb
         End Using
     End Sub
 
-    ''' <summary>Clicks a report form's 印刷 and answers its print dialog with OK.</summary>
-    Public Sub PrintWithOk(frm As Form)
-        Using WhenShown(Of Form)(Sub(dlg) dlg.AcceptButton.PerformClick(), Function(x) x.GetType().Namespace <> "ZALVITIA")
+    ''' <summary>Clicks a report form's 印刷 and answers its print dialog with OK; False when no dialog showed.</summary>
+    Public Function PrintWithOk(frm As Form) As Boolean
+        Dim answered As Boolean = False
+        Using WhenShown(Of Form)(Sub(dlg)
+                                     answered = True
+                                     dlg.AcceptButton.PerformClick()
+                                 End Sub, Function(x) x.GetType().Namespace <> "ZALVITIA")
             Click(frm, "btnPRINT_Click")
         End Using
-    End Sub
+        Return answered
+    End Function
 
     ''' <summary>
     ''' Waits for the PDF that the PDF printer writes for a job sent after started (cups-pdf puts

@@ -471,7 +471,7 @@ Public Class frm10レジ集計表印刷
             m_PrintCount = 0
 
             '印刷の開始
-            If e.PrintAction = System.Drawing.Printing.PrintAction.PrintToPrinter Then
+            If Not PrintDocument1.PrintController.IsPreview Then
                 TraceOut("プリンタダイアログを表示", 0)
                 With PrintDialog1
                     .AllowCurrentPage = False

@@ -441,7 +441,7 @@ Partial Public Class frm20月間実績帳票
         Try
             ' A preview also raises BeginPrint. The printer dialog is shown only for an actual
             ' print to a printer.
-            If e.PrintAction = PrintAction.PrintToPrinter Then
+            If Not PrintDocument1.PrintController.IsPreview Then
                 '印刷ダイアログボックスの実行
                 Call TraceOut("プリンタダイアログを表示", 0)
                 With PrintDialog1

@@ -298,7 +298,7 @@ Public Class frm59帳票印刷
                 .SetBounds(0, 0, 1366, 768)
                 .PrintPreviewControl.Zoom = 1.2
             End With
-            ' Renders every page through PrintDocument1 with PrintAction.PrintToPreview.
+            ' Renders every page through PrintDocument1 with a preview print controller (IsPreview).
             PrintPreviewDialog1.ShowDialog(CType(Me, IWin32Window))
 
             lblERRMSG.Text = ""
@@ -396,7 +396,7 @@ Public Class frm59帳票印刷
             ' Only real printing shows the printer dialog and resets m_NowPage and the timestamp.
             ' A preview relies on m_NowPage starting at 0 and on SYS_PRINT_DATE being set in
             ' btnPREVIEW_Click.
-            If e.PrintAction = Printing.PrintAction.PrintToPrinter Then
+            If Not PrintDocument1.PrintController.IsPreview Then
                 TraceOut("プリンタダイアログを表示", 0)
 
                 '▼印刷ダイアログの設定のため

@@ -144,7 +144,7 @@ Public Class frm83バーコードシール
     Private Sub PrintDocument1_BeginPrint(sender As Object, e As Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
 
         Try
-            If e.PrintAction = Printing.PrintAction.PrintToPrinter Then
+            If Not PrintDocument1.PrintController.IsPreview Then
                 With PrintDialog1
                     .AllowCurrentPage = False
                     .AllowPrintToFile = False
