@@ -82,10 +82,8 @@ Public Class Issue11MailManualTests
         Using t As New System.Windows.Forms.Timer With {.Interval = 100}
             AddHandler t.Tick,
                 Sub()
-                    For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToArray()
-                        If Not Shown(open) Then
-                            Continue For
-                        ElseIf TypeOf open Is ZALVITIA.frm92選択 Then
+                    For Each open As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).Where(AddressOf Shown).ToArray()
+                        If TypeOf open Is ZALVITIA.frm92選択 Then
                             Click(open, answer)
                         ElseIf TypeOf open Is ZALVITIA.frm91確認 Then
                             notice = {"lblMSG1", "lblMSG2", "lblMSG3"}.Select(Function(n) open.Controls.Find(n, True)(0).Text).ToArray()
