@@ -4,8 +4,8 @@ Partial Public Class frm20月間実績帳票
     Dim intOTCZAI As Integer
     ''' <summary>
     ''' Sets up the report columns, builds the department queries for the period and the year
-    ''' before, builds the budget queries, then resets paging. Returns 0 on every path that reaches
-    ''' the end.
+    ''' before, builds the budget queries, then resets paging. Returns 0 on success and -1 when
+    ''' building the queries fails.
     ''' </summary>
     Function 売上仕入月報_集計(ByRef iSDay As String, ByRef iEDay As String) As Integer
         Dim returnValue As Integer
@@ -13,7 +13,7 @@ Partial Public Class frm20月間実績帳票
         ' "20240301" gives "20230301". This runs before the Try, so a non-numeric year reaches the
         ' caller.
         Dim wSYEAR As String = CStr(CInt(Mid(iSDay, 1, 4)) - 1) & Mid(iSDay, 5)
-        Dim wEYEAR As String = CStr(CInt(Mid(iEDay, 1, 4)) - 1) & Mid(iEDay, 5)
+        Dim wEYEAR As String = If(iEDay.Length = 0, "", CStr(CInt(Mid(iEDay, 1, 4)) - 1) & Mid(iEDay, 5))
         returnValue = 0
 
         '1)見出し
@@ -179,10 +179,11 @@ Partial Public Class frm20月間実績帳票
             Dim wYM0 As String = DateAdd(DateInterval.Month, -1, CDate(Mid(SYS_PRINT_SDATE, 1, 4) & "/" & Mid(SYS_PRINT_SDATE, 5, 2) & "/" & Mid(SYS_PRINT_SDATE, 7, 2))).ToString("yyyy/MM")
             STR_SQL += " HAVING(D0030 = '" & wYM0 & "')"
 
-            returnValue = -1
+            returnValue = 0
         Catch ex As Exception
             ' Errors are reported, not rethrown, so the paging reset below still runs.
             ERROR_MESSAGE("mod21SOKET_SEISAN", "TENKEN_REPORT_SYUKEI_BUMON", ex.Message)
+            returnValue = -1
         End Try
 
         OLDKEY = 0      '改頁キー
@@ -192,7 +193,6 @@ Partial Public Class frm20月間実績帳票
         m_Pmax = CInt(Math.Ceiling(PRT_PRTDATA_CNT / PRT_PRTDATA_GYOSU))
         m_PrintCount = 0
 
-        returnValue = 0
         Return returnValue
     End Function
 
