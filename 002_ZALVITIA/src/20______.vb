@@ -62,10 +62,12 @@ Partial Public Class frm20月間実績帳票
             oy = oy + 4
 
             ' Subtotals and grand totals restart at zero on every page.
-            OLDKEY = PRT_URISHI(0).BGRP
+            OLDKEY = PRT_URISHI(m_PrintCount).BGRP
             PRT_URISHI_KEI.URI1 = 0
+            PRT_URISHI_KEI.URI2 = 0
             PRT_URISHI_KEI.URI3 = 0
             PRT_URISHI_KEI.SHI1 = 0
+            PRT_URISHI_KEI.SHI2 = 0
             PRT_URISHI_KEI.SHI3 = 0
             PRT_URISHI_ZEN.URI1 = 0
             PRT_URISHI_ZEN.URI2 = 0
@@ -77,7 +79,7 @@ Partial Public Class frm20月間実績帳票
             PRT_URISHI_ZEN.GEN1 = 0
             PRT_URISHI_ZEN.ARA1 = 0
 
-            OLDKEY = PRT_URISHI(0).BGRP
+            OLDKEY = PRT_URISHI(m_PrintCount).BGRP
 
             Dim PCNT As Integer
             ' Prints at most PRT_PRTDATA_GYOSU rows. PCNT is the absolute row index. On reaching
@@ -149,53 +151,53 @@ Partial Public Class frm20月間実績帳票
 
                 ' A zero divisor prints 0.0 instead of failing. For example, URI1 1,200 over URI2
                 ' 4,800 gives 25.0. The result is stored back into the row.
-                If PRT_URISHI(L).URI2 = 0 Then
-                    PRT_URISHI(L).RIT1 = 0
+                If PRT_URISHI(PCNT).URI2 = 0 Then
+                    PRT_URISHI(PCNT).RIT1 = 0
                 Else
-                    PRT_URISHI(L).RIT1 = PRT_URISHI(L).URI1 / PRT_URISHI(L).URI2 * 100
+                    PRT_URISHI(PCNT).RIT1 = PRT_URISHI(PCNT).URI1 / PRT_URISHI(PCNT).URI2 * 100
                 End If
-                If PRT_URISHI(L).SHI2 = 0 Then
-                    PRT_URISHI(L).RIT3 = 0
+                If PRT_URISHI(PCNT).SHI2 = 0 Then
+                    PRT_URISHI(PCNT).RIT3 = 0
                 Else
-                    PRT_URISHI(L).RIT3 = PRT_URISHI(L).SHI1 / PRT_URISHI(L).SHI2 * 100
+                    PRT_URISHI(PCNT).RIT3 = PRT_URISHI(PCNT).SHI1 / PRT_URISHI(PCNT).SHI2 * 100
                 End If
 
                 oy = oy + 4
                 px = tx + 10
                 px = px + PRT_RETSU(1).RHABA
-                e.Graphics.DrawString(PRT_URISHI(L).BUMN, F(8, "", ""), Brushes.Black, px, oy, STF)
+                e.Graphics.DrawString(PRT_URISHI(PCNT).BUMN, F(8, "", ""), Brushes.Black, px, oy, STF)
                 px = px + 5
-                e.Graphics.DrawString(PRT_URISHI(L).BNAM, F(8, "", ""), Brushes.Black, px, oy)
+                e.Graphics.DrawString(PRT_URISHI(PCNT).BNAM, F(8, "", ""), Brushes.Black, px, oy)
                 px = px + PRT_RETSU(2).RHABA
                 px = px + PRT_RETSU(3).RHABA
-                e.Graphics.DrawString(PRT_URISHI(L).URI1.ToString("#,0"), F(8, "", ""), Brushes.Black, px, oy, STF)
+                e.Graphics.DrawString(PRT_URISHI(PCNT).URI1.ToString("#,0"), F(8, "", ""), Brushes.Black, px, oy, STF)
                 px = px + PRT_RETSU(4).RHABA + 5
-                e.Graphics.DrawString(PRT_URISHI(L).URI2.ToString("#,0"), F(8, "", ""), Brushes.Black, px, oy, STF)
+                e.Graphics.DrawString(PRT_URISHI(PCNT).URI2.ToString("#,0"), F(8, "", ""), Brushes.Black, px, oy, STF)
                 px = px + PRT_RETSU(5).RHABA + 5
-                e.Graphics.DrawString(PRT_URISHI(L).RIT1.ToString("0.0"), F(8, "", ""), Brushes.Black, px, oy, STF)
+                e.Graphics.DrawString(PRT_URISHI(PCNT).RIT1.ToString("0.0"), F(8, "", ""), Brushes.Black, px, oy, STF)
                 ' Columns 6 to 8 stay blank on department rows. px still advances past them so
                 ' that SHI1 lands under its own title.
                 px = px + PRT_RETSU(6).RHABA + 5
                 px = px + PRT_RETSU(7).RHABA + 5
                 px = px + PRT_RETSU(8).RHABA + 5
-                e.Graphics.DrawString(PRT_URISHI(L).SHI1.ToString("#,0"), F(8, "", ""), Brushes.Black, px, oy, STF)
+                e.Graphics.DrawString(PRT_URISHI(PCNT).SHI1.ToString("#,0"), F(8, "", ""), Brushes.Black, px, oy, STF)
                 px = px + PRT_RETSU(9).RHABA + 5
-                e.Graphics.DrawString(PRT_URISHI(L).SHI2.ToString("#,0"), F(8, "", ""), Brushes.Black, px, oy, STF)
+                e.Graphics.DrawString(PRT_URISHI(PCNT).SHI2.ToString("#,0"), F(8, "", ""), Brushes.Black, px, oy, STF)
                 px = px + PRT_RETSU(10).RHABA + 5
-                e.Graphics.DrawString(PRT_URISHI(L).RIT3.ToString("0.0"), F(8, "", ""), Brushes.Black, px, oy, STF)
+                e.Graphics.DrawString(PRT_URISHI(PCNT).RIT3.ToString("0.0"), F(8, "", ""), Brushes.Black, px, oy, STF)
                 px = px + PRT_RETSU(11).RHABA + 5
                 px = px + PRT_RETSU(12).RHABA + 5
                 px = px + PRT_RETSU(13).RHABA + 5
                 ' "#,#" prints nothing for a zero stock value. The other amounts use "#,0" and
                 ' print 0.
-                e.Graphics.DrawString(PRT_URISHI(L).ZAI1.ToString("#,#"), F(8, "", ""), Brushes.Black, px, oy, STF)
+                e.Graphics.DrawString(PRT_URISHI(PCNT).ZAI1.ToString("#,#"), F(8, "", ""), Brushes.Black, px, oy, STF)
                 px = px + PRT_RETSU(14).RHABA + 5
                 px = px + PRT_RETSU(15).RHABA + 5
                 oy = oy + 14
-                PRT_URISHI_KEI.URI1 += PRT_URISHI(L).URI1
-                PRT_URISHI_KEI.URI2 += PRT_URISHI(L).URI2
-                PRT_URISHI_KEI.SHI1 += PRT_URISHI(L).SHI1
-                PRT_URISHI_KEI.SHI2 += PRT_URISHI(L).SHI2
+                PRT_URISHI_KEI.URI1 += PRT_URISHI(PCNT).URI1
+                PRT_URISHI_KEI.URI2 += PRT_URISHI(PCNT).URI2
+                PRT_URISHI_KEI.SHI1 += PRT_URISHI(PCNT).SHI1
+                PRT_URISHI_KEI.SHI2 += PRT_URISHI(PCNT).SHI2
             Next
 
             売上仕入月報_小計計算(OLDKEY)
