@@ -301,6 +301,7 @@ Public Class frm78MNT_取引
             txtKINGAKU.Text = ""
 
             btnUPDATE.Image = btnTSUIKA.Image
+            btnUPDATE.Visible = True
             ' A new code has nothing to delete.
             btnDELETE.Visible = False
 
