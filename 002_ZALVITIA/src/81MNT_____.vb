@@ -259,9 +259,9 @@ Public Class frm81MNT_キー割付
         End If
         'btnTSUIKAのイメージを取得し保存（見えない）
         'btnHENKOのイメージを見えないbtnTSUIKAのイメージと入れ替える
-        If lblNAME.Text = "" Then
+        If lblNAME.Text = "" AndAlso lblHINMEI.Text = "" Then
             ' The add image is used when no existing name was found. Products write their name to
-            ' lblHINMEI, so for products lblNAME is always empty here.
+            ' lblHINMEI, so both labels are checked.
             btnHENKO.Image = btnTSUIKA.Image
         End If
 
@@ -334,8 +334,7 @@ Public Class frm81MNT_キー割付
     Private Sub txtCODE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCODE.KeyPress
 
         lblERRMSG.Text = ""
-        ' Checks run only when Enter is pressed in this field. The save button does not repeat
-        ' them.
+        ' Checks run when Enter is pressed in this field. The save button repeats them.
         If e.KeyChar = ChrW(Keys.Enter) Then
 
             ' Handled so the Enter key is not processed further by the text box.
@@ -375,6 +374,12 @@ Public Class frm81MNT_キー割付
 
     Private Sub btnKAKUTEI_Click(sender As Object, e As EventArgs) Handles btnHENKO.Click
 
+
+        txtCODE_KeyPress(txtCODE, New KeyPressEventArgs(ChrW(Keys.Enter)))
+        If lblERRMSG.Text <> "" Then
+            Exit Sub
+        End If
+        Dim W_OK As Boolean = False
 
         ' D0010 is always 1 for settings saved here.
         M_PSET.D0010 = 1
@@ -459,6 +464,7 @@ Public Class frm81MNT_キー割付
                     frm09OnRegiDB.ShowDialog()
 
                     If MySQL_REC(MySQL_CNT - 1) = MySQL_OK Then
+                        W_OK = True
                     Else
                     End If
 
@@ -481,6 +487,7 @@ Public Class frm81MNT_キー割付
                     frm09OnRegiDB.ShowDialog()
 
                     If MySQL_REC(MySQL_CNT - 1) = MySQL_OK Then
+                        W_OK = True
                     Else
 
                     End If
@@ -491,7 +498,11 @@ Public Class frm81MNT_キー割付
             ERROR_MESSAGE("", "M_BRUI_GET", ex.Message)
         End Try
 
-        ' Set to OK and closed whatever the database result was, and also after an exception.
+        ' Set to OK and closed only when the row was stored. Otherwise the screen stays open.
+        If Not W_OK Then
+            lblERRMSG.Text = "保存できませんでした。"
+            Exit Sub
+        End If
         frm81MNT_キー割付_RET = "OK"
         Me.Close()
 
