@@ -148,8 +148,11 @@ Partial Public Class frm00MAIN
                 Dim wkpath As String = SYS_UPD_PATH & "\Down\version.txt"
 
                 Dim wc As WebClient = New WebClient()
-                wc.DownloadFile(wkuri, wkpath)
-                wc.Dispose()
+                Try
+                    wc.DownloadFile(wkuri, wkpath)
+                Finally
+                    wc.Dispose()
+                End Try
 
             Catch ex As Exception
                 Return retBOOL
