@@ -225,7 +225,7 @@ Partial Public Class frm00MAIN
                 Me.btnFKEY11.Image = picIMG09.Image
                 Me.btnFKEY12.Image = picIMG09.Image
                 Me.btnFKEY13.Image = picIMG09.Image
-                Me.btnESC.Image = picEND.Image
+                Me.btnESC.Image = picBACK.Image
         End Select
 
     End Sub
