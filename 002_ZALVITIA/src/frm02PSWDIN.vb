@@ -14,6 +14,7 @@ Public Class frm02PSWDIN
         txtPSWD1.Text = ""
         txtPSWD2.Text = ""
         txtPSWD3.Text = ""
+        txtMAILADR.Text = M_ONPHRUSR.MAILADR
         DSP_ERROR_MSG(StatusStrip1, lblERRMSG, "", True)
 
         If M_ONPHRUSR.PASSWD = "" Then
@@ -139,26 +140,32 @@ Public Class frm02PSWDIN
             Exit Sub
         End If
         ' パスワード設定モード　入力チェック
+        If txtPSWD2.Text = "" Then
+            DSP_ERROR_MSG(StatusStrip1, lblERRMSG, "パスワードを入力してください", True)
+            Exit Sub
+        End If
         If txtPSWD2.Text <> txtPSWD3.Text Then
             DSP_ERROR_MSG(StatusStrip1, lblERRMSG, "新しい２つのパスワードが異なります", True)
             Exit Sub
         End If
         txtPSWD1.Focus()
-        M_ONPHRUSR.PASSWD = txtPSWD2.Text
-        M_ONPHRUSR.MAILADR = txtMAILADR.Text
         Try
             MySQL_MODE = "update"
             MySQL_SQL = ""
             MySQL_SQL = MySQL_SQL & "UPDATE m_onphrusr "
-            MySQL_SQL = MySQL_SQL & "   SET passwd  = '" & SQL_ESCAPE(M_ONPHRUSR.PASSWD) & "',"
-            MySQL_SQL = MySQL_SQL & "       mailadr = '" & SQL_ESCAPE(M_ONPHRUSR.MAILADR) & "',"
+            MySQL_SQL = MySQL_SQL & "   SET passwd  = '" & SQL_ESCAPE(txtPSWD2.Text) & "',"
+            MySQL_SQL = MySQL_SQL & "       mailadr = '" & SQL_ESCAPE(txtMAILADR.Text) & "',"
             MySQL_SQL = MySQL_SQL & "       logindate = '" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "'"
             MySQL_SQL = MySQL_SQL & " WHERE macaddr = '" & SQL_ESCAPE(M_ONPHRUSR.MACADDR) & "'"
             My.Forms.frm08MySQLServer.ShowDialog()
 
             If MySQL_REC(0) = "ＳＱＬ実行完了" Then
+                M_ONPHRUSR.PASSWD = txtPSWD2.Text
+                M_ONPHRUSR.MAILADR = txtMAILADR.Text
                 SYS_TANTOU_KEKKA = "OK"
                 Me.Close()
+            Else
+                DSP_ERROR_MSG(StatusStrip1, lblERRMSG, "パスワードの登録に失敗しました", True)
             End If
 
         Catch er As Exception
