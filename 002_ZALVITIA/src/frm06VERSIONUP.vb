@@ -66,9 +66,9 @@ Public Class frm06VERSIONUP
                     lblProgressMSG.Text = "新しいシステムをダウンロードしています。"
                     Try
                         If M_ONPHRUSR.UPDKBN = "" Then M_ONPHRUSR.UPDKBN = "0"
-                        Dim WebClient As New System.Net.WebClient()
-                        WebClient.DownloadFile("http://www.update-vendor.example/update/ZALVITIA" & M_ONPHRUSR.UPDKBN & "/" & SYS_VARUP_FILENAME, SYS_UPD_PATH & "\Down\" & SYS_VARUP_FILENAME)
-                        WebClient.Dispose()
+                        Using WebClient As New System.Net.WebClient()
+                            WebClient.DownloadFile("http://www.update-vendor.example/update/ZALVITIA" & M_ONPHRUSR.UPDKBN & "/" & SYS_VARUP_FILENAME, SYS_UPD_PATH & "\Down\" & SYS_VARUP_FILENAME)
+                        End Using
                     Catch ex As Exception
                         TraceOut("◆ダウンロード失敗", 0)
                         btnBACK.Visible = True
@@ -96,6 +96,12 @@ Public Class frm06VERSIONUP
                         TraceOut("◆ダウンロード解凍完了", 0)
                     Catch ex As Exception
                         Call ERROR_MESSAGE("frm06VERSIONUP", "Timer1", ex.Message)
+                        lblMSG1.Text = "チェーン店舗管理システム ZALVITIA のバージョンアップに失敗しました"
+                        Panel1.Visible = False
+                        btnBACK.Visible = True
+                        btnNEXT.Enabled = False
+                        btnBACK.Left = btnNEXT.Left
+                        Return
                     End Try
 
                 Case Else
