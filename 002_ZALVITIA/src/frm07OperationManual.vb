@@ -4,6 +4,7 @@ Public Class frm07OperationManual
         SYS_FORM_NAME_SAV2 = SYS_FORM_NAME				'2011/10/20
         SYS_FORM_NAME = Me.Name					'2011/10/20
 
+        Me.KeyPreview = True
         lblKUBUN.Text = SYS_HELP_NAME
 
         ' Only the document title shows the index page and the INDEX button; any other help name
@@ -27,7 +28,9 @@ Public Class frm07OperationManual
             Case Keys.Escape
                 btnCANCEL_Click(sender, e)
             Case Keys.F12
-                btnINDEX_Click(sender, e)
+                If btnINDEX.Visible = True Then
+                    btnINDEX_Click(sender, e)
+                End If
         End Select
     End Sub
     Private Sub btnINDEX_Click(sender As Object, e As EventArgs) Handles btnINDEX.Click
