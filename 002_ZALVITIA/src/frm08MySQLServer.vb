@@ -8,7 +8,7 @@ Public Class frm08MySQLServer
     Private Sub frm09MySQLServer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Online服务器上的URL
         WebBrowser1.Url = New Uri("http://www.dbrelay-host.example/phpdev/mysql.php?mode=" +
-                                      MySQL_MODE + "&sql=" + MySQL_SQL)
+                                      MySQL_MODE + "&sql=" + Uri.EscapeDataString(MySQL_SQL))
     End Sub
 
     Private Sub WebBrowser1_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) _
