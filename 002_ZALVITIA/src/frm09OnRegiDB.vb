@@ -15,12 +15,12 @@ Public Class frm09OnRegiDB
             If MySQL_MODE = "mline" Then
                 Dim i As Integer = 0
                 For cnt = 0 To MySQL_SQL_CNT - 1
-                    url += "&sql" + i.ToString + "=" + MySQL_SQL_TB(i)
+                    url += "&sql" + i.ToString + "=" + Uri.EscapeDataString(MySQL_SQL_TB(i))
                     i += 1
                 Next
                 url += "&sql" + i.ToString + "="
             Else
-                url += "&sql=" + MySQL_SQL
+                url += "&sql=" + Uri.EscapeDataString(MySQL_SQL)
             End If
             WebBrowser1.Url = New Uri(url)
         End If
