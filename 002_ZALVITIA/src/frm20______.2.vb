@@ -96,9 +96,11 @@ Partial Public Class frm20月間実績帳票
 
     Public Sub 調剤報酬レポート_印刷(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
+        Dim stf As StringFormat = Nothing
+
         Try
 
-            Dim stf As New StringFormat()
+            stf = New StringFormat()
             stf.Alignment = StringAlignment.Far
 
             Dim J As Integer
@@ -123,7 +125,7 @@ Partial Public Class frm20月間実績帳票
             ' Example: 71 rows at 35 per page gives 3 pages. With zero rows it gives 0.
             m_Pmax = System.Math.Ceiling(HOUSYU_SYUKEI_CNT / ページサイズ)
 
-            ' Slots 1 and 2 are set only for the two titles below. The detail rows read slots 1 to
+            ' Slots 1 and 2 are set only for the titles below. The detail rows read slots 1 to
             ' 11 by fixed index, so these assignments must stay in the same order.
             J = 1
             If SYS_REPORT_TITLE = "日別調剤報酬" Then
@@ -132,7 +134,7 @@ Partial Public Class frm20月間実績帳票
                 J += 1
                 PRT_RETSU(J).RNAME = "レセ件数"
                 PRT_RETSU(J).RHABA = 50
-            ElseIf SYS_REPORT_TITLE = "保険種別別実績" Then
+            ElseIf SYS_REPORT_TITLE = "保険種別別実績" OrElse SYS_REPORT_TITLE = "医療機関別実績" OrElse SYS_REPORT_TITLE = "薬剤師別実績" Then
                 PRT_RETSU(J).RNAME = "構成比率"
                 PRT_RETSU(J).RHABA = 50
                 J += 1
@@ -290,6 +292,7 @@ Partial Public Class frm20月間実績帳票
         Catch oExcept As Exception
             ERROR_MESSAGE("", "調剤報酬レポート", oExcept.Message)
         Finally
+            If stf IsNot Nothing Then stf.Dispose()
         End Try
 
     End Sub
@@ -393,6 +396,8 @@ Partial Public Class frm20月間実績帳票
             Return 0
 
         Catch oExcept As Exception
+            SYS_PRINT_ERROR = oExcept.Message
+            Return -1
         Finally
         End Try
 
