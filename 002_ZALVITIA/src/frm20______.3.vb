@@ -499,9 +499,9 @@ Partial Public Class frm20月間実績帳票
             LCnt = LCnt + 1
             PRT_RETSU_CNT = LCnt
 
-            ' The page count divides all columns, including code and name, by 12. With 20
-            ' departments, PRT_RETSU_CNT is 2 + 20 + 2 = 24, which gives 2 pages.
-            m_Pmax = CInt(Math.Ceiling(PRT_RETSU_CNT / MaxLineCount))
+            ' The page count divides the columns after code and name by 13, the number each page
+            ' draws. With 20 departments, PRT_RETSU_CNT is 2 + 20 + 2 = 24, so 22 columns give 2 pages.
+            m_Pmax = CInt(Math.Ceiling((PRT_RETSU_CNT - 2) / (MaxLineCount + 1)))
 
             'タイトル
 
@@ -540,13 +540,9 @@ Partial Public Class frm20月間実績帳票
             Index = Index + PRT_RETSU(1).RHABA
 
             ' Only the department columns are split across pages. Code and name repeat on each
-            ' page. Page 1 draws columns 2 to 14 (13 columns). Page 2 starts at 2 + 12 + 1 = 15
-            ' and runs to 27.
-            ICnt = 2 + MaxLineCount * (m_Page - 1)
-
-            If m_Page > 1 Then
-                ICnt = ICnt + 1
-            End If
+            ' page. Each page draws 13 columns: page 1 columns 2 to 14, page 2 columns 15 to 27,
+            ' page 3 columns 28 to 40.
+            ICnt = 2 + (MaxLineCount + 1) * (m_Page - 1)
 
             PageCnt = ICnt + MaxLineCount
 
