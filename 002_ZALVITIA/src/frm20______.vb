@@ -113,9 +113,11 @@ Partial Public Class frm20月間実績帳票
                 Next i
                 W_TENP_CNT = M_TENP_CNT
             End If
-            ' With an empty store list this assignment throws, and the catch ends Load before the
-            ' printer and panel setup below it.
-            cmbTENPO.SelectedIndex = 0
+            ' With an empty store list no store is selected, and the printer and panel setup
+            ' below still runs.
+            If cmbTENPO.Items.Count > 0 Then
+                cmbTENPO.SelectedIndex = 0
+            End If
 
             btnFOCUS.Top = 500
 
@@ -245,6 +247,7 @@ Partial Public Class frm20月間実績帳票
             Cursor = Cursors.Default
 
         Catch ex As Exception
+            Cursor = Cursors.Default
             Call ERROR_MESSAGE("frm20月間実績帳票", "btnPREVIEW_Click", ex.Message)
         End Try
     End Sub
@@ -297,6 +300,7 @@ Partial Public Class frm20月間実績帳票
 
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             Call ERROR_MESSAGE("frm20月間実績帳票", "btnPRINT_Click", ex.Message)
         End Try
     End Sub
@@ -334,12 +338,14 @@ Partial Public Class frm20月間実績帳票
             Dim dt2 As DateTime
             Dim dt3 As DateTime
             '集計の開始日、終了日の設定
-            dt1 = CDate(cmbYYMM1.Text & "1日")
-            SYS_PRINT_SDATE = dt1.ToString("yyyyMMdd")
-            dt2 = CDate(cmbYYMM2.Text & "1日")
-            dt2 = DateAdd(DateInterval.Month, 1, dt2)
-            dt3 = DateAdd(DateInterval.Day, -1, dt2)
-            SYS_PRINT_EDATE = dt3.ToString("yyyyMMdd")
+            If SYS_REPORT_TITLE <> "調剤実績一覧" Then
+                dt1 = CDate(cmbYYMM1.Text & "1日")
+                SYS_PRINT_SDATE = dt1.ToString("yyyyMMdd")
+                dt2 = CDate(cmbYYMM2.Text & "1日")
+                dt2 = DateAdd(DateInterval.Month, 1, dt2)
+                dt3 = DateAdd(DateInterval.Day, -1, dt2)
+                SYS_PRINT_EDATE = dt3.ToString("yyyyMMdd")
+            End If
 
             PrintDocument1.PrinterSettings.PrinterName = M_SYSF_TB(71).PARA1
 
