@@ -163,6 +163,10 @@ Public Class frm45日報
             ' data.
             If SYS_CALEN_DATE = "" Then
                 lblDATE.Text = ""
+                lvwNIPOU.Items.Clear()
+                D_NIPO_COUNT = 0
+                btnPRINT.Enabled = False
+                SYS_PRINT_JOKEN = ""
             Else
                 SYS_NDATE1 = SYS_CALEN_DATE
                 SYS_NDATE2 = SYS_CALEN_DATE
@@ -267,6 +271,12 @@ Public Class frm45日報
 
                 lblDATE.Text = Mid(SYS_CALEN_DATE, 1, 4) & "/" & Mid(SYS_CALEN_DATE, 5, 2) & "/" & Mid(SYS_CALEN_DATE, 7, 2)
 
+                intSTART = 1
+                radNIKKEI.Checked = True
+                lblSEL_TITLE.Text = "営業日"
+                cmbNENGETSU.Visible = False
+                intSTART = 0
+
                 '画面表示処理
                 GAMEN_HYOUJI()
 
@@ -339,6 +349,7 @@ Public Class frm45日報
                 SYS_NDATE1 = SYS_CALEN_DATE
                 SYS_NDATE2 = SYS_CALEN_DATE
                 cmbNENGETSU.Visible = False
+                SYS_PRINT_JOKEN = "店舗：" & cmbTENPO.Text & "　　　営業日：" & lblDATE.Text
             Else
                 lblSEL_TITLE.Text = "営業年月"
                 cmbNENGETSU.Visible = True
@@ -353,6 +364,7 @@ Public Class frm45日報
                 ' The combo text is set to the month of that range so the screen shows the period
                 ' used.
                 cmbNENGETSU.Text = Mid(SYS_NDATE1, 1, 4) & "年" & Mid(SYS_NDATE1, 5, 2) & "月"
+                SYS_PRINT_JOKEN = "集計年月：" & Mid(SYS_NDATE1, 1, 4) & "年" & Mid(SYS_NDATE1, 5, 2) & "月"
             End If
 
             intSTART = 0
@@ -427,6 +439,8 @@ Public Class frm45日報
             '   --実行--
             If NIPPOU_DATA_SAKUSEI(SYS_NDATE1, SYS_NDATE2) = False Then
                 SYS_PRINT_GYOSU = W_GYO
+                D_NIPO_COUNT = 0
+                btnPRINT.Enabled = False
                 pnlSYUKEI.Visible = False
                 Exit Sub
             End If
