@@ -159,7 +159,7 @@ Public Class frm47日報_仕訳
         If txtSAVE_PATH.Text = "" Then
             sfd.InitialDirectory = "C:\"
         Else
-            sfd.InitialDirectory = txtSAVE_PATH.Text
+            sfd.InitialDirectory = System.IO.Path.GetDirectoryName(txtSAVE_PATH.Text)
 
         End If
 
