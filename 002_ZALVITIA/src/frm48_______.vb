@@ -181,15 +181,14 @@ Partial Public Class frm48日報_カレンダ
             End If
         Next
 
-        ' Uses equality, not a greater-than test. The month buttons stop exactly at the months of
-        ' SYS_CALENDAR_TO and SYS_CALENDAR_FROM, and the Load and month-step code never move past
-        ' those months.
-        If datDATE.ToString("yyyyMM") = Mid(SYS_CALENDAR_TO, 1, 6) Then
+        ' Uses ordered tests on fixed-width yyyyMM. The month buttons stop at the months of
+        ' SYS_CALENDAR_TO and SYS_CALENDAR_FROM, even when Load opens on a month past them.
+        If datDATE.ToString("yyyyMM") >= Mid(SYS_CALENDAR_TO, 1, 6) Then
             btnNEXT.Enabled = False
         Else
             btnNEXT.Enabled = True
         End If
-        If datDATE.ToString("yyyyMM") = Mid(SYS_CALENDAR_FROM, 1, 6) Then
+        If datDATE.ToString("yyyyMM") <= Mid(SYS_CALENDAR_FROM, 1, 6) Then
             btnBACK.Enabled = False
         Else
             btnBACK.Enabled = True
