@@ -33,6 +33,11 @@ Public Class frm52買掛支払
 
         lblERRMSG.Text = ""
 
+        If Not IsNumeric(txtSHIHARAI.Text) Then
+            lblERRMSG.Text = "支払金額を数値で入力してください。"
+            Exit Sub
+        End If
+
         D_KKKE.D0010 = D_SIIRESAKI.年月
         D_KKKE.D0020 = D_SIIRESAKI.仕入先コード
 
@@ -43,7 +48,7 @@ Public Class frm52買掛支払
             D_KKKE.D0030 = CInt(txtSHIHARAI.Text)
         Else
             ' D0030 keeps the running paid total, not this payment alone; e.g. 10,000 already paid
-            ' plus 5,000 entered stores 15,000. CInt throws on blank or non-numeric text.
+            ' plus 5,000 entered stores 15,000. Blank or non-numeric text is rejected above.
             D_KKKE.D0030 = D_SIIRESAKI.支払金額 + CInt(txtSHIHARAI.Text)
         End If
 
