@@ -34,8 +34,8 @@ Public Class frm54OTC在庫一覧
         cmbSHIIRE.Items.Add("全て")
         If (M_SIRE_GETALL()) Then
             For intWK As Integer = 0 To M_SIRE_CNT - 1
-                ' Supplier codes 888 and 999 are left out of the filter list. The leading 全て entry
-                ' shifts positions by one, which the change handler undoes with SelectedIndex - 1.
+                ' Supplier codes 888 and 999 are left out of the filter list. The change handler
+                ' reads the code from the start of the selected entry's text.
                 If M_SIRE_TB(intWK).D0010 <> 888 And M_SIRE_TB(intWK).D0010 <> 999 Then
                     cmbSHIIRE.Items.Add(M_SIRE_TB(intWK).D0010 & " " & M_SIRE_TB(intWK).D0020)
                 End If
@@ -48,7 +48,8 @@ Public Class frm54OTC在庫一覧
         cmbBUMON.Items.Add("全て")
         If M_BUMN_GETALL("OTC") Then
             For intWK As Integer = 0 To M_BUMN_CNT - 1
-                ' Department code 999 is left out of the filter list.
+                ' Department code 999 is left out of the filter list. The change handler reads the
+                ' code from the start of the selected entry's text.
                 If M_BUMN_TB(intWK).D0010 <> 999 Then
                     cmbBUMON.Items.Add(M_BUMN_TB(intWK).D0010 & " " & M_BUMN_TB(intWK).D0030)
                 End If
@@ -118,8 +119,8 @@ Public Class frm54OTC在庫一覧
         End Select
         btnREPORT1.Visible = True
         intSTART = 0
-        ' Sets the current-term range. picSEL1_OFF_Click does not reload the list, so ZAIKO_HYOUJI
-        ' follows.
+        ' Sets the current-term range. picSEL1_OFF_Click reloads only for its own button, so
+        ' ZAIKO_HYOUJI follows.
         picSEL1_OFF_Click(sender, e)
         Call ZAIKO_HYOUJI()
     End Sub
@@ -129,7 +130,7 @@ Public Class frm54OTC在庫一覧
         If cmbSHIIRE.SelectedIndex = 0 Then
             intSIIRE = 0
         Else
-            intSIIRE = M_SIRE_TB(cmbSHIIRE.SelectedIndex - 1).D0010
+            intSIIRE = CInt(Split(CStr(cmbSHIIRE.SelectedItem), " ")(0))
         End If
         ' The barcode is cleared so the new filter lists by supplier or department, not by the
         ' last scanned code.
@@ -142,7 +143,7 @@ Public Class frm54OTC在庫一覧
         If cmbBUMON.SelectedIndex = 0 Then
             intBUMON = 0
         Else
-            intBUMON = M_BUMN_TB(cmbBUMON.SelectedIndex - 1).D0010
+            intBUMON = CInt(Split(CStr(cmbBUMON.SelectedItem), " ")(0))
         End If
         txtJANCD.Text = ""
         Call ZAIKO_HYOUJI()
@@ -227,6 +228,8 @@ Public Class frm54OTC在庫一覧
             End If
             lblSYUKEI.Visible = False
         Catch ex As Exception
+            lblSYUKEI.Visible = False
+            ERROR_MESSAGE(Me.Name, "ZAIKO_HYOUJI", ex.Message)
             Exit Sub
         End Try
     End Sub
@@ -262,6 +265,7 @@ Public Class frm54OTC在庫一覧
             txtJANCD.Text = ""
             pnlRIREKI.Visible = False
             lblSYUKEI.Visible = False
+            If sender Is picSEL1_OFF Then Call ZAIKO_HYOUJI()
         Catch ex As Exception
             ERROR_MESSAGE("", "", ex.Message)
         End Try
@@ -295,7 +299,11 @@ Public Class frm54OTC在庫一覧
         cmbNENGETSU.Visible = True
         ' Choosing the latest month end goes through cmbNENGETSU_SelectedIndexChanged, which sets
         ' the range and reloads. With no entries, NENIDX is 0 and index -1 just clears the choice.
-        cmbNENGETSU.SelectedIndex = NENIDX - 1
+        If NENIDX > 0 And cmbNENGETSU.SelectedIndex = NENIDX - 1 Then
+            Call cmbNENGETSU_SelectedIndexChanged(sender, e)
+        Else
+            cmbNENGETSU.SelectedIndex = NENIDX - 1
+        End If
         txtJANCD.Focus()
     End Sub
 
@@ -323,10 +331,8 @@ Public Class frm54OTC在庫一覧
             '行選択色戻し
             If intSELGOU > -1 Then
                 lvwZaikoList.Items(intSELGOU).BackColor = Color.White
-                If D_TZAI_TB(intSELGOU).HATEN <> 0 Then
-                    If D_TZAI_TB(intSELGOU).ZAIKO < D_TZAI_TB(intSELGOU).HATEN Then
-                        lvwZaikoList.Items(intSELGOU).BackColor = Color.LawnGreen
-                    End If
+                If D_TZAI_TB(intSELGOU).HACHU > 0 Then
+                    lvwZaikoList.Items(intSELGOU).BackColor = Color.LawnGreen
                 End If
             End If
             ' The item index doubles as the D_TZAI_TB index because ZAIKO_HYOUJI adds rows in
@@ -367,6 +373,9 @@ Public Class frm54OTC在庫一覧
     Private Sub picRIREKI_OFF_Click(sender As Object, e As EventArgs) Handles picRIREKI_OFF.Click
         '行選択色戻し
         lvwZaikoList.Items(intSELGOU).BackColor = Color.White
+        If D_TZAI_TB(intSELGOU).HACHU > 0 Then
+            lvwZaikoList.Items(intSELGOU).BackColor = Color.LawnGreen
+        End If
         pnlRIREKI.Visible = False
         intSELGOU = -1
     End Sub
@@ -728,6 +737,7 @@ Public Class frm54OTC在庫一覧
         ' combo is blanked.
         intSTART = 1
         cmbSHIIRE.SelectedIndex = -1
+        intSIIRE = 0
         Call ZAIKO_HYOUJI()
         intSTART = 0
         Exit Sub
