@@ -139,7 +139,7 @@ Public Class frm59帳票印刷
                         If I > 0 Then L_WRK += ","
                         If SYS_PRINT_KOUTB(I).KTYPE = 1 Then
                             If IsNumeric(SYS_PRINT_GYOTB(R, I)) Then
-                                L_WRK += CInt(SYS_PRINT_GYOTB(R, I)).ToString()
+                                L_WRK += CDec(SYS_PRINT_GYOTB(R, I)).ToString()
                             Else
                                 L_WRK += SYS_PRINT_GYOTB(R, I)
                             End If
@@ -194,6 +194,7 @@ Public Class frm59帳票印刷
 
             Dim I258R As Integer = 0
             Dim lineString As String
+            Try
             While (fck.Peek() >= 0)
                 lineString = fck.ReadLine
                 Dim lineStringSplit As String() = lineString.Split(","c)
@@ -211,7 +212,9 @@ Public Class frm59帳票印刷
                 End If
             End While
             SYS_PRINT_GYOSU = I258R
+            Finally
             fck.Close()
+            End Try
 
         End If
 
@@ -238,6 +241,7 @@ Public Class frm59帳票印刷
 
             If SET_PAPER_SIZE(M_SYSF_TB(71).PARA1, SYS_PRINT_PAPER_SIZE, SYS_PRINT_PAPER_MUKI) = False Then
                 '用紙サイズ設定エラー
+                Me.Cursor = Cursors.Default
                 MessageBox.Show("指定の用紙サイズが設定できませんでした。")
                 Exit Sub
             End If
@@ -284,6 +288,7 @@ Public Class frm59帳票印刷
 
             If SET_PAPER_SIZE(M_SYSF_TB(71).PARA1, SYS_PRINT_PAPER_SIZE, SYS_PRINT_PAPER_MUKI) = False Then
                 '用紙サイズ設定エラー
+                Me.Cursor = Cursors.Default
                 MessageBox.Show("指定の用紙サイズが設定できませんでした。")
                 Exit Sub
             End If
@@ -369,8 +374,8 @@ Public Class frm59帳票印刷
                 SYS_PRINT_SEIGYO(ICN) = "L"
                 SYS_PRINT_GYOTB(ICN, 0) = M_ITEM_TB(ICN).D0010
                 SYS_PRINT_GYOTB(ICN, 1) = M_ITEM_TB(ICN).D0020
-                ' "#,0" adds separators, e.g. 1234 → "1,234". CSV export turns KTYPE 1 cells back
-                ' into whole numbers with CInt.
+                ' "#,0" adds separators, e.g. 1234 → "1,234". CSV export strips the separators
+                ' from KTYPE 1 cells with CDec.
                 SYS_PRINT_GYOTB(ICN, 2) = M_ITEM_TB(ICN).D0050.ToString("#,0")
                 If picPRINT_ON.Visible Then     'バーコードの場合
                     SYS_PRINT_GYOTB(ICN, 3) = ""
