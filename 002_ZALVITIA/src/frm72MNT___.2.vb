@@ -144,7 +144,9 @@ Public Class frm72MNT_部門
 
             ' Keys.Add is the numeric keypad plus key.
             Case Keys.F12, Keys.Add
-                btnUPDATE_Click(sender, e)
+                If Panel1.Visible Then
+                    btnUPDATE_Click(sender, e)
+                End If
 
         End Select
 
@@ -763,6 +765,7 @@ Public Class frm72MNT_部門
         Dim frm As New frm01BACKFORM
         'フォームの表示
         frm.ShowDialog()
+        frm.Dispose()
         If frm92KAKUNIN_STS = "YES" Then
 
             ' Only the code is set on M_BUMN before the delete.
@@ -846,6 +849,7 @@ Public Class frm72MNT_部門
         Dim frm As New frm01BACKFORM
         'フォームの表示
         frm.ShowDialog()
+        frm.Dispose()
         ' Both summary combos are rebuilt from M_BSKB_TB and reset to 設定しない.
         BSKB_ICHIRAN_HYOUJI()
     End Sub
