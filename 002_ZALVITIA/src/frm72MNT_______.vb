@@ -311,6 +311,7 @@ Public Class frm72MNT_部門集計区分
         SYS_BLACKBACK_FORM = "frm92KAKUNIN"
         Dim objFrmBackForm As New frm01BACKFORM
         objFrmBackForm.ShowDialog()
+        objFrmBackForm.Dispose()
 
         ' Only an explicit YES deletes. Any other result leaves the record.
         If frm92KAKUNIN_STS = "YES" Then
