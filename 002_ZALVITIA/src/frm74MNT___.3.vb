@@ -94,7 +94,7 @@ Partial Public Class frm74MNT_商品
                     ' Setting -1 raises cmbBUMON_SelectedIndexChanged, which indexes M_BUMN_TB
                     ' with the selected index. The Try keeps any exception from that from ending
                     ' the display.
-                    cmbBUMON.SelectedIndex = -1 : lblZEIRITSU.Text = ""
+                    lblZEIRITSU.Text = "" : cmbBUMON.SelectedIndex = -1
                 Catch ex As Exception
                 End Try
                 '20221107
@@ -216,6 +216,9 @@ Partial Public Class frm74MNT_商品
                     If M_ITEM_GET2(M_ITEM.D0170) = True Then
                         lblHAKOMEI.Text = W_ITEM.D0020
                         lblIRISU.Text = W_ITEM.D0160
+                    Else
+                        lblHAKOMEI.Text = ""
+                        lblIRISU.Text = ""
                     End If
                 End If
                 txtBIKOU.Text = M_ITEM.D0230
