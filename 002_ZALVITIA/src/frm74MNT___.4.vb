@@ -162,9 +162,9 @@ Partial Public Class frm74MNT_商品
                     DSP_ERROR_MSG(StatusStrip1, lblERRMSG, "箱発注用商品コードが未登録です。", True)
                     Exit Sub
                 Else
-                    ' D0160 is the field this form fills from txtIRISU. A blank or "1" there means
+                    ' D0160 is the field this form fills from txtIRISU. A blank, "0" or "1" there means
                     ' the linked box item has no case quantity.
-                    If W_ITEM.D0160 = "" Or W_ITEM.D0160 = "1" Then
+                    If W_ITEM.D0160 = "" Or W_ITEM.D0160 = "0" Or W_ITEM.D0160 = "1" Then
                         DSP_ERROR_MSG(StatusStrip1, lblERRMSG, "設定した箱発注用商品コードは入数の設定がありません。", True)
                         Exit Sub
                     End If
@@ -188,7 +188,7 @@ Partial Public Class frm74MNT_商品
                         ' The loop body never uses ii, so the first pass decides: the selected
                         ' supplier either matches frm74MNT_SIR and the loop ends, or the save
                         ' stops here. A value of 99999999 skips this check.
-                        If M_SIRE_TB(cmbSHIIRE.SelectedIndex - 1).D0010 = frm74MNT_SIR Then
+                        If cmbSHIIRE.SelectedIndex > 0 AndAlso M_SIRE_TB(cmbSHIIRE.SelectedIndex - 1).D0010 = frm74MNT_SIR Then
                             '一致
                             Exit For
                         Else
@@ -516,7 +516,7 @@ Partial Public Class frm74MNT_商品
     Private Sub btnINSTORE_Click(sender As Object, e As EventArgs) Handles btnINSTORE.Click
         KENSAKU = 1
         cmbBUMON2.SelectedIndex = -1
-        cmbBUNRUI2.SelectedIndex = -1
+        cmbBUNRUI20.SelectedIndex = -1
         txtKENSAKU.Text = ""
         If M_ITEM_GET_JYOKEN("2", "0", "0", "", chkSYURYO.Checked, "", "", 0) = True Then
             ICHIRAN_HYOUJI()
@@ -535,7 +535,7 @@ Partial Public Class frm74MNT_商品
                 lblERRMSG.Text = "商品を検索してください（商品一覧に表示した商品を印刷します）"
             Else
                 If M_ITEM_CNT > 300 Then    '300件を超える場合は絞込みをさせる
-                    If (cmbBUMON2.SelectedIndex >= 0) Or (cmbBUNRUI20.SelectedIndex >= 0) Then
+                    If (cmbBUMON2.SelectedIndex > 0) Or (cmbBUNRUI20.SelectedIndex > 0) Then
                     Else
                         lblERRMSG.Text = "部門又は商品分類で絞込みを行ってください"
                         Exit Sub
