@@ -120,6 +120,7 @@ Public Class frm75MNT_理由
     Private Sub ICHIRAN_HYOUJI()
         Me.lvwICHIRAN.FullRowSelect = True
         Me.lvwICHIRAN.Items.Clear()
+        SELIDX = -1
 
         ' Above 19 rows the list widens from 259 to 280 and lblBARHD fills the header strip above
         ' the extra 21 pixels.
@@ -215,6 +216,10 @@ Public Class frm75MNT_理由
                     Me.txtZEIKUBUN.Text = "0"
                     Me.cmbZEIRITSU.Text = "10"
                     Me.txtINPKBN.Text = "0"
+                Else
+                    ' Type 1 keeps the values the hidden boxes start with.
+                    Me.txtZEIKUBUN.Text = "1"
+                    Me.txtINPKBN.Text = "1"
                 End If
 
                 ' btnTSUIKA and btnHENKO stay hidden and only hold the images that btnUPDATE
@@ -229,6 +234,11 @@ Public Class frm75MNT_理由
                     Call DSP_ERROR_MSG(Me.StatusStrip1, Me.lblERRMSG, M_RIYU.D0030 & "は変更・削除できません。", True)
                     Me.Cursor = Cursors.Default
                     Me.txtCODE.ReadOnly = False
+                    Me.pnlNAIYO.Visible = False
+                    Me.lblUPDKBN.Text = ""
+                    Me.lblUPDKBN.Visible = False
+                    Me.txtNAME.Text = ""
+                    Me.btnDELETE.Visible = False
 
                     Me.txtCODE.Focus()
                     Me.btnHYOJI.Visible = True
@@ -252,6 +262,9 @@ Public Class frm75MNT_理由
                 If Me.txtKUBUN.Text <> "1" Then
                     Me.txtZEIKUBUN.Text = M_RIYU.D0110
                     Me.cmbZEIRITSU.Text = M_RIYU.D0120
+                    Me.txtINPKBN.Text = M_RIYU.D0130
+                Else
+                    Me.txtZEIKUBUN.Text = M_RIYU.D0110
                     Me.txtINPKBN.Text = M_RIYU.D0130
                 End If
 
@@ -380,6 +393,7 @@ Public Class frm75MNT_理由
 
         Dim f As New frm01BACKFORM
         f.ShowDialog()
+        f.Dispose()
 
         If frm92KAKUNIN_STS = "YES" Then
             M_RIYU.D0010 = Me.txtKUBUN.Text
