@@ -222,11 +222,14 @@ Public Class frm77MNT_値引
             txtKEYDATA.ReadOnly = True
             btnHYOJI.Visible = False
 
+            Call NEBIKI_HYOUJI()
+
             For sI As Short = 0 To M_NEBI_CNT - 1
                 If M_NEBI_TB(sI).D0020 = txtKEYDATA.Text Then
                     '　→値引・割引マスタに存在する【変更】アクションの追加ボタンモードにする
                     Call TraceOut("変更モード　KEY=" & txtKEYDATA.Text, 0)
                     SELECT_IDX = sI
+                    lvwMasterList.Items(sI).BackColor = Color.LightPink
 
                     lblUPDKBN.Text = "変更"
                     txtNAME.Text = M_NEBI_TB(sI).D0030
@@ -268,6 +271,7 @@ Public Class frm77MNT_値引
                     ' Item discount code 8 cannot be renamed or deleted.
                     If txtKUBUN.Text = "1" And txtKEYDATA.Text = "8" Then
                         txtNAME.ReadOnly = True
+                        btnUPDATE.Image = btnHENKO.Image
                         btnDELETE.Visible = False
                     Else
                         txtNAME.ReadOnly = False
@@ -289,6 +293,7 @@ Public Class frm77MNT_値引
             ' leads to an update.
             lblUPDKBN.Text = "新規登録"
             txtNAME.Text = ""
+            txtNAME.ReadOnly = False
             cmbHOUHOU.SelectedIndex = -1
 
             lblKINGAKU.Visible = False
@@ -376,6 +381,7 @@ Public Class frm77MNT_値引
             SYS_BLACKBACK_FORM = "frm92KAKUNIN"
             Dim frm01 As New frm01BACKFORM
             frm01.ShowDialog()
+            frm01.Dispose()
             If frm92KAKUNIN_STS = "YES" Then
                 ' The key comes from the two locked boxes, so it is the entry that was shown.
                 M_NEBI.D0010 = txtKUBUN.Text
@@ -633,8 +639,8 @@ Public Class frm77MNT_値引
                 txtKINGAKU.Visible = True
                 lblTANI.Visible = True
                 cmbMAISU.SelectedIndex = -1
-                cmbMAISU.Visible = True
-                lblMAISU.Visible = True
+                cmbMAISU.Visible = (txtKUBUN.Text = "2")
+                lblMAISU.Visible = (txtKUBUN.Text = "2")
 
             Case 2  '率固定
                 lblKINGAKU.Text = "設定率"
@@ -647,7 +653,7 @@ Public Class frm77MNT_値引
                 cmbMAISU.Visible = False
                 lblMAISU.Visible = False
 
-            Case 1, 3    '金額入力 , 率入力
+            Case 1, 3, 4    '金額入力 , 率入力 , 売価変更
                 lblKINGAKU.Visible = False
                 txtKINGAKU.Visible = False
                 lblTANI.Visible = False
