@@ -317,9 +317,9 @@ Public Class frm79MNT_仕入
         If frm92KAKUNIN_STS = "YES" Then
             M_SIRE.D0010 = txtCODE.Text
             If M_SIRE_DEL() = True Then
+                Call M_MSTUPD_UPD("updsire")
                 '再取得
                 If M_SIRE_GETALL() = True Then
-                    Call M_MSTUPD_UPD("updsire")
                     '一覧表示
                     Call ICHIRAN_HYOUJI()
                     Call GAMEN_CLEAR()
