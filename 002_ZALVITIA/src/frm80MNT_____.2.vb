@@ -445,11 +445,10 @@ Partial Public Class frm80MNT_仕訳基本
 
                 DSP_DATA_TB(trow).D0050 = txtFLD_E(I).Text
 
-                ' In "売上" the E colour follows D0040 against D0010. In other categories E's
-                ' default is empty.
+                ' E's default is empty in every category, as in DISP_DATA.
                 Select Case SEL_MODE
                     Case "売上"
-                        If DSP_DATA_TB(trow).D0040 <> DSP_DATA_TB(trow).D0010 Then
+                        If DSP_DATA_TB(trow).D0050 <> "" Then
                             txtFLD_E(I).BackColor = Color.LightSalmon
                         Else
                             txtFLD_E(I).BackColor = Color.White
