@@ -40,8 +40,7 @@ Partial Public Class frm80MNT_仕訳基本
 
                     ' With this setting at "1", only the first department is split into one row
                     ' per M_BUMP entry. The main loop then starts at 1 so that department is not
-                    ' listed again. j becomes 1 even when M_BUMP_GETALL fails, and then the first
-                    ' department gets no row at all.
+                    ' listed again. j becomes 1 only when at least one split row was added.
                     If M_SYSF_TB(113).PARA2 = "1" Then
 
                         If M_BUMP_GETALL(M_BUMN_TB(0).D0010) = True Then
@@ -90,7 +89,7 @@ Partial Public Class frm80MNT_仕訳基本
 
                         End If
 
-                        j = 1
+                        If iCNT > 0 Then j = 1
 
                     End If
 
@@ -324,6 +323,8 @@ Partial Public Class frm80MNT_仕訳基本
 
                 '現金在高の場合
 
+                Me.lblTBLNAME.Text = "日　報　表　示　項　目"
+
                 DSP_DATA_CNT = 9
                 ' ReDim (9) makes indexes 0 to 9. With DSP_DATA_CNT at 9, only 0 to 8 are filled
                 ' and counted.
@@ -408,10 +409,17 @@ Partial Public Class frm80MNT_仕訳基本
                     DSP_DATA_TB(6).D0050 = ""
                     DSP_DATA_TB(6).D0060 = ""
                 Else
-                    DSP_DATA_TB(6).D0030 = M_SYSF_TB(192).PARA1
-                    DSP_DATA_TB(6).D0040 = M_SYSF_TB(192).PARA2
-                    DSP_DATA_TB(6).D0050 = M_SYSF_TB(192).PARA3
-                    DSP_DATA_TB(6).D0060 = M_SYSF_TB(192).PARA4
+                    If strRESET = "RESET" Then
+                        DSP_DATA_TB(6).D0030 = ""
+                        DSP_DATA_TB(6).D0040 = "現金過不足"
+                        DSP_DATA_TB(6).D0050 = ""
+                        DSP_DATA_TB(6).D0060 = ""
+                    Else
+                        DSP_DATA_TB(6).D0030 = M_SYSF_TB(192).PARA1
+                        DSP_DATA_TB(6).D0040 = M_SYSF_TB(192).PARA2
+                        DSP_DATA_TB(6).D0050 = M_SYSF_TB(192).PARA3
+                        DSP_DATA_TB(6).D0060 = M_SYSF_TB(192).PARA4
+                    End If
                 End If
                 DSP_DATA_TB(6).INKBN = "1"
 
