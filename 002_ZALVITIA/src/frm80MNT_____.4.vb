@@ -116,7 +116,7 @@ Partial Public Class frm80MNT_仕訳基本
                         M_RIYU.D0010 = "3"
                         M_RIYU.D0020 = DSP_DATA_TB(I).D0010
                         M_RIYU.D0070 = DSP_DATA_TB(I).D0030
-                        If DSP_DATA_TB(I).D0030 = DSP_DATA_TB(I).D0040 Then
+                        If DSP_DATA_TB(I).D0020 = DSP_DATA_TB(I).D0040 Then
                             M_RIYU.D0080 = ""
                         Else
                             M_RIYU.D0080 = DSP_DATA_TB(I).D0040
@@ -141,7 +141,7 @@ Partial Public Class frm80MNT_仕訳基本
                         M_RIYU.D0010 = "4"
                         M_RIYU.D0020 = DSP_DATA_TB(I).D0010
                         M_RIYU.D0070 = DSP_DATA_TB(I).D0030
-                        If DSP_DATA_TB(I).D0030 = DSP_DATA_TB(I).D0040 Then
+                        If DSP_DATA_TB(I).D0020 = DSP_DATA_TB(I).D0040 Then
                             M_RIYU.D0080 = ""
                         Else
                             M_RIYU.D0080 = DSP_DATA_TB(I).D0040
