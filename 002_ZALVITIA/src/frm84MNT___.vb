@@ -181,9 +181,11 @@ Public Class frm84MNT_店舗
 
                 txtNAME.Text = M_TENP.D0020
                 txtRYAK.Text = M_TENP.D0030
-                ' Stored IDs below 10000 are shown with 10000 added, so a stored 123 appears as
-                ' 10123. This matches the offset removed on update.
-                If M_TENP.D0040 < 10000 Then
+                ' Stored IDs from 1 to 9999 are shown with 10000 added, so a stored 123 appears as
+                ' 10123. This matches the offset removed on update. A stored 0 leaves the box empty.
+                If M_TENP.D0040 = 0 Then
+                    txtUSERID.Text = ""
+                ElseIf M_TENP.D0040 < 10000 Then
                     txtUSERID.Text = M_TENP.D0040 + 10000
                 Else
                     txtUSERID.Text = M_TENP.D0040
@@ -292,9 +294,10 @@ Public Class frm84MNT_店舗
 
         If e.KeyChar = Chr(Keys.Enter) Then
             e.Handled = True
-            ' Skips the password field when the typed ID equals the stored M_TENP.D0040, since the
+            ' Skips the password field when the typed ID, with the display offset removed as on
+            ' update, equals the stored M_TENP.D0040, since the
             ' update step asks for a password only when the ID or the master-data flag changes.
-            If IsNumeric(txtUSERID.Text) AndAlso CDbl(txtUSERID.Text) = M_TENP.D0040 Then '変更前と同じIDの場合
+            If IsNumeric(txtUSERID.Text) AndAlso CDbl(txtUSERID.Text) - If(CDbl(txtUSERID.Text) < 20000, 10000, 0) = M_TENP.D0040 Then '変更前と同じIDの場合
                 txtDISP.Focus()
             Else
                 txtPASSWORD.Focus()
