@@ -88,7 +88,7 @@ Public Class frm87MNT_サブモニター画像
                    fileName <> "KANRYO.jpg" Then
                     ' This takes the last four characters, so "x.jpeg" gives "jpeg". That is why
                     ' "jpeg" has no dot in the cases below.
-                    Dim ext As String = Microsoft.VisualBasic.Right(f, 4)
+                    Dim ext As String = Microsoft.VisualBasic.Right(f, 4).ToLowerInvariant()
                     Select Case ext
                         Case ".gif", ".png", ".jpg", ".jpe", "jpeg", ".bmp"
                             IMGFILE_NAME1(idx) = f
@@ -103,7 +103,7 @@ Public Class frm87MNT_サブモニター画像
             idx = 0
             Dim files2 As String() = System.IO.Directory.GetFiles(SYS_IMG_PATH & "\NODSPIMG")
             For Each f As String In files2
-                Dim ext As String = Microsoft.VisualBasic.Right(f, 4)
+                Dim ext As String = Microsoft.VisualBasic.Right(f, 4).ToLowerInvariant()
                 Select Case ext
                     Case ".gif", ".png", ".jpg", ".jpe", "jpeg", ".bmp"
                         IMGFILE_NAME2(idx) = f
@@ -267,7 +267,11 @@ Public Class frm87MNT_サブモニター画像
                 Case 2
                     ' Restoring a hidden image moves it back under the same file name.
                     Dim strFileName = SYS_IMG_PATH & "\DSPIMG\" & Path.GetFileName(IMGFILE_NAME2(ImgFiles_select))
-                    File.Move(IMGFILE_NAME2(ImgFiles_select), strFileName)
+                    Try
+                        File.Move(IMGFILE_NAME2(ImgFiles_select), strFileName)
+                    Catch ex As Exception
+                        Call ERROR_MESSAGE(Me.Name, "btnUPDATE_Click", ex.Message)
+                    End Try
             End Select
             Call GET_SUBDISP_GAZOU2()
             Call GAZOU_ICHIRAN() 'メイン
