@@ -109,7 +109,6 @@ Partial Public Class frm88MNT_プリセット
                     MySQL_SQL = MySQL_SQL & "   %a% D0030 =  " & M_PKEY_SEL + 1
                     frm09OnRegiDB.ShowDialog()
                     If MySQL_REC(MySQL_CNT - 1) = MySQL_OK Then
-                    End If
                     ' Blanking the fields and writing them back keeps the in-memory table matching
                     ' the cleared key, so later dialogs open it empty.
                     M_PSET.D0040 = ""
@@ -136,7 +135,7 @@ Partial Public Class frm88MNT_プリセット
                             btnTRIKEY(M_PKEY_SEL).BackColor = Color.White
                             M_PSET92_TB(M_PKEY_SEL) = M_PSET
                     End Select
-
+                    End If
                 End If
         End Select
     End Sub
