@@ -97,7 +97,8 @@ Public Class frm93ユーザーＩＤ取得
         End If
 
         'チェーン情報チェック
-        If M_CHAIN_GET(CInt(txtCHAIN.Text)) = False Then
+        Dim CHAINCD As Integer
+        If Integer.TryParse(txtCHAIN.Text, CHAINCD) = False OrElse M_CHAIN_GET(CHAINCD) = False Then
             lblERRMSG.Text = "チェーンＩＤ又はパスワードに誤りがあります。"
             txtCHAIN.Focus()
             Exit Sub
