@@ -371,6 +371,7 @@ Module mod05COMMON
             '***************************************************************************
 
             SYS_KAISETSU = 0
+            SYS_EDATE = strToday
             ' Built from SYS_EDATE as it stands, which must be 8 digits in yyyyMMdd order to give
             ' yyyy/MM/dd.
             SYS_EDATE2 = Mid(SYS_EDATE, 1, 4) & "/" & Mid(SYS_EDATE, 5, 2) & "/" & Mid(SYS_EDATE, 7, 2)
