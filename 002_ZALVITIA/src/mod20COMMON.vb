@@ -230,9 +230,9 @@ Module mod20COMMON
         If Not (logMutex Is Nothing) Then
             If bln = True Then
                 logMutex.ReleaseMutex()
-                logMutex.Close()
-                logMutex = Nothing
             End If
+            logMutex.Close()
+            logMutex = Nothing
         End If
 
         ' intKUBUN 9 also shows the message to the operator after it has been logged.
