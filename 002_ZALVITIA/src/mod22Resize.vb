@@ -63,7 +63,7 @@ Module mod22Resize
 
                 Case "CENTER", "LEFT", "SET"
 
-                    pLocationMode = iLocationMode
+                    pLocationMode = Trim(iLocationMode)
 
                 Case Else
                     pLocationMode = "LEFT"
@@ -216,6 +216,10 @@ Module mod22Resize
 
                         iFrm.Left = pFormLeft
                         iFrm.Top = pFormTop
+                        If Not System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.IntersectsWith(iFrm.Bounds) Then
+                            iFrm.Left = (w_Rect.Width - iFrm.Width) / 2
+                            iFrm.Top = (w_Rect.Height - iFrm.Height) / 2
+                        End If
                 End Select
 
             Else                                              '親がある
@@ -366,36 +370,6 @@ Module mod22Resize
                     ERROR_MESSAGE("", "doResize ListView.Columns.Width設定", ex.Message)
                 End Try
             End If
-            ' Form and panel fonts are left as they are; each child control gets its own scaled
-            ' font.
-            If Not (TypeOf iControl Is Form Or TypeOf iControl Is Panel) Then
-                If iRatioFont < 1 Then
-                    Try
-                        Dim w_newSize As Single
-                        Dim w_Font As Font
-                        ' Below 1 the size keeps one decimal. For example, 9pt at 0.75 gives 67.5,
-                        ' truncated to 67, which becomes 6.7pt.
-                        w_newSize = Math.Truncate(iControl.Font.Size * 10 * iRatioFont) / 10
-                        w_Font = New Font(iControl.Font.FontFamily, w_newSize, iControl.Font.Style)
-                        iControl.Font = w_Font
-                    Catch ex As Exception
-                        ERROR_MESSAGE("", "doResize Fontサイズ設定", ex.Message)
-                    End Try
-                ElseIf iRatioFont <> 1 Then
-                    Try
-                        Dim w_newSize As Single
-                        Dim w_Font As Font
-                        ' Above 1 the size is truncated to whole points. For example, 9pt at 1.354
-                        ' gives 12.19, which becomes 12pt. A ratio of exactly 1 leaves the font
-                        ' unchanged.
-                        w_newSize = Math.Truncate(iControl.Font.Size * iRatioFont)
-                        w_Font = New Font(iControl.Font.FontFamily, w_newSize, iControl.Font.Style)
-                        iControl.Font = w_Font
-                    Catch ex As Exception
-                        ERROR_MESSAGE("", "doResize Fontサイズ設定", ex.Message)
-                    End Try
-                End If
-            End If
             If TypeOf iControl Is StatusStrip Then
                 ' Status strip items are not controls, so they are scaled here instead of through
                 ' recursion.
@@ -441,6 +415,36 @@ Module mod22Resize
                 For Each ctr As Control In iControl.Controls
                     doResize(False, ctr, iRatioX, iRatioY, iRatioFont)
                 Next ctr
+            End If
+            ' Form and panel fonts are left as they are; each child control gets its own scaled
+            ' font. A container's font is scaled after its children and items.
+            If Not (TypeOf iControl Is Form Or TypeOf iControl Is Panel) Then
+                If iRatioFont < 1 Then
+                    Try
+                        Dim w_newSize As Single
+                        Dim w_Font As Font
+                        ' Below 1 the size keeps one decimal. For example, 9pt at 0.75 gives 67.5,
+                        ' truncated to 67, which becomes 6.7pt.
+                        w_newSize = Math.Truncate(iControl.Font.Size * 10 * iRatioFont) / 10
+                        w_Font = New Font(iControl.Font.FontFamily, w_newSize, iControl.Font.Style)
+                        iControl.Font = w_Font
+                    Catch ex As Exception
+                        ERROR_MESSAGE("", "doResize Fontサイズ設定", ex.Message)
+                    End Try
+                ElseIf iRatioFont <> 1 Then
+                    Try
+                        Dim w_newSize As Single
+                        Dim w_Font As Font
+                        ' Above 1 the size is truncated to whole points. For example, 9pt at 1.354
+                        ' gives 12.19, which becomes 12pt. A ratio of exactly 1 leaves the font
+                        ' unchanged.
+                        w_newSize = Math.Truncate(iControl.Font.Size * iRatioFont)
+                        w_Font = New Font(iControl.Font.FontFamily, w_newSize, iControl.Font.Style)
+                        iControl.Font = w_Font
+                    Catch ex As Exception
+                        ERROR_MESSAGE("", "doResize Fontサイズ設定", ex.Message)
+                    End Try
+                End If
             End If
         Catch ex As Exception
             ERROR_MESSAGE("", "doResize", ex.Message)
