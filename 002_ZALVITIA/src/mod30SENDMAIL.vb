@@ -45,6 +45,8 @@ Module mod30SENDMAIL
             ' Failures are only written to the console; the caller is never told whether the mail
             ' was sent.
             Console.WriteLine(ex.ToString())
+        Finally
+            client.Dispose()
         End Try
 
         Exit Sub
