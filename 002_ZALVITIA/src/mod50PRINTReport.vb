@@ -352,8 +352,8 @@ Module mod50PRINTReport
         e.Graphics.DrawLine(P1B, nYokogap + 350, nTategap + 1, nYokogap + 350, nTategap + 15)    ''2013-03-25
         e.Graphics.DrawLine(P1B, nYokogap + 150, nTategap + 1, nYokogap + 350, nTategap + 1)    ''2013-03-25
         e.Graphics.DrawLine(P1B, nYokogap + 150, nTategap + 15, nYokogap + 350, nTategap + 15)    ''2013-03-25
-        e.Graphics.DrawString("19571", f7, Brushes.Black, nYokogap + 197, nTategap + 4, sf)
-        e.Graphics.DrawString("山田　太郎", f7, Brushes.Black, nYokogap + 210, nTategap + 4)
+        e.Graphics.DrawString(P_KANID, f7, Brushes.Black, nYokogap + 197, nTategap + 4, sf)
+        e.Graphics.DrawString(P_KNAME, f7, Brushes.Black, nYokogap + 210, nTategap + 4)
         e.Graphics.DrawString("様 ", f6, Brushes.Black, nYokogap + 346, nTategap + 5, sf)  ''2013-03-25
         nTategap = nTategap + 20
 
