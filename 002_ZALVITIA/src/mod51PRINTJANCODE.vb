@@ -62,8 +62,7 @@ Module mod51PRINTJANCODE
         ' Any failure, such as a code shorter than 13 characters or a non-digit, ends drawing
         ' silently and may leave a partial barcode printed.
         Try
-            Dim pBLACK As New Pen(Color.Black, 1.1)
-            Dim pWHITE As New Pen(Color.White, 1)
+            Using pBLACK As New Pen(Color.Black, 1.1), pWHITE As New Pen(Color.White, 1)
             Dim intNO, intX, intN As Short
             Dim intKeta As Integer
             Dim strPREFIX, strJANDATA As String
@@ -78,7 +77,7 @@ Module mod51PRINTJANCODE
             strJANDATA = ""
             ' Guard bars run 4 units below the data bars.
             intY = H + 4  '上４ｍｍ手前と４ｍｍ大きく
-            Dim objSeikei As New Font("ＭＳゴシック", 6, FontStyle.Bold)
+            Using objSeikei As New Font("ＭＳゴシック", 6, FontStyle.Bold)
 
             ' Total width is 95 modules of W each: 3 start, 42 left, 5 centre, 42 right, 3 end.
             e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)                         '黒
@@ -135,6 +134,8 @@ Module mod51PRINTJANCODE
             e.Graphics.DrawString(Mid(strJANCODE, 1, 1), objSeikei, Brushes.Black, X + 3, Y + H)   '始め
             e.Graphics.DrawString(Mid(strJANCODE, 2, 6), objSeikei, Brushes.Black, X + 3 + 9, Y + H)
             e.Graphics.DrawString(Mid(strJANCODE, 8, 6), objSeikei, Brushes.Black, X + 3 + 9 + 41, Y + H)  '後半
+            End Using
+            End Using
         Catch ex As Exception
 
         End Try
