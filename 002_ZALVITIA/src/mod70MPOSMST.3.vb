@@ -445,7 +445,7 @@ Partial Module mod70MPOSMST
             ' The argument is matched against D0010, the same column that M_BRU2_GET matches
             ' intBRUI against.
             MySQL_SQL = MySQL_SQL & "   %a% D0010 =  " & intBRU2
-            MySQL_SQL = MySQL_SQL & " ORDER BY D0010"
+            MySQL_SQL = MySQL_SQL & " ORDER BY D0010, D0020"
             frm09OnRegiDB.ShowDialog()
 
             Dim M_CNT As Integer = 0
