@@ -20,12 +20,12 @@ Partial Module mod70MPOSMST
             MySQL_SQL += ")"
             MySQL_SQL += " VALUES "
             MySQL_SQL += "( " & SYS_CHAIN_CODE
-            MySQL_SQL += ",'" & M_RIYU.D0010 & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_RIYU.D0010) & "'"
             MySQL_SQL += ", " & M_RIYU.D0020
-            MySQL_SQL += ",'" & M_RIYU.D0030 & "'"
-            MySQL_SQL += ",'" & M_RIYU.D0040 & "'"
-            MySQL_SQL += ",'" & M_RIYU.D0050 & "'"
-            MySQL_SQL += ",'" & M_RIYU.D0060 & "'"  '作業者
+            MySQL_SQL += ",'" & SQL_ESC(M_RIYU.D0030) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_RIYU.D0040) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_RIYU.D0050) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_RIYU.D0060) & "'"  '作業者
             MySQL_SQL += ",'" & M_RIYU.D0110 & "'"
             MySQL_SQL += ", " & M_RIYU.D0120
             MySQL_SQL += ",'" & M_RIYU.D0130 & "'"
@@ -44,14 +44,14 @@ Partial Module mod70MPOSMST
             MySQL_MODE = "update"
             MySQL_SQL = ""
             MySQL_SQL += "UPDATE M_RIYU"
-            MySQL_SQL += "   SET D0030 = '" & M_RIYU.D0030 & "'"
-            MySQL_SQL += "   ,   D0040 = '" & M_RIYU.D0040 & "'"
-            MySQL_SQL += "   ,   D0050 = '" & M_RIYU.D0050 & "'"
-            MySQL_SQL += "   ,   D0060 = '" & M_RIYU.D0060 & "'"
-            MySQL_SQL += "   ,   D0070 = '" & M_RIYU.D0070 & "'"
-            MySQL_SQL += "   ,   D0080 = '" & M_RIYU.D0080 & "'"
-            MySQL_SQL += "   ,   D0090 = '" & M_RIYU.D0090 & "'"
-            MySQL_SQL += "   ,   D0100 = '" & M_RIYU.D0100 & "'"
+            MySQL_SQL += "   SET D0030 = '" & SQL_ESC(M_RIYU.D0030) & "'"
+            MySQL_SQL += "   ,   D0040 = '" & SQL_ESC(M_RIYU.D0040) & "'"
+            MySQL_SQL += "   ,   D0050 = '" & SQL_ESC(M_RIYU.D0050) & "'"
+            MySQL_SQL += "   ,   D0060 = '" & SQL_ESC(M_RIYU.D0060) & "'"
+            MySQL_SQL += "   ,   D0070 = '" & SQL_ESC(M_RIYU.D0070) & "'"
+            MySQL_SQL += "   ,   D0080 = '" & SQL_ESC(M_RIYU.D0080) & "'"
+            MySQL_SQL += "   ,   D0090 = '" & SQL_ESC(M_RIYU.D0090) & "'"
+            MySQL_SQL += "   ,   D0100 = '" & SQL_ESC(M_RIYU.D0100) & "'"
             MySQL_SQL += "   ,   D0110 = '" & M_RIYU.D0110 & "'"
             MySQL_SQL += "   ,   D0120 =  " & M_RIYU.D0120
             MySQL_SQL += "   ,   D0130 = '" & M_RIYU.D0130 & "'"
@@ -72,10 +72,10 @@ Partial Module mod70MPOSMST
             MySQL_MODE = "update"
             MySQL_SQL = ""
             MySQL_SQL += "UPDATE M_RIYU"
-            MySQL_SQL += "   SET D0070 = '" & M_RIYU.D0070 & "'"
-            MySQL_SQL += "   ,   D0080 = '" & M_RIYU.D0080 & "'"
-            MySQL_SQL += "   ,   D0090 = '" & M_RIYU.D0090 & "'"
-            MySQL_SQL += "   ,   D0100 = '" & M_RIYU.D0100 & "'"
+            MySQL_SQL += "   SET D0070 = '" & SQL_ESC(M_RIYU.D0070) & "'"
+            MySQL_SQL += "   ,   D0080 = '" & SQL_ESC(M_RIYU.D0080) & "'"
+            MySQL_SQL += "   ,   D0090 = '" & SQL_ESC(M_RIYU.D0090) & "'"
+            MySQL_SQL += "   ,   D0100 = '" & SQL_ESC(M_RIYU.D0100) & "'"
             MySQL_SQL += "   ,   D0110 = '" & M_RIYU.D0110 & "'"
             MySQL_SQL += "   ,   D0120 =  " & M_RIYU.D0120
             MySQL_SQL += "   ,   D0130 = '" & M_RIYU.D0130 & "'"
@@ -86,7 +86,6 @@ Partial Module mod70MPOSMST
             If MySQL_REC(0) = MySQL_OK Then
                 M_RIYU_UP2 = True
             End If
-            M_RIYU_UP2 = True
         Catch ex As Exception
             ERROR_MESSAGE("", "M_RIYU_UP2", ex.Message)
         End Try
@@ -212,7 +211,7 @@ Partial Module mod70MPOSMST
                 MySQL_SQL = ""
                 MySQL_SQL += "SELECT * FROM M_TANT"
                 MySQL_SQL += " WHERE chain =  " & SYS_CHAIN_CODE
-                MySQL_SQL += "   %a% D0010 = '" & strBARCODE & "'"
+                MySQL_SQL += "   %a% D0010 = '" & SQL_ESC(strBARCODE) & "'"
                 frm09OnRegiDB.ShowDialog() 'データベース登録画面
                 If MySQL_CNT = 3 Then
                     RECDATA = Split(MySQL_REC(1), "<>")
@@ -254,15 +253,15 @@ Partial Module mod70MPOSMST
             MySQL_SQL += " VALUES "
             MySQL_SQL += "( " & SYS_CHAIN_CODE
             MySQL_SQL += ", " & M_TANT.D0010
-            MySQL_SQL += ",'" & M_TANT.D0020 & "'"
-            MySQL_SQL += ",'" & M_TANT.D0025 & "'"
-            MySQL_SQL += ",'" & M_TANT.D0030 & "'"
-            MySQL_SQL += ",'" & M_TANT.D0040 & "'"
-            MySQL_SQL += ",'" & M_TANT.D0050 & "'"
-            MySQL_SQL += ",'" & M_TANT.D0060 & "'"
-            MySQL_SQL += ",'" & M_TANT.D0070 & "'"
-            MySQL_SQL += ",'" & M_TANT.D0080 & "'"
-            MySQL_SQL += ",'" & M_TANT.D0090 & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_TANT.D0020) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_TANT.D0025) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_TANT.D0030) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_TANT.D0040) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_TANT.D0050) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_TANT.D0060) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_TANT.D0070) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_TANT.D0080) & "'"
+            MySQL_SQL += ",'" & SQL_ESC(M_TANT.D0090) & "'"
             MySQL_SQL += ")"
             frm09OnRegiDB.ShowDialog() 'データベース登録画面
             If MySQL_REC(0) = MySQL_OK Then
@@ -278,15 +277,15 @@ Partial Module mod70MPOSMST
             MySQL_MODE = "update"
             MySQL_SQL = ""
             MySQL_SQL += "UPDATE M_TANT"
-            MySQL_SQL += "   SET D0020 = '" & M_TANT.D0020 & "'"                      '制御項目
-            MySQL_SQL += "     , D0025 = '" & M_TANT.D0025 & "'"                      '制御項目
-            MySQL_SQL += "     , D0030 = '" & M_TANT.D0030 & "'"                      '制御項目
-            MySQL_SQL += "     , D0040 = '" & M_TANT.D0040 & "'"                      '制御項目
-            MySQL_SQL += "     , D0050 = '" & M_TANT.D0050 & "'"                      '制御項目
-            MySQL_SQL += "     , D0060 = '" & M_TANT.D0060 & "'"                      '制御項目
-            MySQL_SQL += "     , D0070 = '" & M_TANT.D0070 & "'"                      '制御項目
-            MySQL_SQL += "     , D0080 = '" & M_TANT.D0080 & "'"                      '制御項目
-            MySQL_SQL += "     , D0090 = '" & M_TANT.D0090 & "'"                      '制御項目
+            MySQL_SQL += "   SET D0020 = '" & SQL_ESC(M_TANT.D0020) & "'"                      '制御項目
+            MySQL_SQL += "     , D0025 = '" & SQL_ESC(M_TANT.D0025) & "'"                      '制御項目
+            MySQL_SQL += "     , D0030 = '" & SQL_ESC(M_TANT.D0030) & "'"                      '制御項目
+            MySQL_SQL += "     , D0040 = '" & SQL_ESC(M_TANT.D0040) & "'"                      '制御項目
+            MySQL_SQL += "     , D0050 = '" & SQL_ESC(M_TANT.D0050) & "'"                      '制御項目
+            MySQL_SQL += "     , D0060 = '" & SQL_ESC(M_TANT.D0060) & "'"                      '制御項目
+            MySQL_SQL += "     , D0070 = '" & SQL_ESC(M_TANT.D0070) & "'"                      '制御項目
+            MySQL_SQL += "     , D0080 = '" & SQL_ESC(M_TANT.D0080) & "'"                      '制御項目
+            MySQL_SQL += "     , D0090 = '" & SQL_ESC(M_TANT.D0090) & "'"                      '制御項目
             MySQL_SQL += " WHERE chain =  " & SYS_CHAIN_CODE
             MySQL_SQL += "   %a% D0010 =  " & M_TANT.D0010                          '制御項目
             frm09OnRegiDB.ShowDialog() 'データベース登録画面
