@@ -36,10 +36,9 @@ Partial Module mod70MPOSMST
                     M_BUMP_TB(intCNT).D0140 = buf(7)
                     intCNT = intCNT + 1
                 Next
+                M_BUMP_GETALL = True
             End If
             M_BUMP_CNT = intCNT
-
-            M_BUMP_GETALL = True
 
         Catch ex As Exception
             ' エラー処理
@@ -58,13 +57,13 @@ Partial Module mod70MPOSMST
             MySQL_MODE = "update"
             MySQL_SQL = ""
             MySQL_SQL = MySQL_SQL & "UPDATE M_BUMP"
-            MySQL_SQL = MySQL_SQL & "   SET D0110 = '" & M_BUMP.D0110 & "'"
-            MySQL_SQL = MySQL_SQL & "     , D0120 = '" & M_BUMP.D0120 & "'"
-            MySQL_SQL = MySQL_SQL & "     , D0130 = '" & M_BUMP.D0130 & "'"
-            MySQL_SQL = MySQL_SQL & "     , D0140 = '" & M_BUMP.D0140 & "'"
+            MySQL_SQL = MySQL_SQL & "   SET D0110 = '" & SQL_ESC(M_BUMP.D0110) & "'"
+            MySQL_SQL = MySQL_SQL & "     , D0120 = '" & SQL_ESC(M_BUMP.D0120) & "'"
+            MySQL_SQL = MySQL_SQL & "     , D0130 = '" & SQL_ESC(M_BUMP.D0130) & "'"
+            MySQL_SQL = MySQL_SQL & "     , D0140 = '" & SQL_ESC(M_BUMP.D0140) & "'"
             MySQL_SQL = MySQL_SQL & " WHERE chain =  " & SYS_CHAIN_CODE
             MySQL_SQL = MySQL_SQL & "   %a% D0010 =  " & M_BUMP.D0010
-            MySQL_SQL = MySQL_SQL & "   %a% D0020 = '" & M_BUMP.D0020 & "'"
+            MySQL_SQL = MySQL_SQL & "   %a% D0020 = '" & SQL_ESC(M_BUMP.D0020) & "'"
             frm09OnRegiDB.ShowDialog()
 
             If MySQL_REC(0) = MySQL_OK Then
