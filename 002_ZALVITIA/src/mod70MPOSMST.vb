@@ -399,7 +399,6 @@ Partial Module mod70MPOSMST
             If MySQL_REC(0) = MySQL_OK Then
                 M_TORI_UP2 = True
             End If
-            M_TORI_UP2 = True
 
         Catch ex As Exception
             Call ERROR_MESSAGE("", "M_TORI_UP2", ex.Message)
