@@ -15,6 +15,7 @@ Module mod99システム設定
         If File.Exists(INFILE_PATH) = True Then
             Dim enc As Encoding = Encoding.GetEncoding("Shift_JIS")
             sr = New StreamReader(INFILE_PATH, enc)
+            Try
             Do While sr.Peek > -1
                 'ファイル読み込み
                 Dim smtp_data As String = sr.ReadLine
@@ -23,7 +24,9 @@ Module mod99システム設定
                 ' non-numeric slot or one above 100 throws here.
                 INI_FILE(CInt(slot)) = Mid(smtp_data, 5)
             Loop
-            sr.Close()
+            Finally
+                sr.Close()
+            End Try
         End If
     End Sub
 
