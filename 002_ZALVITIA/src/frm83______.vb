@@ -87,6 +87,7 @@ Public Class frm83バーコードシール
             Me.Cursor = Cursors.WaitCursor
 
             If SET_PAPER_SIZE(M_SYSF_TB(71).PARA1) = False Then
+                Me.Cursor = Cursors.Default
                 MessageBox.Show("指定の用紙サイズが設定できませんでした。")
                 Exit Sub
             End If
@@ -119,6 +120,7 @@ Public Class frm83バーコードシール
             m_NowPage = 0
 
             If SET_PAPER_SIZE(M_SYSF_TB(71).PARA1) = False Then
+                Me.Cursor = Cursors.Default
                 MessageBox.Show("指定の用紙サイズが設定できませんでした。")
                 Exit Sub
             End If
