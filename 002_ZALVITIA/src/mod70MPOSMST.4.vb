@@ -124,7 +124,7 @@ Partial Module mod70MPOSMST
             MySQL_SQL += " WHERE chain =  " & SYS_CHAIN_CODE
             MySQL_SQL += "   %a% D0010 =  " & strBRUI
             MySQL_SQL += "   %a% D0020 =  " & intBRU2
-            MySQL_SQL += " ORDER BY D0010"
+            MySQL_SQL += " ORDER BY D0010, D0020, D0030"
             frm09OnRegiDB.ShowDialog()
             Dim idx As Integer = 0
             If MySQL_REC(MySQL_CNT - 1) = MySQL_OK Then
