@@ -256,6 +256,7 @@ Partial Public Class frm20月間実績帳票
 
         Catch ex As Exception
             Call ERROR_MESSAGE("", "月次実績_集計", ex.Message)
+            Return -1
         Finally
         End Try
     End Function
