@@ -1284,6 +1284,7 @@ Module mod10レジ集計表
 
         Catch ex As Exception
             ERROR_MESSAGE("", "日別調剤報酬実績_集計", ex.Message)
+            日別調剤報酬実績_集計 = -1
         End Try
     End Function
 
@@ -1399,6 +1400,7 @@ Module mod10レジ集計表
 
         Catch ex As Exception
             ERROR_MESSAGE("", "保険種別別実績_集計", ex.Message)
+            保険種別別実績_集計 = -1
         End Try
     End Function
 
