@@ -103,6 +103,7 @@ Partial Public Class frm20月間実績帳票
 
         Catch ex As Exception
             ERROR_MESSAGE("", "年齢別性別受付状況_集計", ex.Message)
+            年齢別性別受付状況_集計 = -1
         End Try
 
     End Function
@@ -363,6 +364,7 @@ Partial Public Class frm20月間実績帳票
 
         Catch ex As Exception
             ERROR_MESSAGE("", "調剤実績一覧_集計", ex.Message)
+            調剤実績一覧_集計 = -1
         End Try
 
     End Function
