@@ -1897,6 +1897,7 @@ Partial Class frm74MNT_商品
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label39)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm74MNT_商品"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False

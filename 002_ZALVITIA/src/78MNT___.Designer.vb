@@ -587,6 +587,7 @@ Partial Class frm78MNT_取引
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.lvwICHIRAN)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm78MNT_取引"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False

@@ -425,6 +425,7 @@ Partial Class frm45日報
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.lblDATE)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm45日報"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.pnlSYUKEI.ResumeLayout(False)

@@ -309,6 +309,7 @@ Partial Class frm47日報_仕訳
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.Panel3)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm47日報_仕訳"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.grpJYOKEN2.ResumeLayout(False)

@@ -311,6 +311,7 @@ Partial Class frm52買掛支払
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.StatusStrip1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm52買掛支払"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Panel3.ResumeLayout(False)

@@ -1127,6 +1127,7 @@ Partial Class frm54OTC在庫一覧
         Me.Controls.Add(Me.Panel3)
         Me.Controls.Add(Me.StatusStrip1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm54OTC在庫一覧"
         Me.StatusStrip1.ResumeLayout(False)
         Me.StatusStrip1.PerformLayout()

@@ -242,7 +242,9 @@ Public Class frm54OTC在庫一覧
                 End If
                 Call btnCLOSE_Click(sender, e)
             Case Keys.F4    '印刷　F4
-                Call btnREPORT1_Click(sender, e)
+                If btnREPORT1.Visible = True Then
+                    Call btnREPORT1_Click(sender, e)
+                End If
             ' btnREPORT2_Click has no Handles clause, so F5 is its only trigger here.
             Case Keys.F5    '発注勧告表　F5
                 Call btnREPORT2_Click(sender, e)

@@ -367,6 +367,7 @@ Partial Class frm59帳票印刷
         Me.Controls.Add(Me.btnKOUFURI)
         Me.Controls.Add(Me.pnlDATE)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm59帳票印刷"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.pnlSHISETSU.ResumeLayout(False)

@@ -91,7 +91,9 @@ Public Class frm59帳票印刷
             Case Keys.Escape      '戻る
                 btnCANCEL_Click(sender, e)
             Case Keys.F3     'CSV出力
-                btnCSVFILE_Click(sender, e)
+                If btnCSVFILE.Visible = True Then
+                    btnCSVFILE_Click(sender, e)
+                End If
             Case Keys.F4     '印刷開始
                 btnPRINT_Click(sender, e)
             Case Keys.F5     'プレビュー

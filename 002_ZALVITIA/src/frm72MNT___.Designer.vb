@@ -810,6 +810,7 @@ Partial Class frm72MNT_分類
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Panel3)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm72MNT_分類"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False

@@ -357,6 +357,7 @@ Partial Class frm72MNT_部門集計区分
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Panel3)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm72MNT_部門集計区分"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.StatusStrip1.ResumeLayout(False)

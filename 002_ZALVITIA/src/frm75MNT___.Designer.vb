@@ -589,6 +589,7 @@ Partial Class frm75MNT_理由
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Panel3)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm75MNT_理由"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False

@@ -573,6 +573,7 @@ Partial Class frm77MNT_値引
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Panel3)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm77MNT_値引"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False

@@ -577,6 +577,7 @@ Partial Class frm84MNT_店舗
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Panel3)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "frm84MNT_店舗"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
