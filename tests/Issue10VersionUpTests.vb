@@ -109,9 +109,14 @@ Public Class Issue10VersionUpTests
     End Sub
 
     <Fact>
-    Public Sub FailedDownloadShowsItsMessageAndGoesBack()
+    Public Sub FailedDownloadOrUnpackShowsItsMessageAndGoesBack()
         ServerVersion("ZALVITIA_10.9.zip")   'not on the server
         Dim pages As New List(Of String)
+        Assert.False(VersionUp(pages))
+        Assert.Equal("btnBACK チェーン店舗管理システム ZALVITIA のバージョンアップに失敗しました", pages.Last())
+        Assert.False(File.Exists(Path.Combine(SysPath, "Bin", "ONPUPD2.exe")))
+        File.WriteAllText(Path.Combine(WwwPath, "ZALVITIA_10.8.zip"), "not a zip")
+        ServerVersion("ZALVITIA_10.8.zip")
         Assert.False(VersionUp(pages))
         Assert.Equal("btnBACK チェーン店舗管理システム ZALVITIA のバージョンアップに失敗しました", pages.Last())
         Assert.False(File.Exists(Path.Combine(SysPath, "Bin", "ONPUPD2.exe")))

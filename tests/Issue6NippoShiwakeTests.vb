@@ -50,6 +50,16 @@ Public Class Issue6NippoShiwakeTests
     End Function
 
     <Fact>
+    Public Sub AStoreWithNoReportsLeavesNothingOfThePreviousStoreToPrint()
+        Dim frm = OpenNippo(0)
+        Assert.True(frm.btnPRINT.Enabled)
+        frm.cmbTENPO.SelectedIndex = 2
+        Assert.Equal("", frm.lblDATE.Text)
+        Assert.Equal(0, frm.lvwNIPOU.Items.Count)
+        Assert.False(frm.btnPRINT.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub DailyReportListsLatestDayAndMonthlyReportSumsTheMonth()
         Dim frm = OpenNippo(0)
         Assert.Equal("2025/12/05", frm.lblDATE.Text)

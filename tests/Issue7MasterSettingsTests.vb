@@ -243,7 +243,7 @@ Public Class Issue7MasterSettingsTests
 
     <Fact>
     Public Sub DepartmentChecksRefuseFixedCodesAndKeepLowCodes()
-        Exec("zalvitia_regi", "INSERT INTO m_bumn (chain, D0010, D0020, D0030) VALUES (@p0, 3, 1, '調剤')", Chain)
+        Exec("zalvitia_regi", "INSERT INTO m_bumn (chain, D0010, D0020, D0030) VALUES (@p0, 3, 1, '調剤'), (@p0, 991, 1, '調剤売掛')", Chain)
         Dim f = Open(Of frm72MNT_部門)()
         f.txtCODE.Text = "991"
         Click(f, "btnHYOJI_Click")
@@ -255,6 +255,15 @@ Public Class Issue7MasterSettingsTests
         Click(f, "btnHYOJI_Click")
         Assert.Equal("変更", f.lblUPDKBN.Text)
         Assert.False(f.btnDELETE.Visible)
+        ' 991 clicked in the list while 3 is being edited: F12 writes nothing onto 調剤売掛
+        f.cmbBGRP.SelectedIndex = 1 : f.txtZEIKUBUN.Text = "0" : f.cmbZEIRITSU.Text = "10" : f.txtKINOU01.Text = "0" : f.txtKINOU02.Text = "0"
+        f.lvwICHIRAN.Items(Array.FindIndex(M_BUMN_TB, Function(b) b.D0010 = 991)).Selected = True
+        Click(f, "lvwICHIRAN_Click")
+        Assert.Equal("調剤売掛は変更・削除できません。", f.lblERRMSG.Text)
+        Invoke(f, "frm72MNT_部門_KeyDown", f, New KeyEventArgs(Keys.F12))
+        Assert.Equal("調剤売掛", Regi("SELECT D0030 FROM m_bumn WHERE chain = @p0 AND D0010 = 991", Chain))
+        f.txtCODE.Text = "3"
+        Click(f, "btnHYOJI_Click")
         f.txtZEIKUBUN.Text = "5"
         Click(f, "btnUPDATE_Click")
         Assert.Equal("税区分が不正です。", f.lblERRMSG.Text)

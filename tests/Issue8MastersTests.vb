@@ -403,6 +403,31 @@ Public Class Issue8MastersTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub ReasonTextIsStoredAsTypedAndALockedReasonIsNotOverwritten()
+        Exec("zalvitia_regi", "INSERT INTO m_riyu (chain, D0010, D0020, D0030, D0040, D0050) VALUES (8, '1', 9, '調剤未収', '0', '1')")
+        Dim frm As New ZALVITIA.frm75MNT_理由
+        frm.Show()
+        frm.txtKUBUN.Text = "1"
+        Enter(frm, "txtKUBUN_KeyPress")
+        For Each name In {"O'Neil #1", "O'Neil+2 %41"}
+            frm.txtCODE.Text = "3"
+            Run(frm, "btnHYOJI_Click")
+            frm.txtNAME.Text = name
+            Run(frm, "btnUPDATE_Click")
+            Assert.Equal(name, Regi("SELECT D0030 FROM m_riyu WHERE chain = 8 AND D0010 = '1' AND D0020 = 3"))
+        Next
+        ' 3 is open when the greyed 9 is clicked in the list: saving leaves 9 as it was
+        frm.txtCODE.Text = "3"
+        Run(frm, "btnHYOJI_Click")
+        frm.lvwICHIRAN.Items(1).Selected = True
+        Run(frm, "lvwICHIRAN_Click")
+        Assert.Equal("調剤未収は変更・削除できません。", frm.lblERRMSG.Text)
+        Run(frm, "btnUPDATE_Click")
+        Assert.Equal("調剤未収|1", Regi("SELECT CONCAT_WS('|', D0030, D0050) FROM m_riyu WHERE chain = 8 AND D0010 = '1' AND D0020 = 9"))
+        frm.Close()
+    End Sub
+
     ' ---------------------------------------------------------------- checks
 
     <Fact>

@@ -110,6 +110,16 @@ Public Class StartTests
         Click(later, "btnOK_Click")
         Assert.True(later.IsDisposed)
         Assert.Equal("OK", SYS_TANTOU_KEKKA)
+
+        ' A new password reaches the database as typed and the mail address stays.
+        Dim change As New frm02PSWDIN
+        change.Show()
+        change.txtPSWD1.Text = "abcd"
+        Click(change, "btnNEWPSWD_Click")
+        change.txtPSWD2.Text = "a+b#c%41" : change.txtPSWD3.Text = "a+b#c%41"
+        Click(change, "btnOK_Click")
+        Assert.True(change.IsDisposed)
+        Assert.Equal("a+b#c%41 owner3@example.com", Scalar(Vendor, "SELECT CONCAT(passwd, ' ', mailadr) FROM m_onphrusr WHERE macaddr = 'TEST-3'"))
     End Sub
 
     <Fact>
