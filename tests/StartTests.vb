@@ -1,6 +1,6 @@
 Imports ZALVITIA
 
-''' <summary>Issue 3: the start sequence of frm00MAIN against the relay (chain 3).</summary>
+''' <summary>The start sequence of frm00MAIN against the relay (chain 3).</summary>
 Public Class StartTests
 
     Private Const Vendor As String = "zalvitia_vendor"

@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 ''' 基礎情報設定 (2): 値引, 理由, 支払方法, 仕入先, 店舗, 仕訳設定 and プリセット, through the forms'
 ''' own handlers, the relay forms and MariaDB. Chain 8; register users 8000-8999.
 ''' </summary>
-Public Class Issue8MastersTests
+Public Class MastersTests
 
     Private Const Chain As Integer = 8
 
@@ -305,7 +305,7 @@ Public Class Issue8MastersTests
         Assert.NotEqual("", Stamp("updswak"))
 
         ' reset to defaults, then export, change the file and import it
-        Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "issue8", "仕訳科目.csv")
+        Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "masters", "仕訳科目.csv")
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(csv))
         IO.File.Delete(csv)
         frm = New ZALVITIA.frm80MNT_仕訳基本

@@ -1,13 +1,13 @@
 ''' <summary>
-''' Issue 10, the version-up: VERSION_UP_SYORI reads version.txt from the update server,
+''' The version-up: VERSION_UP_SYORI reads version.txt from the update server,
 ''' frm06VERSIONUP downloads and unpacks the zip it names, and ONPUPD2.exe UPDATE copies it over
-''' the program folder. Each test lays out its own program folder (Issue10\ZALVITIA) and its own
+''' the program folder. Each test lays out its own program folder (VersionUp\ZALVITIA) and its own
 ''' update folder on the HTTP stand-in (stubs/www/update/ZALVITIA10, UPDKBN "10"), and removes both.
 ''' </summary>
-Public Class Issue10VersionUpTests
+Public Class VersionUpTests
     Implements IDisposable
 
-    Private ReadOnly SysPath As String = Path.GetFullPath(Path.Combine("Issue10", "ZALVITIA"))
+    Private ReadOnly SysPath As String = Path.GetFullPath(Path.Combine("VersionUp", "ZALVITIA"))
     Private ReadOnly WwwPath As String = Path.GetFullPath(Path.Combine("..", "..", "..", "stubs", "www", "update", "ZALVITIA10"))
     Private ReadOnly OnpupdExe As String = GetType(ONPUPD.mod10COMMON).Assembly.Location
     Private ReadOnly Saved() As String = {ZALVITIA.mod00MAIN.SYS_SYS_PATH, ZALVITIA.mod00MAIN.SYS_UPD_PATH,
@@ -90,7 +90,7 @@ Public Class Issue10VersionUpTests
         ' only logs its start when ONPUPD starts it again.
         Dim package = Path.Combine(Path.GetDirectoryName(SysPath), "package")
         Directory.CreateDirectory(Path.Combine(package, "Bin"))
-        File.WriteAllText(Path.Combine(package, "Bin", "Issue10.txt"), "new")
+        File.WriteAllText(Path.Combine(package, "Bin", "VersionUp.txt"), "new")
         File.Copy(OnpupdExe, Path.Combine(package, "Bin", "ZALVITIA.exe"))
         Process.Start(New ProcessStartInfo("zip", "-qr " & Path.Combine(WwwPath, "ZALVITIA_10.1.zip") & " Bin") With
                       {.WorkingDirectory = package, .UseShellExecute = False}).WaitForExit()
@@ -103,7 +103,7 @@ Public Class Issue10VersionUpTests
                       "btnEND チェーン店舗管理システム ZALVITIA のバージョンアップを完了しました。"}, pages)
         WaitForRestart()
         Assert.Single(LogLines("◆ONPUPD 開始 UPDATE"))
-        Assert.Equal("new", File.ReadAllText(Path.Combine(SysPath, "Bin", "Issue10.txt")))
+        Assert.Equal("new", File.ReadAllText(Path.Combine(SysPath, "Bin", "VersionUp.txt")))
         Assert.False(VersionUp(pages))   'the next start finds no newer version
         Assert.Equal(2, pages.Count)
     End Sub

@@ -4,7 +4,7 @@ Imports ZALVITIA
 ''' レジ実績管理: the four register reports of frm10レジ集計表印刷 on chain 4 (stores 1 本店 /
 ''' userid 4001 and 2 駅前店 / userid 4002, data on 2024/03/01, 03/02 and 03/05).
 ''' </summary>
-Public Class Issue4RegiReportTests
+Public Class RegiReportTests
 
     Private Const R As String = "zalvitia_regi"
 
@@ -195,7 +195,7 @@ Public Class Issue4RegiReportTests
     <Fact>
     Public Sub CsvExportWritesShiftJisLines()
         Seed()
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "issue4_" & Guid.NewGuid().ToString("N") & ".csv")
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "regi_" & Guid.NewGuid().ToString("N") & ".csv")
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Using frm = OpenForm("部門売上レポート")
             Dim t As New System.Windows.Forms.Timer With {.Interval = 300}

@@ -1,9 +1,9 @@
 ''' <summary>
-''' Issue 6: 日報・仕訳. Chain 6, register user ids 6001-6003: store 1 (D0040 6001) has reports on
+''' 日報・仕訳. Chain 6, register user ids 6001-6003: store 1 (D0040 6001) has reports on
 ''' 2025/11/10, 2025/11/20 and 2025/12/05, store 2 (D0040 16002, so user id 6002) on 2025/12/14,
 ''' store 3 (6003) none.
 ''' </summary>
-Public Class Issue6NippoShiwakeTests
+Public Class NippoShiwakeTests
 
     Private Const Chain As Integer = 6
 

@@ -1,5 +1,5 @@
 ''' <summary>The Installer (001_Install): the terms page and the install steps of frm10MEISAI.</summary>
-Public Class Issue9InstallTests
+Public Class InstallTests
 
     Private Const RuleKey As String = "Software\HNetCfg\FirewallRules\薬局チェーン店管理システム【ZALVITIA】"
 
@@ -35,7 +35,7 @@ Public Class Issue9InstallTests
 
     <Fact>
     Public Sub InstallExtractsThePackageAndRegistersIt()
-        Dim work = Path.Combine(Path.GetTempPath(), "issue9-" & Guid.NewGuid().ToString("N"))
+        Dim work = Path.Combine(Path.GetTempPath(), "install-" & Guid.NewGuid().ToString("N"))
         Dim source = Path.Combine(work, "src"), setup = Path.Combine(work, "setup"), target = Path.Combine(work, "target")
         Dim exe = GetType(ZALVITIA.mod00MAIN).Assembly.Location
         Directory.CreateDirectory(Path.Combine(source, "Bin"))

@@ -6,7 +6,7 @@ Imports ZALVITIA
 ''' 基礎情報設定 (1): 基本設定, 担当者 (and its barcode stickers), 部門 and 集計区分, 商品分類 and
 ''' ＯＴＣ商品 (and its import), through the forms' own handlers, the relay and MariaDB, in chain 7.
 ''' </summary>
-Public Class Issue7MasterSettingsTests
+Public Class MasterSettingsTests
 
     Private Const Chain As Integer = 7
 
@@ -497,7 +497,7 @@ Public Class Issue7MasterSettingsTests
         Exec("zalvitia_regi", "INSERT INTO m_item (chain, D0010, D0020, D0050, D0070, D0090) VALUES " &
              "(@p0, '4901234567894', 'かぜ薬Ａ', 980, 10, '1010000000000000'), (@p0, '4987654321094', 'ハブラシ', 200, 11, '0000000000000000')", Chain)
         Dim f = OpenItems()
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "issue7_M_ITEM.csv")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "test_M_ITEM.csv")
         IO.File.Delete(file)
         WithDialogs(Sub() Click(f, "btnEXPORT_Click"), Function(d) AnswerFileDialog(d, file))
         Dim lines = IO.File.ReadAllLines(file, Text.Encoding.GetEncoding("shift_jis"))
@@ -522,7 +522,7 @@ Public Class Issue7MasterSettingsTests
     <Fact>
     Public Sub ItemImportAddsAndWithEachChoiceChangesOrDeletesFirst()
         Exec("zalvitia_regi", "INSERT INTO m_item (chain, D0010, D0020, D0050) VALUES (@p0, '4901234567894', '旧名', 100), (@p0, '4500000000003', '消える', 1)", Chain)
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "issue7_import.csv")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "test_import.csv")
         IO.File.WriteAllLines(file, {"ＪＡＮコード,商品名",
                                      "4901234567894,新名,,ｼﾝ,150,90,10,1,0,0,0,0,0,0,,,,,,,,,0,",
                                      "4987654321094,ハブラシ,,ﾊﾌﾞﾗｼ,200,100,11,0,0,0,0,0,0,0,,,,,,,,,0,"}, Text.Encoding.GetEncoding("shift_jis"))

@@ -3,7 +3,7 @@
 ''' (HELP_GAMEN → frm07OperationManual → the HTTP stand-in). The stand-ins' folders are the ones
 ''' their own settings name (ZALVITIA_MAIL_INBOX, ZALVITIA_WWW, ZALVITIA_RELAY_LOG), else their defaults.
 ''' </summary>
-Public Class Issue11MailManualTests
+Public Class MailManualTests
 
     Private Shared ReadOnly Repo As String = Path.GetFullPath(Path.Combine("..", "..", ".."))
     Private Shared ReadOnly Inbox As String = If(Environment.GetEnvironmentVariable("ZALVITIA_MAIL_INBOX"), Path.Combine(Repo, "stubs", "mail", "inbox"))
@@ -38,7 +38,7 @@ Public Class Issue11MailManualTests
         Dim name = "担当者設定"
         Dim page = Path.Combine(Www, "help", name & ".pdf")
         Directory.CreateDirectory(Path.GetDirectoryName(page))
-        File.WriteAllText(page, "%PDF-1.4 issue11 manual " & name)
+        File.WriteAllText(page, "%PDF-1.4 test manual " & name)
         Dim before = New FileInfo(RelayLog).Length
         Dim loaded As String = Nothing
         Try
@@ -46,21 +46,21 @@ Public Class Issue11MailManualTests
         Finally
             File.Delete(page)
         End Try
-        Assert.Contains("issue11 manual " & name, loaded)
+        Assert.Contains("test manual " & name, loaded)
         Assert.Contains("GET " & New Uri("http://pos-docs.example/help/" & name & ".pdf").AbsolutePath & " -> 200", LogSince(before))
     End Sub
 
     <Fact>
     Public Sub DocumentTitleOpensTheDownloadIndex()
         Dim page = Path.Combine(Www, "download2.htm")
-        File.WriteAllText(page, "<html><body>issue11 index</body></html>")
+        File.WriteAllText(page, "<html><body>test index</body></html>")
         Dim loaded As String = Nothing
         Try
             loaded = ShowManual(Sub() ZALVITIA.mod05COMMON.HELP_GAMEN("ＯＮレジ　ドキュメント", ""))
         Finally
             File.Delete(page)
         End Try
-        Assert.Contains("issue11 index", loaded)
+        Assert.Contains("test index", loaded)
     End Sub
 
     ' ---------------------------------------------------------------- helpers
@@ -68,7 +68,7 @@ Public Class Issue11MailManualTests
     ''' <summary>The login state of frm02PSWDIN in memory (the GUI machine's own row stays as it is).</summary>
     Private Shared Function SetUpLogin(password As String) As String
         UseChain(11)
-        Dim addr = "issue11-" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@example.com"
+        Dim addr = "owner-" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@example.com"
         ZALVITIA.mod92MYSQL.M_ONPHRUSR.PASSWD = password
         ZALVITIA.mod92MYSQL.M_ONPHRUSR.MAILADR = addr
         ZALVITIA.mod00MAIN.SYS_MAILADDR = "zalvitia@vendor-mail.example"   ' frm00MAIN_Load, CHABKBN 1

@@ -1,8 +1,8 @@
 ''' <summary>
-''' Issue 5: the five dispensing reports of frm20月間実績帳票 (調剤実績管理), on d_rezept rows of
+''' The five dispensing reports of frm20月間実績帳票 (調剤実績管理), on d_rezept rows of
 ''' chain 5 for two months: store 1 (user id 5001) has five receipts, store 2 (5002) one.
 ''' </summary>
-Public Class Issue5DispensingReportTests
+Public Class DispensingReportTests
 
     Private Shared Sub PutReceipts()
         UseChain(5)
