@@ -197,25 +197,25 @@ Public Class frm59帳票印刷
             Dim I258R As Integer = 0
             Dim lineString As String
             Try
-            While (fck.Peek() >= 0)
-                lineString = fck.ReadLine
-                Dim lineStringSplit As String() = lineString.Split(","c)
-                ' Only lines with exactly SYS_PRINT_KOUSU fields and a numeric first field are
-                ' taken, so a heading line is skipped. Rows overwrite SYS_PRINT_GYOTB from row 0,
-                ' and SYS_PRINT_GYOSU becomes the number accepted.
-                If lineStringSplit.Length = SYS_PRINT_KOUSU Then
-                    If IsNumeric(lineStringSplit(0)) Then
-                        ' 項目数が正しい＆行頭が数字なら取り込む
-                        For I258C As Integer = 0 To SYS_PRINT_KOUSU - 1
-                            SYS_PRINT_GYOTB(I258R, I258C) = lineStringSplit(I258C)
-                        Next
-                        I258R += 1
+                While (fck.Peek() >= 0)
+                    lineString = fck.ReadLine
+                    Dim lineStringSplit As String() = lineString.Split(","c)
+                    ' Only lines with exactly SYS_PRINT_KOUSU fields and a numeric first field
+                    ' are taken, so a heading line is skipped. Rows overwrite SYS_PRINT_GYOTB
+                    ' from row 0, and SYS_PRINT_GYOSU becomes the number accepted.
+                    If lineStringSplit.Length = SYS_PRINT_KOUSU Then
+                        If IsNumeric(lineStringSplit(0)) Then
+                            ' 項目数が正しい＆行頭が数字なら取り込む
+                            For I258C As Integer = 0 To SYS_PRINT_KOUSU - 1
+                                SYS_PRINT_GYOTB(I258R, I258C) = lineStringSplit(I258C)
+                            Next
+                            I258R += 1
+                        End If
                     End If
-                End If
-            End While
-            SYS_PRINT_GYOSU = I258R
+                End While
+                SYS_PRINT_GYOSU = I258R
             Finally
-            fck.Close()
+                fck.Close()
             End Try
 
         End If

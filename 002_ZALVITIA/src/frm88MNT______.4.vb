@@ -109,32 +109,32 @@ Partial Public Class frm88MNT_プリセット
                     MySQL_SQL = MySQL_SQL & "   %a% D0030 =  " & M_PKEY_SEL + 1
                     frm09OnRegiDB.ShowDialog()
                     If MySQL_REC(MySQL_CNT - 1) = MySQL_OK Then
-                    ' Blanking the fields and writing them back keeps the in-memory table matching
-                    ' the cleared key, so later dialogs open it empty.
-                    M_PSET.D0040 = ""
-                    M_PSET.D0050 = ""
-                    M_PSET.D0060 = ""
-                    M_PSET.D0070 = ""
-                    Select Case PKEY_MENU_NO
-                        Case 3 '登録
-                            btnSHOKEY(M_PKEY_SEL).Text = ""
-                            btnSHOKEY(M_PKEY_SEL).BackColor = Color.White
-                            lblTANKA(M_PKEY_SEL).Text = ""
-                            lblTANKA(M_PKEY_SEL).BackColor = Color.White
-                            M_PSET_TB(M_PTAB_SEL2 - 1, M_PKEY_SEL) = M_PSET
-                        Case 5 '単品値引
-                            btnTABNEB(M_PKEY_SEL).Text = ""
-                            btnTABNEB(M_PKEY_SEL).BackColor = Color.White
-                            M_PSET90_TB(M_PKEY_SEL) = M_PSET
-                        Case 7 '小計値引
-                            btnNEBKEY(M_PKEY_SEL).Text = ""
-                            btnNEBKEY(M_PKEY_SEL).BackColor = Color.White
-                            M_PSET91_TB(M_PKEY_SEL) = M_PSET
-                        Case 9
-                            btnTRIKEY(M_PKEY_SEL).Text = ""
-                            btnTRIKEY(M_PKEY_SEL).BackColor = Color.White
-                            M_PSET92_TB(M_PKEY_SEL) = M_PSET
-                    End Select
+                        ' Blanking the fields and writing them back keeps the in-memory table
+                        ' matching the cleared key, so later dialogs open it empty.
+                        M_PSET.D0040 = ""
+                        M_PSET.D0050 = ""
+                        M_PSET.D0060 = ""
+                        M_PSET.D0070 = ""
+                        Select Case PKEY_MENU_NO
+                            Case 3 '登録
+                                btnSHOKEY(M_PKEY_SEL).Text = ""
+                                btnSHOKEY(M_PKEY_SEL).BackColor = Color.White
+                                lblTANKA(M_PKEY_SEL).Text = ""
+                                lblTANKA(M_PKEY_SEL).BackColor = Color.White
+                                M_PSET_TB(M_PTAB_SEL2 - 1, M_PKEY_SEL) = M_PSET
+                            Case 5 '単品値引
+                                btnTABNEB(M_PKEY_SEL).Text = ""
+                                btnTABNEB(M_PKEY_SEL).BackColor = Color.White
+                                M_PSET90_TB(M_PKEY_SEL) = M_PSET
+                            Case 7 '小計値引
+                                btnNEBKEY(M_PKEY_SEL).Text = ""
+                                btnNEBKEY(M_PKEY_SEL).BackColor = Color.White
+                                M_PSET91_TB(M_PKEY_SEL) = M_PSET
+                            Case 9
+                                btnTRIKEY(M_PKEY_SEL).Text = ""
+                                btnTRIKEY(M_PKEY_SEL).BackColor = Color.White
+                                M_PSET92_TB(M_PKEY_SEL) = M_PSET
+                        End Select
                     End If
                 End If
         End Select

@@ -63,78 +63,79 @@ Module mod51PRINTJANCODE
         ' silently and may leave a partial barcode printed.
         Try
             Using pBLACK As New Pen(Color.Black, 1.1), pWHITE As New Pen(Color.White, 1)
-            Dim intNO, intX, intN As Short
-            Dim intKeta As Integer
-            Dim strPREFIX, strJANDATA As String
-            Dim intY As Short
+                Dim intNO, intX, intN As Short
+                Dim intKeta As Integer
+                Dim strPREFIX, strJANDATA As String
+                Dim intY As Short
 
-            'start
-            '13桁の場合　先頭桁数字を確認
-            intNO = Mid(strJANCODE, 1, 1)
-            intX = X
-            ' JAN_BARCODE_SETUP must have run first, or PREFIX and DATACR are still empty.
-            strPREFIX = PREFIX(intNO)
-            strJANDATA = ""
-            ' Guard bars run 4 units below the data bars.
-            intY = H + 4  '上４ｍｍ手前と４ｍｍ大きく
-            Using objSeikei As New Font("ＭＳゴシック", 6, FontStyle.Bold)
+                'start
+                '13桁の場合　先頭桁数字を確認
+                intNO = Mid(strJANCODE, 1, 1)
+                intX = X
+                ' JAN_BARCODE_SETUP must have run first, or PREFIX and DATACR are still empty.
+                strPREFIX = PREFIX(intNO)
+                strJANDATA = ""
+                ' Guard bars run 4 units below the data bars.
+                intY = H + 4  '上４ｍｍ手前と４ｍｍ大きく
+                Using objSeikei As New Font("ＭＳゴシック", 6, FontStyle.Bold)
 
-            ' Total width is 95 modules of W each: 3 start, 42 left, 5 centre, 42 right, 3 end.
-            e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)                         '黒
-            intX = intX + W
-            e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + intY)                         '白
-            intX = intX + W
-            e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)                         '黒
-            intX = intX + W
-
-            ' The 13th digit is drawn as given; no check digit is computed or verified.
-            For intN = 2 To 13
-                intNO = Mid(strJANCODE, intN, 1)
-                If intN < 8 Then    '前半６桁
-                    If Mid(strPREFIX, intN - 1, 1) = "O" Then      'オッドパリテイ
-                        strJANDATA = DATACR(0, intNO)
-                    Else
-                        strJANDATA = DATACR(1, intNO)
-                    End If
-                Else         '後半６桁
-                    strJANDATA = DATACR(2, intNO)
-                End If
-                For intKeta = 1 To 7
-                    If Mid(strJANDATA, intKeta, 1) = "0" Then
-                        e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + H)
-                        intX = intX + W
-                    Else
-                        e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + H)
-                        intX = intX + W
-                    End If
-                Next
-                '真ん中７桁目
-                If intN = 7 Then
-                    '7桁の場合  ｾﾝﾀｰ部
-                    e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + intY)             '白
+                    ' Total width is 95 modules of W each: 3 start, 42 left, 5 centre, 42 right,
+                    ' 3 end.
+                    e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)                         '黒
                     intX = intX + W
-                    e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)            '黒
+                    e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + intY)                         '白
+                    intX = intX + W
+                    e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)                         '黒
+                    intX = intX + W
+
+                    ' The 13th digit is drawn as given; no check digit is computed or verified.
+                    For intN = 2 To 13
+                        intNO = Mid(strJANCODE, intN, 1)
+                        If intN < 8 Then    '前半６桁
+                            If Mid(strPREFIX, intN - 1, 1) = "O" Then      'オッドパリテイ
+                                strJANDATA = DATACR(0, intNO)
+                            Else
+                                strJANDATA = DATACR(1, intNO)
+                            End If
+                        Else         '後半６桁
+                            strJANDATA = DATACR(2, intNO)
+                        End If
+                        For intKeta = 1 To 7
+                            If Mid(strJANDATA, intKeta, 1) = "0" Then
+                                e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + H)
+                                intX = intX + W
+                            Else
+                                e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + H)
+                                intX = intX + W
+                            End If
+                        Next
+                        '真ん中７桁目
+                        If intN = 7 Then
+                            '7桁の場合  ｾﾝﾀｰ部
+                            e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + intY)             '白
+                            intX = intX + W
+                            e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)            '黒
+                            intX = intX + W
+                            e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + intY)             '白
+                            intX = intX + W
+                            e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)             '黒
+                            intX = intX + W
+                            e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + intY)            '白
+                            intX = intX + W
+                        End If
+                    Next
+                    '終わりパターン
+                    e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)             '黒
                     intX = intX + W
                     e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + intY)             '白
                     intX = intX + W
                     e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)             '黒
                     intX = intX + W
-                    e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + intY)            '白
-                    intX = intX + W
-                End If
-            Next
-            '終わりパターン
-            e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)             '黒
-            intX = intX + W
-            e.Graphics.DrawLine(pWHITE, intX, Y, intX, Y + intY)             '白
-            intX = intX + W
-            e.Graphics.DrawLine(pBLACK, intX, Y, intX, Y + intY)             '黒
-            intX = intX + W
-            'JANCODE記述
-            e.Graphics.DrawString(Mid(strJANCODE, 1, 1), objSeikei, Brushes.Black, X + 3, Y + H)   '始め
-            e.Graphics.DrawString(Mid(strJANCODE, 2, 6), objSeikei, Brushes.Black, X + 3 + 9, Y + H)
-            e.Graphics.DrawString(Mid(strJANCODE, 8, 6), objSeikei, Brushes.Black, X + 3 + 9 + 41, Y + H)  '後半
-            End Using
+                    'JANCODE記述
+                    e.Graphics.DrawString(Mid(strJANCODE, 1, 1), objSeikei, Brushes.Black, X + 3, Y + H)   '始め
+                    e.Graphics.DrawString(Mid(strJANCODE, 2, 6), objSeikei, Brushes.Black, X + 3 + 9, Y + H)
+                    e.Graphics.DrawString(Mid(strJANCODE, 8, 6), objSeikei, Brushes.Black, X + 3 + 9 + 41, Y + H)  '後半
+                End Using
             End Using
         Catch ex As Exception
 

@@ -16,14 +16,14 @@ Module mod99システム設定
             Dim enc As Encoding = Encoding.GetEncoding("Shift_JIS")
             sr = New StreamReader(INFILE_PATH, enc)
             Try
-            Do While sr.Peek > -1
-                'ファイル読み込み
-                Dim smtp_data As String = sr.ReadLine
-                Dim slot As String = Mid(smtp_data, 1, 3)
-                ' Each line is "NNN:value": a three-digit slot, a separator, then the value. A
-                ' non-numeric slot or one above 100 throws here.
-                INI_FILE(CInt(slot)) = Mid(smtp_data, 5)
-            Loop
+                Do While sr.Peek > -1
+                    'ファイル読み込み
+                    Dim smtp_data As String = sr.ReadLine
+                    Dim slot As String = Mid(smtp_data, 1, 3)
+                    ' Each line is "NNN:value": a three-digit slot, a separator, then the value. A
+                    ' non-numeric slot or one above 100 throws here.
+                    INI_FILE(CInt(slot)) = Mid(smtp_data, 5)
+                Loop
             Finally
                 sr.Close()
             End Try
