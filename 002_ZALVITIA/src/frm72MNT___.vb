@@ -538,8 +538,8 @@ Public Class frm72MNT_分類
     Private Sub btnCHUCAN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCHUCAN.Click
 
         ' SEL_CHUBUN is the last clicked row. Add mode does not reset it, so cancelling clears
-        ' that row's highlight.
-        Me.lvwCHUBUN.Items(SEL_CHUBUN).BackColor = Color.White
+        ' that row's highlight, if the list still has that row.
+        If SEL_CHUBUN < Me.lvwCHUBUN.Items.Count Then Me.lvwCHUBUN.Items(SEL_CHUBUN).BackColor = Color.White
         btnCHUADD.Visible = True
         pnlCHUUPD.Visible = False
         pnlSAIBUN.Visible = False
@@ -609,7 +609,9 @@ Public Class frm72MNT_分類
             ' save.
             If M_BRU2_DEL() Then
                 Call M_MSTUPD_UPD("updbrui")
-                lvwCHUBUN.Items.RemoveAt(SEL_CHUBUN)
+                ' The list is rebuilt from the store, as after an insert, so that its indexes stay
+                ' aligned with M_BRU2_TB.
+                Call CHUBUN_HYOUJI(txtCODE.Text)
 
                 btnCHUADD.Visible = True
                 pnlCHUUPD.Visible = False
@@ -708,7 +710,7 @@ Public Class frm72MNT_分類
     '-----------------------------------------------------------------------------
     Private Sub btnSAICAN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSAICAN.Click
 
-        Me.lvwSAIBUN.Items(SEL_SAIBUN).BackColor = Color.White
+        If SEL_SAIBUN < Me.lvwSAIBUN.Items.Count Then Me.lvwSAIBUN.Items(SEL_SAIBUN).BackColor = Color.White
         btnSAIADD.Visible = True
         pnlSAIUPD.Visible = False
 
@@ -773,7 +775,7 @@ Public Class frm72MNT_分類
             ' click or save.
             If M_BRU3_DEL() Then
                 Call M_MSTUPD_UPD("updbrui")
-                lvwSAIBUN.Items.RemoveAt(SEL_SAIBUN)
+                Call SAIBUN_HYOUJI(txtCODE.Text, txtCHUCODE.Text)
 
                 btnSAIADD.Visible = True
                 pnlSAIUPD.Visible = False
