@@ -481,9 +481,10 @@ Partial Public Class frm74MNT_商品
                 cmbBUNRUI3.Items.Add("設定しない")
                 Dim i As Integer
                 i = cmbBUNRUI2.SelectedIndex - 1
-                ' Both the level-1 and level-2 indexes are offset by one for the "設定しない" entry.
+                ' The level-1 index is offset by one for the "設定しない" entry; the level-2 code is
+                ' read from the chosen "code name" entry.
                 ' Any exception is swallowed, leaving the level-3 list as far as it was built.
-                If M_BRU3_GETALL(M_BRUI_TB(cmbBUNRUI.SelectedIndex - 1).D0010, M_BRU2_TB(i).D0020) = True Then
+                If M_BRU3_GETALL(M_BRUI_TB(cmbBUNRUI.SelectedIndex - 1).D0010, CInt(Split(cmbBUNRUI2.SelectedItem, " ")(0))) = True Then
                     For j = 0 To M_BRU3_CNT - 1
                         cmbBUNRUI3.Items.Add(M_BRU3_TB(j).D0030 & " " & M_BRU3_TB(j).D0040)
                     Next

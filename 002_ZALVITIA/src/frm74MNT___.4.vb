@@ -226,7 +226,9 @@ Partial Public Class frm74MNT_商品
                     M_ITEM.D0076 = 0
                     M_ITEM.D0078 = 0
                 Else
-                    M_ITEM.D0076 = M_BRU2_TB(cmbBUNRUI2.SelectedIndex - 1).D0020
+                    ' The code is read from the chosen "code name" entry: the list filter reloads
+                    ' M_BRU2_TB for its own category.
+                    M_ITEM.D0076 = CInt(Split(cmbBUNRUI2.SelectedItem, " ")(0))
                     If cmbBUNRUI3.SelectedIndex = 0 Then
                         M_ITEM.D0078 = 0
                     Else
@@ -415,7 +417,7 @@ Partial Public Class frm74MNT_商品
                 Else
                     BR1 = M_BRUI_TB(cmbBUNRUI20.SelectedIndex - 1).D0010
                     If (cmbBUNRUI22.Text <> "") And (cmbBUNRUI22.Text <> "全て") Then
-                        BR2 = M_BRU2_TB(cmbBUNRUI22.SelectedIndex - 1).D0020
+                        BR2 = CInt(Split(cmbBUNRUI22.SelectedItem, " ")(0))
                         If M_ITEM_GET_JYOKEN("0", "0", "0", "", chkSYURYO.Checked, CStr(BR1), CStr(BR2), 0) = True Then
                             ICHIRAN_HYOUJI()
                         End If
@@ -447,9 +449,8 @@ Partial Public Class frm74MNT_商品
             cmbBUNRUI22.Items.Clear()
             cmbBUNRUI22.Items.Add("全て")
             Dim ZERO As Integer = cmbBUNRUI20.SelectedIndex - 1
-            ' This reloads M_BRU2_TB, which the save path also indexes through cmbBUNRUI2 for the
-            ' second category level. Rebuilding it for another category changes what that index
-            ' points to.
+            ' This reloads M_BRU2_TB, which the edit combo cmbBUNRUI2 was also built from; both
+            ' combos therefore read the code back from their own "code name" entries.
             If M_BRU2_GETALL(M_BRUI_TB(ZERO).D0010) = True Then
                 For ii = 0 To M_BRU2_CNT - 1
                     cmbBUNRUI22.Items.Add(M_BRU2_TB(ii).D0020 & " " & M_BRU2_TB(ii).D0030)
