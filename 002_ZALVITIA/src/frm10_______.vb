@@ -419,8 +419,9 @@ Public Class frm10レジ集計表印刷
                                 myStr.WriteLine(writeLine)
                             End If
                         End If
-                        ' Only store group 0 and at most SYS_REPORT_GYOMAX rows are written.
-                        For jj As Int16 = 0 To SYS_REPORT_GYOMAX - 1
+                        ' For CSV every report puts all stores in store group 0, and all its rows
+                        ' are written.
+                        For jj As Int16 = 0 To SYS_REPORT_GYOSU - 1
                             If jj > SYS_REPORT_GYOSU - 1 Then
                                 Exit For
                             End If
@@ -432,11 +433,12 @@ Public Class frm10レジ集計表印刷
                                     ' Numbers shorter than 8 characters go through CInt, which
                                     ' drops leading zeros and group separators (007 becomes 7,
                                     ' 1,234 becomes 1234) and rounds decimals to whole numbers.
-                                    ' Longer values are written as they are.
+                                    ' Longer values are written as they are, less their group
+                                    ' separators (1,234,567 becomes 1234567).
                                     If SYS_REPORT_GYOTB(0, jj, uu).Length < 8 Then
                                         writeLine = writeLine & CStr(CInt(SYS_REPORT_GYOTB(0, jj, uu))) & ","
                                     Else
-                                        writeLine = writeLine & SYS_REPORT_GYOTB(0, jj, uu) & ","
+                                        writeLine = writeLine & SYS_REPORT_GYOTB(0, jj, uu).Replace(",", "") & ","
                                     End If
                                 End If
                             Next

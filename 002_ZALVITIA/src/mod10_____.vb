@@ -532,12 +532,14 @@ Module mod10レジ集計表
             SYS_REPORT_GYOHABA = 4 '行の高さ×０．３３ｃｍ(デフォルト)//////////////////////////////////
             SYS_REPORT_GYOMAX = 32 '１ページ内の行数//////////////////////////////////
             SYS_REPORT_TENMAX = 7 '1ページあたり列表示数
+            'CSVの時は店舗数分出力
+            If SYS_CSV_SAKUSEI = 1 Then SYS_REPORT_TENMAX = M_TENP_CNT
             SYS_REPORT_YOKO_PAGESU = Math.Ceiling(M_TENP_CNT / SYS_REPORT_TENMAX) '横ページ数
             'm_bumonテーブルRead
             Call M_BUMON_GETALL()
             '--------------------------------------------------------
             'd_bumonテーブルRead
-            ReDim D_BUMON_URIAGE_TB(M_BUMN_CNT, 100)
+            ReDim D_BUMON_URIAGE_TB(M_TENP_CNT, 100)
             ReDim D_BUMON_URIAGE(100)
             If D_BUMON_GETALL(strDATE1, strDATE2) = True Then
                 For D_CNT = 0 To D_BUMON_CNT - 1
@@ -1005,6 +1007,8 @@ Module mod10レジ集計表
             SYS_REPORT_GYOHABA = 4 '行の高さ×０．３３ｃｍ(デフォルト)//////////////////////////////////
             SYS_REPORT_GYOMAX = 30 '１ページ内の行数//////////////////////////////////
             SYS_REPORT_TENMAX = 8 '1ページあたり列表示数
+            'CSVの時は店舗数分出力
+            If SYS_CSV_SAKUSEI = 1 Then SYS_REPORT_TENMAX = M_TENP_CNT : SYS_REPORT_KOUSU = M_TENP_CNT * 2 + 1
             SYS_REPORT_YOKO_PAGESU = Math.Ceiling(M_TENP_CNT / SYS_REPORT_TENMAX) '横ページ数
 
             '--------------------------------------------------------
@@ -1013,7 +1017,7 @@ Module mod10レジ集計表
             ReDim D_JIKANTAI_URIAGE_TOTAL(100)
             '作成ループ
             'm_jikantai店ループ
-            ReDim D_JIKANTAI_URIAGE_TB(M_JIKANTAI_CNT, 100)
+            ReDim D_JIKANTAI_URIAGE_TB(M_TENP_CNT, 100)
 
             For L As Integer = 0 To M_JIKANTAI_CNT - 1
                 D_JIKANTAI_URIAGE_TB(0, L).D0010 = 0
@@ -1464,7 +1468,7 @@ Module mod10レジ集計表
                 HOUSYU_SYUKEI(I - 1).M0090 = CInt(W_REC(5))
                 HOUSYU_SYUKEI(I - 1).M0100 = CInt(W_REC(6))
                 HOUSYU_SYUKEI(I - 1).M0110 = HOUSYU_SYUKEI(I - 1).M0070 + HOUSYU_SYUKEI(I - 1).M0080 + HOUSYU_SYUKEI(I - 1).M0090 + HOUSYU_SYUKEI(I - 1).M0100
-                HOUSYU_SYUKEI(I - 1).M0120 = CInt(W_REC(11))
+                HOUSYU_SYUKEI(I - 1).M0120 = CInt(W_REC(12))
                 HOUSYU_SYUKEI(I - 1).M0130 = HOUSYU_SYUKEI(I - 1).M0110 * 10 - HOUSYU_SYUKEI(I - 1).M0120
                 HOUSYU_SYUKEI(I - 1).M0140 = CInt(W_REC(8))
                 HOUSYU_SYUKEI(I - 1).M0150 = CInt(W_REC(9))
@@ -1557,7 +1561,7 @@ Module mod10レジ集計表
                 HOUSYU_SYUKEI(I - 1).M0090 = CInt(W_REC(5))
                 HOUSYU_SYUKEI(I - 1).M0100 = CInt(W_REC(6))
                 HOUSYU_SYUKEI(I - 1).M0110 = HOUSYU_SYUKEI(I - 1).M0070 + HOUSYU_SYUKEI(I - 1).M0080 + HOUSYU_SYUKEI(I - 1).M0090 + HOUSYU_SYUKEI(I - 1).M0100
-                HOUSYU_SYUKEI(I - 1).M0120 = CInt(W_REC(11))
+                HOUSYU_SYUKEI(I - 1).M0120 = CInt(W_REC(12))
                 HOUSYU_SYUKEI(I - 1).M0130 = HOUSYU_SYUKEI(I - 1).M0110 * 10 - HOUSYU_SYUKEI(I - 1).M0120
                 HOUSYU_SYUKEI(I - 1).M0140 = CInt(W_REC(8))
                 HOUSYU_SYUKEI(I - 1).M0150 = CInt(W_REC(9))
