@@ -130,7 +130,7 @@ Public Class frm59帳票印刷
                 If SYS_PRINT_HEADER = 1 Then
                     For I As Integer = 0 To SYS_PRINT_KOUSU - 1
                         If I > 0 Then L_WRK += ","
-                        L_WRK += SYS_PRINT_KOUTB(I).KNAME
+                        L_WRK += CSV_FIELD(SYS_PRINT_KOUTB(I).KNAME)
                     Next
                     sw.WriteLine(L_WRK)
 
@@ -143,10 +143,10 @@ Public Class frm59帳票印刷
                             If IsNumeric(SYS_PRINT_GYOTB(R, I)) Then
                                 L_WRK += CDec(SYS_PRINT_GYOTB(R, I)).ToString()
                             Else
-                                L_WRK += SYS_PRINT_GYOTB(R, I)
+                                L_WRK += CSV_FIELD(SYS_PRINT_GYOTB(R, I))
                             End If
                         Else
-                            L_WRK += SYS_PRINT_GYOTB(R, I)
+                            L_WRK += CSV_FIELD(SYS_PRINT_GYOTB(R, I))
                         End If
                     Next
                     sw.WriteLine(L_WRK)
@@ -199,7 +199,7 @@ Public Class frm59帳票印刷
             Try
                 While (fck.Peek() >= 0)
                     lineString = fck.ReadLine
-                    Dim lineStringSplit As String() = lineString.Split(","c)
+                    Dim lineStringSplit As String() = CSV_SPLIT(lineString)
                     ' Only lines with exactly SYS_PRINT_KOUSU fields and a numeric first field
                     ' are taken, so a heading line is skipped. Rows overwrite SYS_PRINT_GYOTB
                     ' from row 0, and SYS_PRINT_GYOSU becomes the number accepted.

@@ -233,14 +233,14 @@ Partial Public Class frm80MNT_仕訳基本
                     For I As Integer = 0 To WK_CNT - 1
                         strBUF = ""
                         strBUF = strBUF & DSP_DATA_TB(I).KUBUN & ","
-                        ' Values are written without quotes. The import splits on every comma, so
-                        ' a comma inside a name moves every later field one column to the right.
+                        ' A value with a comma or a quote is written in quotes, which the import
+                        ' reads back as one field.
                         strBUF = strBUF & DSP_DATA_TB(I).D0010 & ","
-                        strBUF = strBUF & DSP_DATA_TB(I).D0020 & ","
-                        strBUF = strBUF & DSP_DATA_TB(I).D0030 & ","
-                        strBUF = strBUF & DSP_DATA_TB(I).D0040 & ","
-                        strBUF = strBUF & DSP_DATA_TB(I).D0050 & ","
-                        strBUF = strBUF & DSP_DATA_TB(I).D0060
+                        strBUF = strBUF & CSV_FIELD(DSP_DATA_TB(I).D0020) & ","
+                        strBUF = strBUF & CSV_FIELD(DSP_DATA_TB(I).D0030) & ","
+                        strBUF = strBUF & CSV_FIELD(DSP_DATA_TB(I).D0040) & ","
+                        strBUF = strBUF & CSV_FIELD(DSP_DATA_TB(I).D0050) & ","
+                        strBUF = strBUF & CSV_FIELD(DSP_DATA_TB(I).D0060)
 
                         sw.WriteLine(strBUF)
                     Next
@@ -299,7 +299,7 @@ Partial Public Class frm80MNT_仕訳基本
                 While sr.Peek() >= 0
                     ' Each row needs at least seven fields. A shorter row raises an exception, and
                     ' the Catch ends the whole import. Rows already applied stay updated.
-                    Dim inputs As String() = sr.ReadLine().Split(",")
+                    Dim inputs As String() = CSV_SPLIT(sr.ReadLine())
 
                     ' Rows with an unknown data category are skipped without notice. The name
                     ' column, inputs(2), is never read back.

@@ -243,6 +243,22 @@ Module mod20COMMON
 
     End Sub
 
+    ' *** ＣＳＶの項目 (カンマ・引用符・改行を含む時は引用符で囲む) ****************************************
+    Public Function CSV_FIELD(ByVal strTEXT As String) As String
+        If strTEXT Is Nothing OrElse strTEXT.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) < 0 Then Return strTEXT
+        Return """" & strTEXT.Replace("""", """""") & """"
+    End Function
+
+    ' *** ＣＳＶの１行を項目に分ける (引用符で囲まれた項目に対応) ****************************************
+    Public Function CSV_SPLIT(ByVal strLINE As String) As String()
+        Using objPARSER As New FileIO.TextFieldParser(New StringReader(strLINE))
+            objPARSER.SetDelimiters(",")
+            objPARSER.TrimWhiteSpace = False
+            ' An empty line gives one empty field, as Split does.
+            Return If(objPARSER.ReadFields(), {""})
+        End Using
+    End Function
+
     ' *** バイト数を返す ****************************************
     Public Function LenB(ByVal strTEXT As String) As Integer
         ' Shift_JIS byte count: full-width characters count 2, ASCII and half-width katakana count
