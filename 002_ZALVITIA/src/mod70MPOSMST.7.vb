@@ -348,6 +348,10 @@ Partial Module mod70MPOSMST
         Dim blnFLG As Boolean = False
         Try
             Dim strSQL As String = "DELETE FROM M_YSAN WHERE D0010 = " & intNENDO
+            MySQL_MODE = "delete"
+            MySQL_SQL = strSQL
+            frm09OnRegiDB.ShowDialog()
+            If MySQL_REC(0) <> MySQL_OK Then Exit Try
 
             MySQL_MODE = "insert"
             Dim ii As Integer = 0
@@ -383,6 +387,9 @@ Partial Module mod70MPOSMST
                 strSQL += ", " & M_YSAN_TB(ii).D0120
                 strSQL += ", " & M_YSAN_TB(ii).D0130
                 strSQL += ")"
+                MySQL_SQL = strSQL
+                frm09OnRegiDB.ShowDialog()
+                If MySQL_REC(0) <> MySQL_OK Then Exit Try
 
                 ii += 1
             End While
@@ -411,6 +418,7 @@ Partial Module mod70MPOSMST
             strSQL += "     , D0130 =  " & M_YSAN.D0130
             strSQL += " WHERE D0010 =  " & M_YSAN.D0010
             strSQL += "   AND D0020 =  " & M_YSAN.D0020
+            MySQL_MODE = "update"
             MySQL_SQL = strSQL
 
             frm09OnRegiDB.ShowDialog()

@@ -19,6 +19,8 @@ Partial Module mod70MPOSMST
             strSQL = strSQL & "     , D0130 =  " & M_YSAN.D0130 & ""
             strSQL = strSQL & " WHERE D0010 =  " & M_YSAN.D0010 & ""
             strSQL = strSQL & "   AND D0020 =  " & M_YSAN.D0020 & ""
+            MySQL_MODE = "update"
+            MySQL_SQL = strSQL
 
             frm09OnRegiDB.ShowDialog()
 
@@ -46,6 +48,8 @@ Partial Module mod70MPOSMST
             Dim strSQL As String = ""
             strSQL = strSQL & "DELETE FROM M_YSAN"
             strSQL = strSQL & " WHERE D0010 = " & intNENDO
+            MySQL_MODE = "delete"
+            MySQL_SQL = strSQL
 
             frm09OnRegiDB.ShowDialog()
 

@@ -504,8 +504,8 @@ Module mod92MYSQL
 
             If MySQL_CNT = 2 Then
                 BUFF = Split(MySQL_REC(1), "<>")
-                M_BGRP.D0010 = BUFF(0)
-                M_BGRP.D0020 = BUFF(1)
+                M_BGRP.D0010 = BUFF(1)
+                M_BGRP.D0020 = BUFF(2)
                 M_BMNGR_GET = True
             End If
 
@@ -618,11 +618,11 @@ Module mod92MYSQL
                 M_BUMN.D0020 = BUFF(2)
                 M_BUMN.D0030 = BUFF(3)
                 M_BUMN.D0035 = BUFF(4)
-                M_BUMN.D0040 = BUFF(5)
-                M_BUMN.D0050 = BUFF(6)
-                M_BUMN.D0060 = BUFF(7)
-                M_BUMN.D0070 = BUFF(8)
-                M_BUMN.D0080 = BUFF(9)
+                M_BUMN.D0040 = "0"
+                M_BUMN.D0050 = BUFF(5)
+                M_BUMN.D0060 = BUFF(6)
+                M_BUMN.D0070 = BUFF(7)
+                M_BUMN.D0080 = BUFF(8)
                 M_BUMON_GET = True
             End If
 

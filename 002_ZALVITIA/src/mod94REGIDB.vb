@@ -36,11 +36,10 @@ Module mod94REGIDB
                     M_TORI_TB(idx).D0100 = "000"
                     idx += 1
                 Next
-
+                M_TORIHIKI_GETALL = True
             End If
-            ' If the status is not OK the count becomes 0, yet True is still returned.
+            ' If the status is not OK the count becomes 0 and False is returned.
             M_TORI_CNT = CShort(idx)
-            M_TORIHIKI_GETALL = True
         Catch ex As Exception
             TraceOut("取引マスタ　一括ダウンロード　失敗", 0)
             ERROR_MESSAGE("mod94REGIDB", "M_TORIHIKI_GETALL", ex.Message)
