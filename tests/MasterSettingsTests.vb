@@ -145,20 +145,32 @@ Public Class MasterSettingsTests
 
     <Fact>
     Public Sub StaffListPrintsThroughFrm59()
-        Exec("zalvitia_regi", "INSERT INTO m_tant (chain, D0010, D0020, D0040, D0050, D0060) VALUES (@p0, 1, '甲', '1', '2020/01/01', '2099/12/31'), (@p0, 2, '乙', '3', '2020/01/01', '2099/12/31')", Chain)
+        Exec("zalvitia_regi", "INSERT INTO m_tant (chain, D0010, D0020, D0040, D0050, D0060) VALUES (@p0, 1, '甲', '1', '2020/01/01', '2099/12/31'), (@p0, 2, '乙,二', '3', '2020/01/01', '2099/12/31')", Chain)
         Dim f = Open(Of frm71MNT_担当)()
         Dim pages As Integer = 0
+        Dim csv As String = IO.Path.Combine(IO.Path.GetTempPath(), "staff_list.csv")
+        IO.File.Delete(csv)
+        ' The list is previewed, then written to CSV from the same screen.
         WithDialogs(Sub() Click(f, "btnPRINT_Click"),
                     Function(d)
-                        If TypeOf d IsNot frm59帳票印刷 Then Return False
-                        pages = PageCount(CType(d, frm59帳票印刷).PrintDocument1)
-                        d.Close()
+                        If TypeOf d IsNot frm59帳票印刷 Then Return AnswerFileDialog(d, csv)
+                        If pages = 0 Then
+                            pages = PageCount(CType(d, frm59帳票印刷).PrintDocument1)
+                            d.BeginInvoke(Sub()
+                                              Click(d, "btnCSVFILE_Click")
+                                              d.Close()
+                                          End Sub)
+                        End If
                         Return True
                     End Function)
         Assert.Equal("担当者マスタ一覧", mod00MAIN.SYS_PRINT_TITLE)
         Assert.Equal(2, mod00MAIN.SYS_PRINT_GYOSU)
-        Assert.Equal("乙", mod00MAIN.SYS_PRINT_GYOTB(1, 1))
+        Assert.Equal("乙,二", mod00MAIN.SYS_PRINT_GYOTB(1, 1))
         Assert.Equal(1, pages)
+        ' A name with a comma stays one field.
+        Dim lines = IO.File.ReadAllLines(csv, Text.Encoding.GetEncoding("shift_jis"))
+        Assert.Equal(3, lines.Length)
+        Assert.StartsWith("2,""乙,二"",", lines(2))
         f.Close()
     End Sub
 
@@ -356,6 +368,50 @@ Public Class MasterSettingsTests
     End Sub
 
     <Fact>
+    Public Sub CategoryListsFollowADeleteAndCancelOnAnEmptyListIsHarmless()
+        Dim f = Open(Of frm72MNT_分類)()
+        f.txtCODE.Text = "2"
+        Click(f, "btnHYOJI_Click")
+        f.txtNAME.Text = "胃腸薬"
+        Click(f, "btnUPDATE_Click")
+        f.txtCODE.Text = "2"
+        Click(f, "btnHYOJI_Click")
+        Click(f, "btnCHUADD_Click")
+        Click(f, "btnCHUCAN_Click")
+        For Each code As String In {"10", "20"}
+            Click(f, "btnCHUADD_Click")
+            f.txtCHUCODE.Text = code
+            f.txtCHUNAME.Text = "中" & code
+            Click(f, "btnCHUUPD_Click")
+        Next
+        f.lvwCHUBUN.Items(1).Selected = True
+        Click(f, "lvwCHUBUN_Click")
+        Click(f, "btnSAIADD_Click")
+        Click(f, "btnSAICAN_Click")
+        For Each code As String In {"100", "200"}
+            Click(f, "btnSAIADD_Click")
+            f.txtSAICODE.Text = code
+            f.txtSAINAME.Text = "細" & code
+            Click(f, "btnSAIUPD_Click")
+        Next
+        ' After a delete the row below moves up, and a click on it opens that row.
+        f.lvwSAIBUN.Items(0).Selected = True
+        Click(f, "lvwSAIBUN_Click")
+        WithDialogs(Sub() Click(f, "btnSAIDEL_Click"))
+        f.lvwSAIBUN.Items(0).Selected = True
+        Click(f, "lvwSAIBUN_Click")
+        Assert.Equal("200", f.txtSAICODE.Text)
+        f.lvwCHUBUN.Items(0).Selected = True
+        Click(f, "lvwCHUBUN_Click")
+        WithDialogs(Sub() Click(f, "btnCHUDEL_Click"))
+        f.lvwCHUBUN.Items(0).Selected = True
+        Click(f, "lvwCHUBUN_Click")
+        Assert.Equal("20", f.txtCHUCODE.Text)
+        Assert.Equal(1, f.lvwCHUBUN.Items.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub CategoryImportButtonsOnlyInTestMode()
         Exec("zalvitia_regi", "UPDATE m_sysf SET D0040 = 'TEST' WHERE chain = @p0 AND D0010 = 9", Chain)
         mod70MPOSMST.M_SYSF_GETALL()
@@ -409,6 +465,22 @@ Public Class MasterSettingsTests
         Click(f, "btnHYOJI_Click")
         WithDialogs(Sub() Click(f, "btnDELETE_Click"))
         Assert.Equal(0L, CLng(Regi("SELECT COUNT(*) FROM m_item WHERE chain = @p0 AND D0010 = '4901234567894'", Chain)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ItemKeepsItsSubcategoryWhenTheListShowsAnotherCategory()
+        Exec("zalvitia_regi", "INSERT INTO m_brui (chain, D0010, D0020) VALUES (@p0, 2, '胃腸薬')", Chain)
+        Exec("zalvitia_regi", "INSERT INTO m_bru2 (chain, D0010, D0020, D0030) VALUES (@p0, 1, 10, '総合かぜ薬'), (@p0, 2, 20, '胃薬'), (@p0, 2, 21, '整腸剤')", Chain)
+        Exec("zalvitia_regi", "INSERT INTO m_item (chain, D0010, D0020, D0050, D0070, D0075, D0076, D0090, D0100, D0110) VALUES " &
+             "(@p0, '4901234567894', 'かぜ薬Ａ', 980, 10, 1, 10, '0000000000000000', '20200101', '20991231')", Chain)
+        Dim f = OpenItems()
+        f.txtCODE.Text = "4901234567894"
+        Click(f, "btnHYOJI_Click")
+        Assert.Equal("10 総合かぜ薬", f.cmbBUNRUI2.Text)
+        f.cmbBUNRUI20.SelectedIndex = 2
+        Click(f, "btnUPDATE_Click")
+        Assert.Equal(10, CInt(Regi("SELECT D0076 FROM m_item WHERE chain = @p0 AND D0010 = '4901234567894'", Chain)))
         f.Close()
     End Sub
 

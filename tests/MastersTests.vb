@@ -276,7 +276,7 @@ Public Class MastersTests
         For i = 1 To 25
             Exec("zalvitia_regi", "INSERT INTO m_bumn (chain, D0010, D0030) VALUES (8, @p0, @p1)", i, "部門" & i)
         Next
-        Exec("zalvitia_regi", "INSERT INTO m_tori (chain, D0010, D0020) VALUES (8, 1, '現金'), (8, 2, 'クレジット')")
+        Exec("zalvitia_regi", "INSERT INTO m_tori (chain, D0010, D0020) VALUES (8, 1, '現金,小口'), (8, 2, 'クレジット')")
         Exec("zalvitia_regi", "INSERT INTO m_riyu (chain, D0010, D0020, D0030, D0040) VALUES (8, '3', 1, '両替', '0'), (8, '4', 1, '切手', '0')")
         Dim frm As New ZALVITIA.frm80MNT_仕訳基本
         frm.Show()
@@ -322,8 +322,9 @@ Public Class MastersTests
         Dim lines = IO.File.ReadAllLines(csv, Text.Encoding.GetEncoding("shift_jis"))
         Assert.Equal(1 + 25 + 2 + 1 + 1 + 4, lines.Length)
         Assert.Contains("支払方法,2,クレジット,,クレジット,,", lines)
+        Assert.Contains("支払方法,1,""現金,小口"",,""現金,小口"",,", lines)
         Assert.Contains("現金在高,8,銀行入金,,当座預金,,", lines)
-        IO.File.WriteAllLines(csv, lines.Select(Function(l) If(l.StartsWith("支払方法,1,"), "支払方法,1,現金,1110,現金,,", l)), Text.Encoding.GetEncoding("shift_jis"))
+        IO.File.WriteAllLines(csv, lines.Select(Function(l) If(l.StartsWith("支払方法,1,"), "支払方法,1,""現金,小口"",1110,""現金,小口"",,", l)), Text.Encoding.GetEncoding("shift_jis"))
         ' imported with 支払方法 on screen: the screen shows the file's rows and 閉じる keeps them
         frm.cmbKUBUN.SelectedIndex = 1
         d = New Driver().ThenFileDialog(Sub(f) Choose(f, csv)).Then(Of ZALVITIA.frm91確認)(Sub(f) f.btnYES.PerformClick())

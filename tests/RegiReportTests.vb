@@ -192,12 +192,11 @@ Public Class RegiReportTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub CsvExportWritesShiftJisLines()
-        Seed()
+    ''' <summary>CSV出力 as the button does, the save dialog answered with a temporary file; returns its lines.</summary>
+    Private Shared Function ExportCsv(title As String) As String()
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "regi_" & Guid.NewGuid().ToString("N") & ".csv")
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Using frm = OpenForm("部門売上レポート")
+        Using frm = OpenForm(title)
             Dim t As New System.Windows.Forms.Timer With {.Interval = 300}
             AddHandler t.Tick, Sub()
                                    For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(AddressOf Shown).ToArray()
@@ -217,9 +216,25 @@ Public Class RegiReportTests
         End Using
         Dim lines = IO.File.ReadAllLines(path, Text.Encoding.GetEncoding("shift_jis"))
         IO.File.Delete(path)
+        Return lines
+    End Function
+
+    <Fact>
+    Public Sub CsvExportWritesShiftJisLines()
+        Seed()
+        ' Eight stores, more than a printed page holds side by side, and a seven-digit amount.
+        For s As Integer = 3 To 8
+            Exec(R, "INSERT INTO m_tenp (chain, D0010, D0020, D0030, D0040) VALUES (4, @p0, @p1, @p1, @p2)", s, "店" & s, 4000 + s)
+        Next
+        Exec(R, "INSERT INTO d_bumon (chain, userid, edate, bumon, d0010, d0020, d0040) VALUES (4, 4008, '20240301', 10, '', 1, 1234567)")
+        Exec(R, "INSERT INTO d_jikan (chain, userid, edate, jikan, d0010, d0030) VALUES (4, 4008, '20240301', 9, 1, 100)")
+        Dim lines = ExportCsv("部門売上レポート")
         Assert.Equal("部門売上レポート", lines(0))
-        Assert.Equal("ｺｰﾄﾞ,部門名,   全店合計,,001 本店,,002 駅前店,,,,,,,,,,", lines(3))
-        Assert.Contains(lines, Function(l) l.StartsWith("10,医薬品,4,1200,3,900,1,300,"))
+        Assert.Equal("ｺｰﾄﾞ,部門名,   全店合計,,001 本店,,002 駅前店,,003 店3,,004 店4,,005 店5,,006 店6,,007 店7,,008 店8,,", lines(3))
+        Assert.Contains(lines, Function(l) l.StartsWith("10,医薬品,5,1235767,3,900,1,300,") AndAlso l.EndsWith(",1,1234567,"))
+        lines = ExportCsv("時間帯売上レポート")
+        Assert.EndsWith(",008 店8,,", lines(3))
+        Assert.Contains(lines, Function(l) l.StartsWith("　 9時～10時,6,3100,5,3000,") AndAlso l.EndsWith(",1,100,"))
     End Sub
 
 End Class
