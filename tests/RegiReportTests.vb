@@ -15,7 +15,7 @@ Public Class RegiReportTests
         Next
         Exec(R, "DELETE FROM m_torihiki WHERE trichcd = 4")
         Exec(R, "DELETE FROM m_bumon WHERE bmnchcd = 4")
-        Exec(R, "DELETE FROM m_syohin WHERE itmcode IN ('4900001', '4900002')")
+        Exec(R, "DELETE FROM m_syohin WHERE itmcode LIKE '49%'")
         Exec(R, "INSERT INTO m_tenp (chain, D0010, D0020, D0030, D0040) VALUES (4, 1, '本店', '本店', 4001), (4, 2, '駅前店', '駅前店', 4002)")
         Exec(R, "INSERT INTO m_torihiki (trichcd, tricode, tri0020) VALUES (4, 1, '現金'), (4, 2, 'クレジット')")
         Exec(R, "INSERT INTO d_tenpo (chain, userid, edate, tenkban, tensban, tenkens, tenking) VALUES " &
@@ -113,6 +113,9 @@ Public Class RegiReportTests
         Assert.Equal("社保　", Col(Row("調剤") + 1, 1))
         Assert.Equal({"6", "1,600"}, {Col(Row("【ＯＴＣ合計】"), 2), Col(Row("【ＯＴＣ合計】"), 3)})
         Assert.Equal({"11", "11,600"}, {Col(Row("合計"), 2), Col(Row("合計"), 3)})
+        ' The upload writes back the departments as read, not their per-insurance rows.
+        Assert.True(mod92MYSQL.M_BUMON_UPLORD())
+        Assert.Equal("3", Scalar(R, "SELECT COUNT(*) FROM m_bumon WHERE bmnchcd = 4").ToString())
     End Sub
 
     <Fact>
@@ -121,6 +124,14 @@ Public Class RegiReportTests
         Assert.True(Build("ＯＴＣ商品売上レポート"))
         Assert.Equal(2, mod00MAIN.SYS_REPORT_GYOSU)
         Assert.Equal({"4900001", " 風邪薬Ａ", "3", "2,940", "2", "1,960", "1", "980"}, Enumerable.Range(0, 8).Select(Function(k) Col(0, k)).ToArray())
+        ' Seventy more items: three pages down.
+        Dim items = "WITH RECURSIVE n AS (SELECT 1 AS i UNION ALL SELECT i + 1 FROM n WHERE i < 70) "
+        Exec(R, "INSERT INTO m_syohin (itmcode, itmname, itmbumon) " & items & "SELECT CONCAT('491', LPAD(i, 4, '0')), CONCAT('品', i), 10 FROM n")
+        Exec(R, "INSERT INTO d_tanpin (chain, userid, edate, plucd, d0010, d0020) " & items & "SELECT 4, 4001, '20240301', CONCAT('491', LPAD(i, 4, '0')), 1, i FROM n")
+        ZALVITIA.ERROR_MESSAGE_DATA = ""
+        Assert.True(Build("ＯＴＣ商品売上レポート"))
+        Assert.Equal("", ZALVITIA.ERROR_MESSAGE_DATA)
+        Assert.Equal({72, 3}, {mod00MAIN.SYS_REPORT_GYOSU, mod00MAIN.SYS_REPORT_YOKO_PAGESU})
     End Sub
 
     <Fact>

@@ -198,9 +198,8 @@ Module mod10レジ集計表
             ' stores per width this gives 10.
             SYS_REPORT_KOUSU = 2 + (SYS_REPORT_TENMAX * 2)
             ReDim SYS_REPORT_KOUTB_CNT(SYS_REPORT_YOKO_PAGESU * 2)
-            ' The page and row dimensions are allocated at twice the counts. 印刷テーブル作成 later
-            ' indexes pages up to widths × vertical pages, and this leaves room for two vertical
-            ' pages per width.
+            ' The page and row dimensions are allocated at twice the counts. 印刷テーブル作成 fills
+            ' one page table per width.
             ReDim SYS_REPORT_KOUTB(SYS_REPORT_YOKO_PAGESU * 2, SYS_REPORT_KOUSU * 2)
             ReDim SYS_REPORT_SEIGYO(SYS_REPORT_YOKO_PAGESU * 2, D_TENPO_KAIKEI_CNT * 2)
             ReDim SYS_REPORT_GYOTB(SYS_REPORT_YOKO_PAGESU * 2, D_TENPO_KAIKEI_CNT * 2, SYS_REPORT_KOUSU * 2)
@@ -329,9 +328,11 @@ Module mod10レジ集計表
             SYS_REPORT_YOKO_PAGESU = YKENS * TKENS
             '-----------------------
             'ページ行数ループ
-            For P As Integer = 0 To SYS_REPORT_YOKO_PAGESU - 1
+            ' One page table per width: the print takes width P's table for each of its vertical
+            ' pages and reads rows GYOMAX at a time from it.
+            For P As Integer = 0 To YKENS - 1
                 Dim G As Integer = 0
-                ' Every page P receives every data row. GYOMAX enters only through the page count
+                ' Every width P receives every data row. GYOMAX enters only through the page count
                 ' above.
                 For L = 0 To D_TENPO_DATA_CNT - 1
                     SYS_REPORT_SEIGYO(P, G) = D_TENPO_DATA(L).DATLINE
@@ -358,7 +359,7 @@ Module mod10レジ集計表
                     Next T
                     G = G + 1
                 Next L
-                ' Every page has the same row count, so the value left after the loop equals
+                ' Every width has the same row count, so the value left after the loop equals
                 ' D_TENPO_DATA_CNT.
                 SYS_REPORT_GYOSU = G
             Next P

@@ -861,6 +861,11 @@ Module mod92MYSQL
                     If IDX > M_BUMN_CNT - 1 Then
                         Exit For
                     End If
+                    ' The per-insurance copies of code 1 that M_BUMON_GETALL adds are not rows of
+                    ' m_bumon.
+                    If M_BUMN_TB(IDX).HOKEN <> "" Then
+                        Continue For
+                    End If
                     MySQL_SQL = ""
                     MySQL_SQL = MySQL_SQL & "INSERT INTO m_bumon"
                     MySQL_SQL = MySQL_SQL & "( bmnchcd, bmncode, bmnbgrp, bmnname, bmnnam2, bmntxkb, bmnkino, bmntxrt, bmntxr2"
